@@ -1,0 +1,4 @@
+Partial Public Class ctlTrading
+    Inherits System.Windows.Forms.UserControl
+
+End Class

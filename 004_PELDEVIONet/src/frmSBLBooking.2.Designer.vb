@@ -1,0 +1,4 @@
+Partial Class frmSBLBooking
+	Inherits PELDEVIO.Net.frmTransparentMoveResize
+
+End Class
