@@ -1,0 +1,31 @@
+#!/usr/bin/env bash
+# Builds every project into out/, builds the native stand-ins, then runs every test project with
+# xunit.console 2.9.3 under Mono and Xvfb. Ends with the line "N passed, N failed"; exits non-zero on a
+# build error or a failed test.
+set -u
+cd "$(dirname "$0")"
+dotnet build PELDEVIO.sln -nologo -v q -clp:ErrorsOnly || exit 1
+for c in stubs/native/*.c; do
+    gcc -shared -fPIC -O2 -o "out/lib$(basename "${c%.c}").so" "$c" || exit 1
+done
+
+# What Windows always has and the code expects: the registry key HKCU\Console.
+mkdir -p "$HOME/.mono/registry/CurrentUser/console"
+
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+passed=0; failed=0
+for t in tests/*/bin/Debug/*.Tests.dll; do
+    log=$(mktemp)
+    MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" -noshadow 2>&1 | tee "$log"
+    total=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
+    if [ -z "$total" ]; then
+        failed=$((failed + 1))
+    else
+        read -r n e f s <<<"$(echo "$total" | tr -dc '0-9 ' | tr -s ' ')"
+        passed=$((passed + n - e - f - s)); failed=$((failed + e + f))
+    fi
+    rm -f "$log"
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ]

@@ -1,0 +1,24 @@
+#!/usr/bin/env bash
+# ./run.sh        starts the stand-in server, then Launcher.exe, which starts PELDEVIO.NET.exe
+# ./run.sh main   starts the stand-in server, then PELDEVIO.NET.exe directly
+# Build first with ./build.sh. Uses the display there is, or Xvfb where there is none.
+set -u
+cd "$(dirname "$0")/out" || exit 1
+export MONO_IOMAP=all
+# What Windows always has and the code expects: the registry key HKCU\Console.
+mkdir -p "$HOME/.mono/registry/CurrentUser/console"
+
+mono StandInServer.exe &
+server=$!
+trap 'kill $server 2>/dev/null' EXIT
+sleep 1
+
+program=Launcher.exe
+[ "${1:-}" = main ] && program=PELDEVIO.NET.exe
+if [ -n "${DISPLAY:-}" ]; then
+    mono "$program"
+else
+    xvfb-run -a mono "$program"
+fi
+# The launcher ends once it has started the program: wait for the program too.
+while pgrep -f "mono PELDEVIO.NET.exe" >/dev/null; do sleep 1; done
