@@ -41,6 +41,8 @@ namespace TeeChart
         [DispId(16)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void AddChartLink([In()] int Value);
+
+        public virtual extern event ITeePreviewPanelEvents_OnChangeMarginsEventHandler OnChangeMargins;
     }
     
     [TypeLibType(((short)(34)))]
@@ -57,6 +59,23 @@ namespace TeeChart
         [DispId(4)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void ShowEditor();
+
+        [DispId(44)]
+        public virtual extern TChart Chart { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        public virtual extern int ChartLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        public virtual extern string EditorTitle { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] [param: In()] set; }
+        [DispId(3)]
+        public virtual extern ETeeEditorPage DefaultPage { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] [param: In()] set; }
+        [DispId(5)]
+        public virtual extern bool AutoRepaint { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] [param: In()] set; }
+        [DispId(6)]
+        public virtual extern ITeeEditorShowPages ShowPages { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] get; }
+        [DispId(8)]
+        public virtual extern int EditorLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] get; }
+        [DispId(7)]
+        public virtual extern ITeeEditorOptions Options { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; }
     }
     
     [TypeLibType(((short)(34)))]
@@ -70,6 +89,33 @@ namespace TeeChart
         [DispId(-552)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void AboutBox();
+
+        [DispId(44)]
+        public virtual extern TChart Chart { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        public virtual extern int ChartLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        public virtual extern bool LabelValues { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] [param: In()] set; }
+        [DispId(-501)]
+        public virtual extern uint Color { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(-501)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(-501)] [param: In()] set; }
+        [DispId(-514)]
+        public virtual extern bool Enabled { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(-514)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(-514)] [param: In()] set; }
+        [DispId(3)]
+        public virtual extern TeeEditor Editor { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] [param: In()] set; }
+        [DispId(4)]
+        public virtual extern TeePreviewer Previewer { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(4)] [param: In()] set; }
+        [DispId(5)]
+        public virtual extern int EditorLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] [param: In()] set; }
+        [DispId(6)]
+        public virtual extern int PreviewerLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] [param: In()] set; }
+        [DispId(7)]
+        public virtual extern bool Vertical { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] [param: In()] set; }
+        [DispId(9)]
+        public virtual extern object Controls { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(9)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(9)] [param: In()] set; }
+        [DispId(8)]
+        public virtual extern object Buttons { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] [param: In()] set; }
+
+        public virtual extern event ITeeCommanderEvents_OnEditedChartEventHandler OnEditedChart;
     }
     
     [TypeLibType(((short)(34)))]
@@ -86,6 +132,21 @@ namespace TeeChart
         [DispId(3)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void ShowPreview();
+
+        [DispId(44)]
+        public virtual extern TChart Chart { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        public virtual extern int ChartLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        public virtual extern string PreviewTitle { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] [param: In()] set; }
+        [DispId(4)]
+        public virtual extern uint PaperColor { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(4)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(4)] [param: In()] set; }
+        [DispId(5)]
+        public virtual extern int PreviewerLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; }
+        [DispId(6)]
+        public virtual extern bool Maximized { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] [param: In()] set; }
+        [DispId(7)]
+        public virtual extern ITeePreviewerOptions Options { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; }
     }
     
     /// <summary>
@@ -214,6 +275,68 @@ namespace TeeChart
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ISeries Series([In()] int SeriesIndex);
+
+        [DispId(1)]
+        public virtual extern IAxes Axis { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }
+        [DispId(2)]
+        public virtual extern ICanvas Canvas { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; }
+        [DispId(3)]
+        public virtual extern ITitles Header { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] get; }
+        [DispId(4)]
+        public virtual extern ILegend Legend { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(4)] get; }
+        [DispId(5)]
+        public virtual extern IPanel Panel { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; }
+        [DispId(6)]
+        public virtual extern IScroll Scroll { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] get; }
+        [DispId(7)]
+        public virtual extern IZoom Zoom { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; }
+
+        public virtual extern event ITChartEvents_OnAfterDrawEventHandler OnAfterDraw;
+        public virtual extern event ITChartEvents_OnAllowScrollEventHandler OnAllowScroll;
+        public virtual extern event ITChartEvents_OnBeforeDrawAxesEventHandler OnBeforeDrawAxes;
+        public virtual extern event ITChartEvents_OnBeforeDrawChartEventHandler OnBeforeDrawChart;
+        public virtual extern event ITChartEvents_OnBeforeDrawSeriesEventHandler OnBeforeDrawSeries;
+        public virtual extern event ITChartEvents_OnCalendarSeriesChangeEventHandler OnCalendarSeriesChange;
+        public virtual extern event ITChartEvents_OnClickEventHandler OnClick;
+        public virtual extern event ITChartEvents_OnClickAxisEventHandler OnClickAxis;
+        public virtual extern event ITChartEvents_OnClickBackgroundEventHandler OnClickBackground;
+        public virtual extern event ITChartEvents_OnClickLegendEventHandler OnClickLegend;
+        public virtual extern event ITChartEvents_OnClickSeriesEventHandler OnClickSeries;
+        public virtual extern event ITChartEvents_OnCursorToolChangeEventHandler OnCursorToolChange;
+        public virtual extern event ITChartEvents_OnDatabaseRecordEventHandler OnDatabaseRecord;
+        public virtual extern event ITChartEvents_OnDblClickEventHandler OnDblClick;
+        public virtual extern event ITChartEvents_OnDragDropEventHandler OnDragDrop;
+        public virtual extern event ITChartEvents_OnDragOverEventHandler OnDragOver;
+        public virtual extern event ITChartEvents_OnDrawLineToolDraggedLineEventHandler OnDrawLineToolDraggedLine;
+        public virtual extern event ITChartEvents_OnDrawLineToolLineDragEventHandler OnDrawLineToolLineDrag;
+        public virtual extern event ITChartEvents_OnDrawLineToolNewLineEventHandler OnDrawLineToolNewLine;
+        public virtual extern event ITChartEvents_OnDrawLineToolSelectLineEventHandler OnDrawLineToolSelectLine;
+        public virtual extern event ITChartEvents_OnEndDragEventHandler OnEndDrag;
+        public virtual extern event ITChartEvents_OnEnterEventHandler OnEnter;
+        public virtual extern event ITChartEvents_OnExitEventHandler OnExit;
+        public virtual extern event ITChartEvents_OnGetAxisLabelEventHandler OnGetAxisLabel;
+        public virtual extern event ITChartEvents_OnGetLegendPosEventHandler OnGetLegendPos;
+        public virtual extern event ITChartEvents_OnGetLegendRectEventHandler OnGetLegendRect;
+        public virtual extern event ITChartEvents_OnGetLegendTextEventHandler OnGetLegendText;
+        public virtual extern event ITChartEvents_OnGetNextAxisLabelEventHandler OnGetNextAxisLabel;
+        public virtual extern event ITChartEvents_OnGetSeriesContourLevelEventHandler OnGetSeriesContourLevel;
+        public virtual extern event ITChartEvents_OnGetSeriesMarkEventHandler OnGetSeriesMark;
+        public virtual extern event ITChartEvents_OnGetSeriesPointerStyleEventHandler OnGetSeriesPointerStyle;
+        public virtual extern event ITChartEvents_OnMarkTipToolGetTextEventHandler OnMarkTipToolGetText;
+        public virtual extern event ITChartEvents_OnMouseDownEventHandler OnMouseDown;
+        public virtual extern event ITChartEvents_OnMouseMoveEventHandler OnMouseMove;
+        public virtual extern event ITChartEvents_OnMouseUpEventHandler OnMouseUp;
+        public virtual extern event ITChartEvents_OnNearestToolChangeEventHandler OnNearestToolChange;
+        public virtual extern event ITChartEvents_OnPageChangeEventHandler OnPageChange;
+        public virtual extern event ITChartEvents_OnResizeEventHandler OnResize;
+        public virtual extern event ITChartEvents_OnScrollEventHandler OnScroll;
+        public virtual extern event ITChartEvents_OnSeriesAfterDrawValuesEventHandler OnSeriesAfterDrawValues;
+        public virtual extern event ITChartEvents_OnSeriesBeforeAddEventHandler OnSeriesBeforeAdd;
+        public virtual extern event ITChartEvents_OnSeriesBeforeDrawValuesEventHandler OnSeriesBeforeDrawValues;
+        public virtual extern event ITChartEvents_OnStartDragEventHandler OnStartDrag;
+        public virtual extern event ITChartEvents_OnTimerEventHandler OnTimer;
+        public virtual extern event ITChartEvents_OnUndoZoomEventHandler OnUndoZoom;
+        public virtual extern event ITChartEvents_OnZoomEventHandler OnZoom;
     }
     
     [TypeLibType(((short)(34)))]
@@ -231,6 +354,8 @@ namespace TeeChart
         [DispId(2)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void UpdateSeries();
+
+        public virtual extern event ITeeListBoxEvents_OnDblClickSeriesEventHandler OnDblClickSeries;
     }
     
     /// <summary>

@@ -162,7 +162,6 @@ namespace TeeChart
     /// <summary>
     /// IChartGridEvents_OnClickEventHandler
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void IChartGridEvents_OnClickEventHandler();
     
@@ -501,6 +500,35 @@ namespace TeeChart
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
         IChartGridRows Rows();
+
+        [DispId(44)]
+        TChart Chart { [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        int ChartLink { [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        int Col { [DispId(2)] get; [DispId(2)] [param: In()] set; }
+        [DispId(3)]
+        int ColCount { [DispId(3)] get; }
+        [DispId(5)]
+        bool EditorMode { [DispId(5)] get; [DispId(5)] [param: In()] set; }
+        [DispId(6)]
+        int GridHeight { [DispId(6)] get; }
+        [DispId(7)]
+        int GridWidth { [DispId(7)] get; }
+        [DispId(8)]
+        int LeftCol { [DispId(8)] get; [DispId(8)] [param: In()] set; }
+        [DispId(9)]
+        int GridLink { [DispId(9)] get; }
+        [DispId(11)]
+        bool ShowLabels { [DispId(11)] get; [DispId(11)] [param: In()] set; }
+        [DispId(12)]
+        bool ShowColors { [DispId(12)] get; [DispId(12)] [param: In()] set; }
+        [DispId(13)]
+        bool ShowFields { [DispId(13)] get; [DispId(13)] [param: In()] set; }
+        [DispId(4)]
+        void set_Colwidths([In()] int Index, [In()] int Value);
+        [DispId(4)]
+        int get_Colwidths([In()] int Index);
     }
     
     /// <summary>

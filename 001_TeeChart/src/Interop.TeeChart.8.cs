@@ -427,6 +427,22 @@ namespace TeeChart
         [System.Runtime.InteropServices.DispId(56)]
         [return: System.Runtime.InteropServices.MarshalAsAttribute(UnmanagedType.Interface)]
                 ISeries Series([System.Runtime.InteropServices.InAttribute()] int SeriesIndex);
+
+        // Properties the program reads; their DispIds were chosen for this build.
+        [DispId(1)]
+        IAxes Axis { [DispId(1)] get; }
+        [DispId(2)]
+        ICanvas Canvas { [DispId(2)] get; }
+        [DispId(3)]
+        ITitles Header { [DispId(3)] get; }
+        [DispId(4)]
+        ILegend Legend { [DispId(4)] get; }
+        [DispId(5)]
+        IPanel Panel { [DispId(5)] get; }
+        [DispId(6)]
+        IScroll Scroll { [DispId(6)] get; }
+        [DispId(7)]
+        IZoom Zoom { [DispId(7)] get; }
     }
 
 

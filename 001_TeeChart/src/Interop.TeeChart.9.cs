@@ -396,7 +396,6 @@ namespace TeeChart
     /// the chart's series list.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(((short)(16)))]
     public delegate void ITeeListBoxEvents_OnDblClickSeriesEventHandler([In()] int SeriesIndex);
     
     /// <summary>
@@ -640,7 +639,6 @@ namespace TeeChart
     }
     
     [ComVisible(false)]
-    [TypeLibType(((short)(16)))]
     public delegate void ITeePreviewPanelEvents_OnChangeMarginsEventHandler(
         [In()] bool DisableProportional, 
         [In()] int Left, 
@@ -664,5 +662,20 @@ namespace TeeChart
         [DispId(3)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void ShowPreview();
+
+        [DispId(44)]
+        TChart Chart { [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        int ChartLink { [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        string PreviewTitle { [DispId(2)] get; [DispId(2)] [param: In()] set; }
+        [DispId(4)]
+        uint PaperColor { [DispId(4)] get; [DispId(4)] [param: In()] set; }
+        [DispId(5)]
+        int PreviewerLink { [DispId(5)] get; }
+        [DispId(6)]
+        bool Maximized { [DispId(6)] get; [DispId(6)] [param: In()] set; }
+        [DispId(7)]
+        ITeePreviewerOptions Options { [DispId(7)] get; }
     }
 }

@@ -30,7 +30,6 @@ namespace TeeChart
     /// ComVisible(false) keeps this delegate out of any type library exported from this assembly;
     /// it exists only for managed handlers to subscribe to the event.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITeeCommanderEvents_OnEditedChartEventHandler();
     /// <summary>
@@ -58,6 +57,23 @@ namespace TeeChart
         [DispId(4)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void ShowEditor();
+
+        [DispId(44)]
+        TChart Chart { [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        int ChartLink { [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        string EditorTitle { [DispId(2)] get; [DispId(2)] [param: In()] set; }
+        [DispId(3)]
+        ETeeEditorPage DefaultPage { [DispId(3)] get; [DispId(3)] [param: In()] set; }
+        [DispId(5)]
+        bool AutoRepaint { [DispId(5)] get; [DispId(5)] [param: In()] set; }
+        [DispId(6)]
+        ITeeEditorShowPages ShowPages { [DispId(6)] get; }
+        [DispId(8)]
+        int EditorLink { [DispId(8)] get; }
+        [DispId(7)]
+        ITeeEditorOptions Options { [DispId(7)] get; }
     }
 
     /// <summary>
@@ -65,7 +81,6 @@ namespace TeeChart
     /// proposed label and return a replacement; whatever string is left in it on return is
     /// marshalled back.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnGetSeriesMarkEventHandler([In()] int SeriesIndex, [In()] int ValueIndex, [In(), Out(), MarshalAs(UnmanagedType.BStr)] ref string MarkText);
     
@@ -73,7 +88,6 @@ namespace TeeChart
     /// AStyle is in/out, so assigning a different EPointerStyle in the handler changes the pointer
     /// drawn for that one value.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnGetSeriesPointerStyleEventHandler([In()] int SeriesIndex, [In()] int ValueIndex, [In(), Out()] ref EPointerStyle AStyle);
     
@@ -81,7 +95,6 @@ namespace TeeChart
     /// Tool is an integer passed to the handler, and Text is an in/out BSTR holding the tip text;
     /// whatever the handler leaves in Text is what is returned.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnMarkTipToolGetTextEventHandler([In()] int Tool, [In(), Out(), MarshalAs(UnmanagedType.BStr)] ref string Text);
     
@@ -89,7 +102,6 @@ namespace TeeChart
     /// X and Y come through as plain integers; this declaration does not give their coordinate
     /// space.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnMouseDownEventHandler([In()] EMouseButton Button, [In()] EShiftState Shift, [In()] int X, [In()] int Y);
     
@@ -97,58 +109,45 @@ namespace TeeChart
     /// Unlike the down and up events, this one carries no button argument, only shift state and
     /// position.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnMouseMoveEventHandler([In()] EShiftState Shift, [In()] int X, [In()] int Y);
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnMouseUpEventHandler([In()] EMouseButton Button, [In()] EShiftState Shift, [In()] int X, [In()] int Y);
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnNearestToolChangeEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnPageChangeEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnResizeEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnScrollEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnSeriesAfterDrawValuesEventHandler([In()] int SeriesIndex);
     
     /// <summary>
     /// MoreValues is in/out, so the handler's value on return is handed back to the component.
     /// </summary>
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnSeriesBeforeAddEventHandler([In()] int SeriesIndex, [In(), Out()] ref bool MoreValues);
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnSeriesBeforeDrawValuesEventHandler([In()] int SeriesIndex);
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnStartDragEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnTimerEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnUndoZoomEventHandler();
     
-    [TypeLibType(((short)(16)))]
     [ComVisible(false)]
     public delegate void ITChartEvents_OnZoomEventHandler();
     
@@ -164,6 +163,31 @@ namespace TeeChart
         [DispId(-552)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void AboutBox();
+
+        [DispId(44)]
+        TChart Chart { [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        int ChartLink { [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        bool LabelValues { [DispId(2)] get; [DispId(2)] [param: In()] set; }
+        [DispId(-501)]
+        uint Color { [DispId(-501)] get; [DispId(-501)] [param: In()] set; }
+        [DispId(-514)]
+        bool Enabled { [DispId(-514)] get; [DispId(-514)] [param: In()] set; }
+        [DispId(3)]
+        TeeEditor Editor { [DispId(3)] [param: In()] set; }
+        [DispId(4)]
+        TeePreviewer Previewer { [DispId(4)] [param: In()] set; }
+        [DispId(5)]
+        int EditorLink { [DispId(5)] [param: In()] set; }
+        [DispId(6)]
+        int PreviewerLink { [DispId(6)] [param: In()] set; }
+        [DispId(7)]
+        bool Vertical { [DispId(7)] get; [DispId(7)] [param: In()] set; }
+        [DispId(9)]
+        object Controls { [DispId(9)] get; [DispId(9)] [param: In()] set; }
+        [DispId(8)]
+        object Buttons { [DispId(8)] get; [DispId(8)] [param: In()] set; }
     }
     
     /// <summary>

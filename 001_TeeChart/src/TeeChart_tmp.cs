@@ -73,6 +73,36 @@ namespace TeeChart {
         [return: MarshalAs(UnmanagedType.Interface)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern IChartGridRows Rows();
+        [DispId(44)]
+        public virtual extern TChart Chart { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(44)] [param: In()] set; }
+        [DispId(1)]
+        public virtual extern int ChartLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] [param: In()] set; }
+        [DispId(2)]
+        public virtual extern int Col { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] [param: In()] set; }
+        [DispId(3)]
+        public virtual extern int ColCount { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] get; }
+        [DispId(5)]
+        public virtual extern bool EditorMode { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] [param: In()] set; }
+        [DispId(6)]
+        public virtual extern int GridHeight { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] get; }
+        [DispId(7)]
+        public virtual extern int GridWidth { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; }
+        [DispId(8)]
+        public virtual extern int LeftCol { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] [param: In()] set; }
+        [DispId(9)]
+        public virtual extern int GridLink { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(9)] get; }
+        [DispId(11)]
+        public virtual extern bool ShowLabels { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(11)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(11)] [param: In()] set; }
+        [DispId(12)]
+        public virtual extern bool ShowColors { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(12)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(12)] [param: In()] set; }
+        [DispId(13)]
+        public virtual extern bool ShowFields { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(13)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(13)] [param: In()] set; }
+        [DispId(4)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void set_Colwidths([In()] int Index, [In()] int Value);
+        [DispId(4)]
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern int get_Colwidths([In()] int Index);
         /// <summary>
         /// ComSourceInterfaces names IChartGridEvents as the source interface; the doubled null
         /// ends that name list. Adding or removing a handler is routed to a connection-point event

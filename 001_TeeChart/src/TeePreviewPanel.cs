@@ -194,9 +194,6 @@ namespace TeeChart {
         /// <summary>
         ///Dispose method</summary>
         public void Dispose() {
-            // Dispose routes through Finalize and then suppresses finalization, so that cleanup
-            // runs once.
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -373,8 +370,6 @@ namespace TeeChart {
         /// <summary>
         ///Dispose method</summary>
         public void Dispose() {
-            // Cleanup runs through Finalize once, and finalization is then suppressed.
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -548,7 +543,6 @@ namespace TeeChart {
         /// <summary>
         ///Dispose method</summary>
         public void Dispose() {
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -722,7 +716,6 @@ namespace TeeChart {
         /// <summary>
         ///Dispose method</summary>
         public void Dispose() {
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

@@ -1,55 +1,43 @@
 namespace TeeChart {
 	/// <summary>
 	/// Handler delegate types take the same parameters as the interface member of the same name.
-	/// ComVisible(false) and FHidden keep them out of any exported type library, so COM only sees
+	/// ComVisible(false) keeps them out of any exported type library, so COM only sees
 	/// the ITChartEvents members.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnAfterDrawEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnAllowScrollEventHandler([System.Runtime.InteropServices.In] TeeChart.EAxisType Axis, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref double AMin, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref double AMax, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref bool AllowScroll);
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnBeforeDrawAxesEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnBeforeDrawChartEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnBeforeDrawSeriesEventHandler();
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnCalendarSeriesChangeEventHandler([System.Runtime.InteropServices.In] int Series, [System.Runtime.InteropServices.In] double Value);
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnClickAxisEventHandler([System.Runtime.InteropServices.In] int Axis, [System.Runtime.InteropServices.In] TeeChart.EMouseButton Button, [System.Runtime.InteropServices.In] TeeChart.EShiftState Shift, [System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y);
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnClickBackgroundEventHandler([System.Runtime.InteropServices.In] TeeChart.EMouseButton Button, [System.Runtime.InteropServices.In] TeeChart.EShiftState Shift, [System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y);
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnClickEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnClickLegendEventHandler([System.Runtime.InteropServices.In] TeeChart.EMouseButton Button, [System.Runtime.InteropServices.In] TeeChart.EShiftState Shift, [System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y);
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnClickSeriesEventHandler([System.Runtime.InteropServices.In] int SeriesIndex, [System.Runtime.InteropServices.In] int ValueIndex, [System.Runtime.InteropServices.In] TeeChart.EMouseButton Button, [System.Runtime.InteropServices.In] TeeChart.EShiftState Shift, [System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y);
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnCursorToolChangeEventHandler([System.Runtime.InteropServices.In] int Tool, [System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y, [System.Runtime.InteropServices.In] double XVal, [System.Runtime.InteropServices.In] double YVal, [System.Runtime.InteropServices.In] int Series, [System.Runtime.InteropServices.In] int ValueIndex);
 	
 	/// <summary>
@@ -57,50 +45,39 @@ namespace TeeChart {
 	/// the control to stop fetching further records.
 	/// </summary>
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnDatabaseRecordEventHandler([System.Runtime.InteropServices.In] int SeriesIndex, [System.Runtime.InteropServices.In] int Index, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref bool StopRetrieve);
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnDblClickEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnDragDropEventHandler([System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y);
 	
 	/// <summary>
 	/// Accept is in/out and is read back by the control after the call. The handler reports whether
 	/// a drop is allowed at X, Y through it.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnDragOverEventHandler([System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y, [System.Runtime.InteropServices.In] TeeChart.EDragState State, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref bool Accept);
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnDrawLineToolDraggedLineEventHandler();
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnDrawLineToolLineDragEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnDrawLineToolNewLineEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnDrawLineToolSelectLineEventHandler();
 	
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnEndDragEventHandler([System.Runtime.InteropServices.In] int X, [System.Runtime.InteropServices.In] int Y);
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnEnterEventHandler();
 	
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnExitEventHandler();
 	
@@ -108,7 +85,6 @@ namespace TeeChart {
 	/// LabelText is marshalled as a BSTR both ways. The handler receives the control's label and
 	/// may replace it, and the string left in the parameter is what the control gets back.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnGetAxisLabelEventHandler([System.Runtime.InteropServices.In] int Axis, [System.Runtime.InteropServices.In] int SeriesIndex, [System.Runtime.InteropServices.In] int ValueIndex, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] ref string LabelText);
 	
@@ -116,7 +92,6 @@ namespace TeeChart {
 	/// X, Y and XColor are in/out. The control supplies default positions for legend item ItemIndex
 	/// and uses the values left in them after the handler returns.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnGetLegendPosEventHandler([System.Runtime.InteropServices.In] int ItemIndex, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int X, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int Y, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int XColor);
 	
@@ -124,7 +99,6 @@ namespace TeeChart {
 	/// All four edges are in/out. The control passes its computed legend rectangle and uses the
 	/// values the handler leaves, so changing only some edges keeps the others as proposed.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnGetLegendRectEventHandler([System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int Left, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int Top, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int Right, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref int Bottom);
 	
@@ -132,7 +106,6 @@ namespace TeeChart {
 	/// LegendText is an in/out BSTR. Leaving it unchanged keeps the control's text for that legend
 	/// entry.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnGetLegendTextEventHandler([System.Runtime.InteropServices.In] int LegendStyle, [System.Runtime.InteropServices.In] int ValueIndex, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out, System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] ref string LegendText);
 	
@@ -140,7 +113,6 @@ namespace TeeChart {
 	/// LabelValue and MoreLabels are in/out. The control asks once per LabelIndex, and MoreLabels
 	/// left by the handler tells it whether to ask for another label.
 	/// </summary>
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[System.Runtime.InteropServices.ComVisible(false)]
 	public delegate void ITChartEvents_OnGetNextAxisLabelEventHandler([System.Runtime.InteropServices.In] int Axis, [System.Runtime.InteropServices.In] int LabelIndex, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref double LabelValue, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref bool MoreLabels);
 	
@@ -150,7 +122,6 @@ namespace TeeChart {
 	/// runs.
 	/// </summary>
 	[System.Runtime.InteropServices.ComVisible(false)]
-	[System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	public delegate void ITChartEvents_OnGetSeriesContourLevelEventHandler([System.Runtime.InteropServices.In] int SeriesIndex, [System.Runtime.InteropServices.In] int LevelIndex, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out] ref double LevelValue, [System.Runtime.InteropServices.In, System.Runtime.InteropServices.Out, System.Runtime.InteropServices.ComAliasName("stdole.OLE_COLOR")] ref uint LevelColor);
 	
 	/// <summary>
