@@ -8,6 +8,7 @@ dotnet build PELDEVIO.sln -nologo -v q -clp:ErrorsOnly || exit 1
 for c in stubs/native/*.c; do
     gcc -shared -fPIC -O2 -o "out/lib$(basename "${c%.c}").so" "$c" || exit 1
 done
+gcc -shared -fPIC -O2 -o out/libSLCClientAPI.so stubs/SLCClientAPI/SLCClientAPI.c -lpthread || exit 1
 
 # What Windows always has and the code expects: the registry key HKCU\Console.
 mkdir -p "$HOME/.mono/registry/CurrentUser/console"

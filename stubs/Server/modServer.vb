@@ -39,6 +39,7 @@ Module modServer
         listener = New HttpListener()
         listener.Prefixes.Add("http://*:" & httpPort & "/")
         listener.Start()
+        clsFeed.Start()
         Dim t As New Thread(AddressOf acceptLoop)
         t.IsBackground = True
         t.Start()
@@ -70,6 +71,8 @@ Module modServer
                 Else
                     reply(ctx, 404, "text/plain", Encoding.UTF8.GetBytes("not found"))
                 End If
+            ElseIf path.Equals("/feed", StringComparison.OrdinalIgnoreCase) Then
+                clsFeed.Control(ctx)
             Else
                 reply(ctx, 404, "text/plain", Encoding.UTF8.GetBytes("not found"))
             End If
