@@ -16,7 +16,7 @@ mkdir -p "$HOME/.mono/registry/CurrentUser/console"
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 passed=0; failed=0
-for t in tests/*/bin/Debug/*.Tests.dll; do
+for t in tests/*/bin/Debug/*.Tests.dll tests/*/bin/Debug/*.Tests.exe; do
     log=$(mktemp)
     MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" -noshadow 2>&1 | tee "$log"
     total=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)

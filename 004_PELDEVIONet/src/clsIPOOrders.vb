@@ -51,6 +51,15 @@ Public Class clsIPOOrders
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Stores one 25-field IPO record (the order layout) and returns it.
+    ''' </summary>
+    Public Overloads Function Add(ByVal data() As String) As clsSimpleOrder
+        Dim ord As New clsSimpleOrder(data)
+        Add(ord)
+        Return ord
+    End Function
+
 #Region "Methods"
     Public Function isProcessedOrder(ByVal ord As clsSimpleOrder) As Boolean
         isProcessedOrder = Not isNonProcessedOrder(ord)

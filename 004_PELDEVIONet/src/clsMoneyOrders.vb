@@ -46,6 +46,15 @@ Public Class clsMoneyOrders
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Stores one 25-field money record (the order layout) and returns it.
+    ''' </summary>
+    Public Overloads Function Add(ByVal data() As String) As clsSimpleOrder
+        Dim ord As New clsSimpleOrder(data)
+        Add(ord)
+        Return ord
+    End Function
+
 #Region "Methods"
 
     Public Function isCancelOrder(ByVal ord As clsSimpleOrder) As Boolean

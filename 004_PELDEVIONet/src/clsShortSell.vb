@@ -20,7 +20,7 @@ Public Class clsShortSell
         Me(key) = value
     End Sub
 
-    Public Function Add(ByVal data As String()) As clsCompoundShortSell
+    Public Shadows Function Add(ByVal data As String()) As clsCompoundShortSell
 
         Dim key As String
 
@@ -62,7 +62,7 @@ Public Class clsShortSell
 
     End Function
 
-    Public Function Add(ByVal value As String) As clsCompoundShortSell
+    Public Shadows Function Add(ByVal value As String) As clsCompoundShortSell
         ' Turns the three-character separator into one character so Split can be used; a value
         ' already holding Chr(4) splits there too.
         value = value.Replace("~:~", Chr(4))

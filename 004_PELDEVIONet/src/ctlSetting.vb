@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Windows.Forms.Keys
 ''' <summary>
 ''' Settings panel. Edits change only the controls until Confirm copies them into the shared
 ''' settings. Cancel reloads the controls from those settings. The actionLock flag stops the

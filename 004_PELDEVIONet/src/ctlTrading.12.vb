@@ -24,6 +24,7 @@ Partial Public Class ctlTrading
     Private Delegate Sub _recoverCash()
     Private Delegate Sub _recoverIPO()
     Private Delegate Sub _recoverOrders()
+    Private Delegate Function _recoverPage(ByVal userid As String, ByVal usertype As Integer, ByVal inputNo As Long) As String
     Private Delegate Sub _recoverSBL()
     Public Delegate Sub _setOperatingAccountCallback()
     Public Delegate Sub _updateCash(ByVal ord As clsSimpleOrder)

@@ -229,6 +229,267 @@ Partial Public Class ctlTrading
 
     End Sub
 
+    ''' <summary>
+    ''' Pages through one book as recoverOrders does: inputNo 0 first, then the input number (field
+    ''' 22) of the last 25-field record; an empty reply ends it. Returns the records in order.
+    ''' </summary>
+    Private Function recoverPages(ByVal page As _recoverPage) As ArrayList
+        Dim i, labI As Integer
+        Dim outStr As String
+        Dim recs(), outStrs() As String
+        recoverPages = New ArrayList
+        Do While (True)
+            updateLoadingText(labI)
+            outStr = page.Invoke(userID, userType, i)
+            If outStr = "" Then Exit Do
+            recs = outStr.Replace("~:~", Chr(4)).Split(Chr(4))
+            For i = 0 To recs.Length - 1 Step 25
+                ReDim outStrs(24)
+                Array.Copy(recs, i, outStrs, 0, 25)
+                recoverPages.Add(outStrs)
+            Next
+            i = recs(i - 3) 'input number of the last record
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' Loads the IPO applications into cIpoOrd on the calling thread. The grids are built by the
+    ''' next LStkFilterRows, which the order book load started by StartRefresh runs.
+    ''' </summary>
+    Public Sub recoverIPOsync()
+        Try
+            Dim recs As ArrayList = recoverPages(AddressOf SATSws.RecoverAllIPOOrdersWithShortSell)
+            cIpoOrd.Clear()
+            For Each rec As String() In recs
+                cIpoOrd.Add(rec)
+            Next
+        Catch e As Exception
+            writeError("RecoverAllIPOOrders failed : [" & e.Message & "]", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the money requests into cMoneyOrd and the next-day ones into cNextDayMoneyOrd on the
+    ''' calling thread.
+    ''' </summary>
+    Public Sub recoverCashsync()
+        Try
+            Dim recs As ArrayList = recoverPages(AddressOf SATSws.RecoverAllMoneyOrdersWithShortSell)
+            Dim recsN As ArrayList = recoverPages(AddressOf SATSws.RecoverAllNextDayMoneyOrdersWithShortSell)
+            cMoneyOrd.Clear()
+            For Each rec As String() In recs
+                cMoneyOrd.Add(rec)
+            Next
+            cNextDayMoneyOrd.Clear()
+            For Each rec As String() In recsN
+                cNextDayMoneyOrd.Add(rec)
+            Next
+        Catch e As Exception
+            writeError("RecoverAllMoneyOrders failed : [" & e.Message & "]", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the money book on a pool thread (RefreshNextDayMoneyOrder), then refilters as
+    ''' recoverOrders does; the filter ends the update block and re-enables the controls.
+    ''' </summary>
+    Private Sub recoverCash()
+        recoverCashsync()
+        Dim d As New _LStkFilterRows(AddressOf LStkFilterRows)
+        d.BeginInvoke(cbAcct.Checked, cbMyOrder.Checked, cbDone.Checked, AddressOf FilterRowsCallback, d)
+    End Sub
+
+    Private Sub recoverCashCallback(ByVal iResult As IAsyncResult)
+        Try
+            labLoading.ForeColor = Color.Green
+            labLoading.Text = lloaded(langCode)
+            Threading.Thread.Sleep(1000)
+            labLoading.Text = ""
+            CType(iResult.AsyncState, _recoverCash).EndInvoke(iResult)
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the SBL positions into cSBLPosition (six-field records from GetSBLPositionsNew) and
+    ''' writes the SBL returns (seven-field records from GetSBLReturn) to c1fgSBLReturn.
+    ''' cSBLPosition is shared by both order panels, hence muxUpdateSBL.
+    ''' </summary>
+    Public Sub recoverSBLsync()
+        Dim outStr As String = ""
+        Try
+            Dim i As Integer
+            Dim recs() As String
+            Dim rec(5), recR(6) As String
+            outStr = SATSws.GetSBLPositionsNew(userID)
+            recs = outStr.Replace("~:~", Chr(4)).Split(Chr(4))
+            Try
+                muxUpdateSBL.WaitOne()
+                cSBLPosition.Clear()
+                For i = 0 To recs.Length - 6 Step 6
+                    Array.Copy(recs, i, rec, 0, 6)
+                    cSBLPosition.Add(rec)
+                Next
+            Finally
+                muxUpdateSBL.ReleaseMutex()
+            End Try
+
+            outStr = SATSws.GetSBLReturn(userID)
+            recs = outStr.Replace("~:~", Chr(4)).Split(Chr(4))
+            c1fgSBLReturn.Rows.Count = c1fgSBLReturn.Rows.Fixed
+            For i = 0 To recs.Length - 7 Step 7
+                Array.Copy(recs, i, recR, 0, 7)
+                setSBLReturnData(New clsAShortSellReturn(recR), c1fgSBLReturn.Rows.Add())
+            Next
+        Catch e As Exception
+            writeError("RecoverSBL failed : " & e.Message & "[" & outStr & "]", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the SBL book on a pool thread, then refilters, which rebuilds the SBL order and
+    ''' position grids. Feed updates wait in the buffer until the filter has run.
+    ''' </summary>
+    Private Sub recoverSBL()
+        ctlUpdateBlocked = True
+        recoverSBLsync()
+        Dim d As New _LStkFilterRows(AddressOf LStkFilterRows)
+        d.BeginInvoke(cbAcct.Checked, cbMyOrder.Checked, cbDone.Checked, AddressOf FilterRowsCallback, d)
+    End Sub
+
+    Private Sub recoverSBLCallback(ByVal iResult As IAsyncResult)
+        Try
+            labLoading.ForeColor = Color.Green
+            labLoading.Text = lloaded(langCode)
+            Threading.Thread.Sleep(1000)
+            labLoading.Text = ""
+            CType(iResult.AsyncState, _recoverSBL).EndInvoke(iResult)
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds every book grid from cOrd, cIpoOrd, cMoneyOrd, cNextDayMoneyOrd and cSBLPosition
+    ''' with the check box filters: ac keeps the account in txtAccount, my the orders this user
+    ''' entered, dn the done ones (as in updateOrder, dn does not hide pending or outstanding
+    ''' orders). Runs on a pool thread and ends by replaying the updates buffered meanwhile.
+    ''' </summary>
+    Private Sub LStkFilterRows(ByVal ac As Boolean, ByVal my As Boolean, ByVal dn As Boolean)
+        Dim accode As String = ""
+        Dim inputer As String = ""
+        Dim grids() As C1FlexGrid = {c1fgLStkOutstanding, c1fgLStkPending, c1fgLStkComplete, _
+            c1fgSBLOutstanding, c1fgSBLPending, c1fgSBLComplete, c1fgSBLPosition, c1fgIPOOutstanding, _
+            c1fgIPOComplete, c1fgCashTrading, c1fgCashComplete, c1fgCashNextDayTrading}
+        Try
+            If ac Then accode = txtAccount.Text
+            If my Then inputer = userID
+            For Each grd As C1FlexGrid In grids
+                grd.Redraw = False
+                grd.Rows.Count = grd.Rows.Fixed
+            Next
+            UpdateCancelMark(-cancelMark)
+            ordCnt = 0
+            turnover = 0
+            For Each ord As clsCompoundOrder In cOrd.Values
+                If cOrd.FilterCondition(ord, accode, inputer, False) Then
+                    If cOrd.isPendingOrder(ord) Then
+                        setPendingRowData(ord, c1fgLStkPending.Rows.Add())
+                        If cOrd.isShortSellOrder(ord) Then setPendingRowData(ord, c1fgSBLPending.Rows.Add())
+                    ElseIf cOrd.isOutstandingOrder(ord) Then
+                        setOutstandingRowData(ord, c1fgLStkOutstanding.Rows.Add())
+                        If cOrd.isShortSellOrder(ord) Then setOutstandingRowData(ord, c1fgSBLOutstanding.Rows.Add())
+                    ElseIf Not dn OrElse cOrd.isDoneOrder(ord) Then
+                        addCompleteRows(c1fgLStkComplete, ord)
+                        If cOrd.isShortSellOrder(ord) Then addCompleteRows(c1fgSBLComplete, ord)
+                        ordCnt = ordCnt + 1
+                        turnover = turnover + (ord.dnQty * ord.dnPrc)
+                    End If
+                End If
+            Next
+            labTurnover.Text = "Turnover: " & Format(turnover, "#,##0") & " (" & ordCnt & ")"
+            ' Newest first, as updateOrder inserts them; the complete grids keep their sub-rows.
+            c1fgLStkOutstanding.Sort(SortFlags.Descending, LSTK_TRD_COL_IN_TIME)
+            c1fgLStkPending.Sort(SortFlags.Descending, LSTK_PEN_COL_IN_TIME)
+            c1fgLStkComplete.Tree.Sort(0, SortFlags.Descending, LSTK_DON_COL_FIN_TIME, LSTK_DON_COL_FIN_TIME)
+            c1fgSBLOutstanding.Sort(SortFlags.Descending, SBL_TRD_COL_IN_TIME)
+            c1fgSBLPending.Sort(SortFlags.Descending, SBL_PEN_COL_IN_TIME)
+            c1fgSBLComplete.Tree.Sort(0, SortFlags.Descending, SBL_DON_COL_FIN_TIME, SBL_DON_COL_FIN_TIME)
+
+            Try
+                muxUpdateSBL.WaitOne()
+                For Each ss As clsCompoundShortSell In cSBLPosition.Values
+                    If cSBLPosition.FilterCondition(ss, accode, inputer, dn) Then setSBLPositionData(ss, c1fgSBLPosition.Rows.Add())
+                Next
+            Finally
+                muxUpdateSBL.ReleaseMutex()
+            End Try
+
+            ' IPO: unprocessed applications are outstanding and make up the turnover; cancelled
+            ' ones are not shown, as in updateIPO.
+            IpoOrdCnt = 0
+            IpoTurnover = 0
+            For Each ord As clsSimpleOrder In cIpoOrd.Values
+                If cIpoOrd.FilterCondition(ord, accode, inputer, dn) Then
+                    If cIpoOrd.isNonProcessedOrder(ord) Then
+                        setIPOData(ord, c1fgIPOOutstanding.Rows.Add())
+                        IpoOrdCnt += 1
+                        Try
+                            clsIPO.muxUpdateIPO.WaitOne()
+                            IpoTurnover += CDbl(Format(cIPO(ord.stkCode).GetAmount(ord.qty), "#,##0.00#"))
+                        Catch ex As Exception
+                        Finally
+                            clsIPO.muxUpdateIPO.ReleaseMutex()
+                        End Try
+                    ElseIf Not cIpoOrd.isCancelOrder(ord) Then
+                        setIPOData(ord, c1fgIPOComplete.Rows.Add())
+                    End If
+                End If
+            Next
+            labIPOTurnover.Text = "Turnover: " & Format(IpoTurnover, "#,##0") & " (" & IpoOrdCnt & ")"
+
+            For Each ord As clsSimpleOrder In cMoneyOrd.Values
+                If cMoneyOrd.FilterCondition(ord, accode, inputer, dn) Then
+                    If cMoneyOrd.isOutstandingOrder(ord) Then
+                        setCashData(ord, c1fgCashTrading.Rows.Add())
+                    Else
+                        setCashData(ord, c1fgCashComplete.Rows.Add())
+                    End If
+                End If
+            Next
+            For Each ord As clsSimpleOrder In cNextDayMoneyOrd.Values
+                If cNextDayMoneyOrd.FilterCondition(ord, accode, inputer, dn) Then setNextDayCashData(ord, c1fgCashNextDayTrading.Rows.Add())
+            Next
+        Catch e As Exception
+            writeError("LStkFilterRows - " & e.Message, False)
+        Finally
+            For Each grd As C1FlexGrid In grids
+                grd.Redraw = True
+            Next
+        End Try
+        ResumeBuffer()
+    End Sub
+
+    ''' <summary>
+    ''' Appends one completed order the way updateOrder inserts it: the parent row, then a level-1
+    ''' row per suborder under a collapsed node, or the single suborder's time on the parent.
+    ''' </summary>
+    Private Sub addCompleteRows(ByVal grd As C1FlexGrid, ByVal ord As clsCompoundOrder)
+        Dim r As Row = grd.Rows.Add()
+        setCompleteRowData(ord, r, 0)
+        If ord.suborders.Count > 1 Then
+            For Each sord As clsSimpleOrder In ord.suborders.Values
+                setCompleteRowData(sord, grd.Rows.Add(), 1)
+            Next
+            r.Node.Collapsed = True
+        ElseIf ord.suborders.Count = 1 Then
+            For Each sord As clsSimpleOrder In ord.suborders.Values
+                setCompleteRowDataAddTime(sord, r, 0)
+            Next
+        End If
+    End Sub
+
     Private Sub setPendingRowData(ByVal ord As clsSimpleOrder, ByVal row As Row, Optional ByVal level As Integer = 0)
 
         ' Pending grid layout: columns 11 and 12 both take ordTime, and the order number goes in

@@ -443,6 +443,31 @@ Partial Public Class ctlTrading
         End Try
     End Sub
     ''' <summary>
+    ''' Applies one fid 1 value of the order feeds; the caller holds muxUpdateBuffer. A 25-field
+    ''' record (the order layout) whose first field is an order status (ORD_*) is a stock order,
+    ''' one whose message holds "->" a money request, any other an IPO application; a value that
+    ''' is no such record is a system message. The grids are updated on the UI thread.
+    ''' </summary>
+    Private Sub processUpdate(ByVal value As String)
+        Try
+            Dim data() As String = value.Replace(DELIMITER, Chr(4)).Split(Chr(4))
+            If data.Length < 25 Then
+                hasNewMessage = True
+                Me.BeginInvoke(New HaveNewMessageEventHandler(Sub() RaiseEvent HaveNewMessage()))
+                If popMessage Then Me.BeginInvoke(New _updatePopMessage(AddressOf updatePopMessage), New Object() {value})
+            ElseIf Array.IndexOf(New String() {ORD_RECEIVE_OK, ORD_PENDING, ORD_INPUT_OK, ORD_MODIFY_OC, ORD_MODIFY_OK, _
+                    ORD_MODIFY_RJ, ORD_CANCEL_OK, ORD_CANCEL_RJ, ORD_REJECT, ORD_DONE}, data(0)) <> -1 Then
+                Me.BeginInvoke(New _updateOrder(AddressOf updateOrder), New Object() {cOrd.Add(data)})
+            ElseIf data(15).IndexOf(DELIMITER_MONEY) <> -1 Then
+                Me.BeginInvoke(New _updateCash(AddressOf updateCash), New Object() {cMoneyOrd.Add(data)})
+            Else
+                Me.BeginInvoke(New _updateIPO(AddressOf updateIPO), New Object() {cIpoOrd.Add(data)})
+            End If
+        Catch ex As Exception
+            writeError("processUpdate - " & ex.Message & "[" & value & "]", False)
+        End Try
+    End Sub
+    ''' <summary>
     ''' For each tab whose page has a grid with non-fixed rows, draws the first ImageList1 image 16
     ''' px in from the tab's right edge and 2 px below its top. Controls that are not grids fail the
     ''' cast and are skipped by the empty handler.

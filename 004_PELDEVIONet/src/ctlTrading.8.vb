@@ -63,6 +63,54 @@ Partial Public Class ctlTrading
         Dim cs3 As New _recoverSBL(AddressOf recoverSBL)
         cs3.BeginInvoke(AddressOf recoverSBLCallback, cs3)
     End Sub
+    ''' <summary>
+    ''' Reloads the order book from the server; the refilter at its end rebuilds the grids.
+    ''' </summary>
+    Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+        btnRefresh.Enabled = False
+        btnDetails.Enabled = False
+        cbAcct.Enabled = False
+        cbDone.Enabled = False
+        cbMyOrder.Enabled = False
+        txtAccount.Enabled = False
+        btnSave.Enabled = False
+        btnPrint.Enabled = False
+        btnPrintO.Enabled = False
+        btnIPOPrint.Enabled = False
+        btnIPOPrintO.Enabled = False
+        btnMoneyWithdrawPrint.Enabled = False
+        btnMoneyWithdrawPrintO.Enabled = False
+        ctlUpdateBlocked = True
+        ' The order grids are emptied first, as their rows refer to the orders recoverOrders clears.
+        c1fgLStkOutstanding.Rows.Count = c1fgLStkOutstanding.Rows.Fixed
+        c1fgLStkPending.Rows.Count = c1fgLStkPending.Rows.Fixed
+        c1fgLStkComplete.Rows.Count = c1fgLStkComplete.Rows.Fixed
+        c1fgSBLOutstanding.Rows.Count = c1fgSBLOutstanding.Rows.Fixed
+        c1fgSBLPending.Rows.Count = c1fgSBLPending.Rows.Fixed
+        c1fgSBLComplete.Rows.Count = c1fgSBLComplete.Rows.Fixed
+
+        Me.Refresh()
+        Dim cs3 As New _recoverOrders(AddressOf recoverOrders)
+        cs3.BeginInvoke(AddressOf recoverOrdersCallback, cs3)
+    End Sub
+    ''' <summary>
+    ''' ctlTrading has no timer: the order feeds keep the book current. This loads the book and
+    ''' subscribes to fid 1 of STKADV (and of MAIADV outside the extended session) for every
+    ''' request key; updates that arrive before the load ends wait in the buffer.
+    ''' </summary>
+    Public Sub StartRefresh()
+        btnRefresh_Click(btnRefresh, New System.EventArgs)
+        Try
+            If Not IsNothing(cDCr) Then
+                For Each key As String In requestKeys
+                    cDCr.request(Me, STKADV, key, requestingFIDs)
+                    If periodType <> 1 Then cDCr.request(Me, MAIADV, key, requestingFIDs)
+                Next
+            End If
+        Catch ex As Exception
+            writeError("StartRefresh - " & ex.Message, False)
+        End Try
+    End Sub
 #End Region
 
 #Region " Complete order book "

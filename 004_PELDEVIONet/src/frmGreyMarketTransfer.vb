@@ -79,9 +79,9 @@ Public Class frmGreyMarketTransfer
     Private Function verifyStockTrans() As Boolean
         Try
             ' AndAlso binds tighter than OrElse, so this reads as (IPO account missing or not
-            ' active) and (agent/dealer account lookup empty), or (client/supervisor account not
+            ' active) and (dealer/supervisor account lookup empty), or (AE/client account not
             ' in cAct). An empty IPO status counts as active.
-            If (IsNothing(ipoAcct) OrElse ipoAcct.Status <> "A" AndAlso ipoAcct.Status <> "") AndAlso ((userType = UserType.Agent OrElse userType = UserType.dealer) AndAlso SATSws.GetAcctDetails2(cbbInAccount.Text) = "") OrElse (userType = UserType.Client OrElse userType = UserType.Supervisor) AndAlso IsNothing(cAct.getAccount(cbbInAccount.Text)) Then
+            If (IsNothing(ipoAcct) OrElse ipoAcct.Status <> "A" AndAlso ipoAcct.Status <> "") AndAlso ((userType = USER_DEALER OrElse userType = USER_SUPER) AndAlso SATSws.GetAcctDetails2(cbbInAccount.Text) = "") OrElse (userType = USER_AE OrElse userType = USER_CLIENT) AndAlso IsNothing(cAct.getAccount(cbbInAccount.Text)) Then
                 Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 Return False
             End If
@@ -197,7 +197,7 @@ Public Class frmGreyMarketTransfer
     End Sub
     Private Function verifyMoneyTrans() As Boolean
         Try
-            If (IsNothing(ipoAcct) OrElse ipoAcct.Status <> "A" AndAlso ipoAcct.Status <> "") AndAlso ((userType = UserType.Agent OrElse userType = UserType.dealer) AndAlso SATSws.GetAcctDetails2(cbbInAccount.Text) = "") OrElse (userType = UserType.Client OrElse userType = UserType.Supervisor) AndAlso IsNothing(cAct.getAccount(cbbInAccount.Text)) Then
+            If (IsNothing(ipoAcct) OrElse ipoAcct.Status <> "A" AndAlso ipoAcct.Status <> "") AndAlso ((userType = USER_DEALER OrElse userType = USER_SUPER) AndAlso SATSws.GetAcctDetails2(cbbInAccount.Text) = "") OrElse (userType = USER_AE OrElse userType = USER_CLIENT) AndAlso IsNothing(cAct.getAccount(cbbInAccount.Text)) Then
                 Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 Return False
             End If

@@ -394,6 +394,45 @@ Public Class frmOrderConfirm
     End Sub
 
     ''' <summary>
+    ''' Wired in New. Checks the retyped quantity and the DSI tick, then stores the order (its key
+    ''' goes back to the inputer) or submits it with the flags the form holds. The inputer is told
+    ''' the result and the form closes either way.
+    ''' </summary>
+    Private Sub btnConfirm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            If txtQtyConfirm.Visible Then
+                If Not IsNumeric(txtQtyConfirm.Text) OrElse CLng(txtQtyConfirm.Text) <> Qty Then
+                    Msgbox(Me, linvalidQtyConfirm(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    txtQtyConfirm.Clear()
+                    txtQtyConfirm.Focus()
+                    labQtyConfirm.ForeColor = Color.Red
+                    Exit Sub
+                End If
+            End If
+            labQtyConfirm.ForeColor = Color.Black
+            ' cbDSI is shown only when a sell exceeds the holding; such an order needs the tick.
+            If cbDSI.Visible AndAlso Not cbDSI.Checked AndAlso ShortSell = "N" Then
+                Msgbox(Me, lDSINotChecked(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                Exit Sub
+            End If
+
+            Dim retVal As Boolean
+            Dim key As Object = Nothing
+            If isStoredOrder Then
+                Dim order() As String = {Accode, Stkcode, CStr(Price), CStr(Qty), side, Me.Type, DSI}
+                key = cSOrd.Add(order).key
+                retVal = True
+            Else
+                retVal = submitOrder(Accode, Stkcode, Price, Qty, side, Me.Type, AECode, Inputer, DSI, ShortSell, AllOrNothing, OddLot, ConfirmFlag, "N")
+            End If
+            Me.Close()
+            If Not IsNothing(orderInputer) Then orderInputer.OrderSubmitCallback(retVal, key)
+        Catch ex As Exception
+            writeError("frmOrderConfirm:btnConfirm_Click - " & ex.Message, False)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Cancelling the close keeps this instance alive and only hides it, so the next Show call
     ''' reuses it and every field below still holds the previous order until a setContent method
     ''' overwrites it.

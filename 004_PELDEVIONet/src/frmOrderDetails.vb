@@ -280,8 +280,8 @@ Partial Public Class frmOrderDetails
             ' are ignored. Only a done order is listed.
             If ordNum <> "" Then
                 Dim cord As clsCompoundOrder
-                cord = cOrd.Item(ordNum)
-                If cOrd.isDoneOrder(cord) Then
+                cord = modGlobal.cOrd.Item(ordNum)
+                If modGlobal.cOrd.isDoneOrder(cord) Then
                     'done
                     Dim irow As Integer
                     Dim subOrd As clsSimpleOrder
@@ -304,10 +304,10 @@ Partial Public Class frmOrderDetails
                     End If
                 End If
             Else
-                For Each cord As clsCompoundOrder In cOrd.Values
+                For Each cord As clsCompoundOrder In modGlobal.cOrd.Values
                     ' The stock text goes through CDbl before the comparison. Empty text means no
                     ' stock filter.
-                    If cOrd.FilterCondition(cord, acCode, inputer, True) AndAlso _
+                    If modGlobal.cOrd.FilterCondition(cord, acCode, inputer, True) AndAlso _
                                 (stock = "" OrElse _
                                  cord.stkCode = CDbl(stock)) Then
                         For Each subOrd As clsSimpleOrder In cord.suborders.Values

@@ -1,5 +1,5 @@
 Public Class frmOrderNotification
-    Implements PELDEVIO.Net.Lang.iSetText
+    Implements iSetText
 
     Public Sub New()
         MyBase.New()
@@ -89,7 +89,7 @@ Public Class frmOrderNotification
         End If
     End Sub
 
-    Public Sub setText(ByVal langcode As Integer) Implements Lang.iSetText.setText
+    Public Sub setText(ByVal langcode As Integer) Implements iSetText.setText
         labStock.Text = lstock(langcode)
         labPrice.Text = lprice(langcode)
         labQuantity.Text = lquantity(langcode)

@@ -145,6 +145,58 @@ Partial Public Class frmSBLBooking
 
     End Sub
 
+    ''' <summary>
+    ''' Fills the cancel tab with the stock the SBL account has booked (status B or H), one row per
+    ''' stock and status: code, booked quantity, average price. GetSBLPositionsNew sends six-field
+    ''' records (account, stock, quantity, price, status, order number) for all the user's accounts.
+    ''' </summary>
+    Public Sub UpdateSBLPosition()
+        Dim temp As String = ""
+        Dim labI As Integer = 0
+        Dim reply() As String
+        Dim rec(5) As String
+        Dim i As Integer
+        Dim r As Row
+        Dim booked As New clsShortSell
+        Try
+            c1fgPositionAvil.Redraw = False
+            c1fgPositionAvil.Rows.Count = c1fgPositionAvil.Rows.Fixed
+            cbbCancelStock.Items.Clear()
+            updateLoadingText(labI, 1)
+            If SBLAcct IsNot Nothing Then
+                temp = SATSws.GetSBLPositionsNew(userID)
+                reply = temp.Replace("~:~", Chr(4)).Split(Chr(4))
+                For i = 0 To reply.Length - 6 Step 6
+                    Array.Copy(reply, i, rec, 0, 6)
+                    booked.Add(rec)
+                Next
+                For Each ss As clsCompoundShortSell In booked.Values
+                    If booked.isBookingOrder(ss) AndAlso booked.FilterCondition(ss, SBLAcct.ACCode, userID, False) Then
+                        ' Combo items and column 0 hold the same string, as c1fgPositionAvil_Click
+                        ' looks the one up by the other.
+                        cbbCancelStock.Items.Add(CStr(ss.sctycode))
+                        r = c1fgPositionAvil.Rows.Add()
+                        r.Item(0) = CStr(ss.sctycode)
+                        r.Item(1) = Format(ss.qty, "#,##0")
+                        r.Item(2) = Format(ss.price, "#,##0.00#")
+                    End If
+                Next
+            End If
+            If cbbCancelStock.Items.Count > 0 Then
+                cbbCancelStock.SelectedIndex = 0
+            Else
+                cbbCancelStock.SelectedIndex = -1
+            End If
+        Catch ex As Exception
+            writeError("GetSBLPositions failed : " & ex.Message & "[" & temp & "]", False)
+        Finally
+            c1fgPositionAvil.Redraw = True
+            Dim callBack As _PostUpdateSBLPositionCallback
+            callBack = New _PostUpdateSBLPositionCallback(AddressOf PostUpdateSBLPositionCallback)
+            Me.EndInvoke(Me.BeginInvoke(callBack))
+        End Try
+    End Sub
+
     Public Sub UpdateSBLPositionCallback(ByVal iResult As IAsyncResult)
         Try
             labCancelLoading.ForeColor = Drawing.Color.Green
@@ -418,6 +470,86 @@ Partial Public Class frmSBLBooking
         tabMain.Select()
         tempAcct = New _setOperatingAccount(AddressOf setOperatingAccount)
         tempAcct.BeginInvoke(acct, OperatingAccountType.OrderAccount, Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Books the chosen stock for the SBL account. Whole lots only; "Y" is success. The SBL book of
+    ''' the order panel and the four tabs here are reloaded afterwards.
+    ''' </summary>
+    Private Sub btnInSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInSubmit.Click
+        Try
+            If Not isValidBooking(cbbInStock.Text, txtInQuantityNum) Then Exit Sub
+            Dim ret As String = SATSws.InputSBLBooking(SBLAcct.ACCode, SBLAcct.AECode, cbbInStock.Text, CLng(txtInQuantityNum.Text), userID, "PELDEVIO.NET")
+            If ret <> "Y" Then
+                writeError("InputSBLBooking failed : [" & ret & "]", False)
+                Msgbox(Me, lmiscError(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            End If
+            RefreshBooking()
+        Catch ex As Exception
+            writeError("frmSBLBooking:btnInSubmit_Click - " & ex.Message, False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Gives back part or all of a booking; the quantity may not exceed what the cancel tab shows
+    ''' as booked for that stock.
+    ''' </summary>
+    Private Sub btnCancelSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelSubmit.Click
+        Try
+            If Not isValidBooking(cbbCancelStock.Text, txtCancelQuantityNum) Then Exit Sub
+            Dim bookedQty As Long = 0
+            For i As Integer = c1fgPositionAvil.Rows.Fixed To c1fgPositionAvil.Rows.Count - 1
+                If CStr(c1fgPositionAvil(i, 0)) = cbbCancelStock.Text Then bookedQty = CLng(c1fgPositionAvil(i, 1))
+            Next
+            If CLng(txtCancelQuantityNum.Text) > bookedQty Then
+                Msgbox(Me, lBookedQtyNotEnough(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                txtCancelQuantityNum.Focus()
+                Exit Sub
+            End If
+            Dim ret As String = SATSws.ReturnSBLBooking(SBLAcct.ACCode, SBLAcct.AECode, cbbCancelStock.Text, CLng(txtCancelQuantityNum.Text), userID, "PELDEVIO.NET")
+            If ret <> "Y" Then
+                writeError("ReturnSBLBooking failed : [" & ret & "]", False)
+                Msgbox(Me, lmiscError(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            End If
+            RefreshBooking()
+        Catch ex As Exception
+            writeError("frmSBLBooking:btnCancelSubmit_Click - " & ex.Message, False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The checks both booking buttons share: action rights, a loaded SBL account, a stock, and a
+    ''' positive quantity in whole lots (lot size from feed fid 15).
+    ''' </summary>
+    Private Function isValidBooking(ByVal stock As String, ByVal txtQty As TextBox) As Boolean
+        If shouldActionBlock() Then
+            Msgbox(Me, lactionBlocked(langCode), MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return False
+        End If
+        If IsNothing(SBLAcct) OrElse stock = "" Then
+            Msgbox(Me, laccountNotTradable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return False
+        End If
+        If Not IsNumeric(txtQty.Text) OrElse CLng(txtQty.Text) <= 0 OrElse _
+            CLng(txtQty.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, stock, "15")) <> 0 Then
+            Msgbox(Me, linvalidQuantity(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            txtQty.Focus()
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' As after an SBL return (frmSBLReturn): the order panel reloads its SBL book, and the SBL
+    ''' account is fetched again, which refreshes the four tabs through setSBLAccountCallback.
+    ''' </summary>
+    Private Sub RefreshBooking()
+        If displayType = 1 Then
+            fSimpleOrderBook.CtlTrading1.RefreshSBLOrder()
+        Else
+            fFull.CtlTrading1.RefreshSBLOrder()
+        End If
+        GetAcct(SBLAcct.ACCode)
     End Sub
     Public Overloads Sub Show()
         ResetMe()

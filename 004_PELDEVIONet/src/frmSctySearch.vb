@@ -88,7 +88,7 @@ Partial Public Class frmSctySearch
                 vtEdit = Me.txtSctySearch.Text.ToUpper
                 ' Both sides are upper-cased, so the match ignores case. Empty text matches the
                 ' first row, and text longer than a name never matches it.
-                If StrComp(vtEdit, Left(vtText, vtEdit.Length)) = 0 Then
+                If StrComp(vtEdit, Strings.Left(vtText, vtEdit.Length)) = 0 Then
                     iRow = i
                     Exit For
                 End If

@@ -482,6 +482,59 @@ Module modGlobal
         BroadcastOperatingAcct()
 
     End Sub
+    ''' <summary>
+    ''' Hands the order account just loaded to every panel and window that shows it. Each receiver
+    ''' runs on a pool thread and marshals its own UI work; its End method closes the call, so the
+    ''' delegate goes along as AsyncState.
+    ''' </summary>
+    Public Sub BroadcastOperatingAcct()
+        Try
+            Dim d1 As New ctlOrder._setOperatingAccountCallback(AddressOf fFull.CtlOrder1.setOperatingAccountCallback)
+            d1.BeginInvoke(AddressOf fFull.CtlOrder1.setOperatingAccountCallbackEnd, d1)
+            Dim d2 As New ctlOrderAlert._setOperatingAccountCallback(AddressOf fFull.CtlOrderAlert1.setOperatingAccountCallback)
+            d2.BeginInvoke(AddressOf fFull.CtlOrderAlert1.setOperatingAccountCallbackEnd, d2)
+            Dim d3 As New ctlPositions._setOperatingAccountCallback(AddressOf fFull.CtlPositions1.setOperatingAccountCallback)
+            d3.BeginInvoke(AddressOf fFull.CtlPositions1.setOperatingAccountCallbackEnd, d3)
+            Dim d4 As New ctlStopLimit._setOperatingAccountCallback(AddressOf fFull.CtlStopLimit1.setOperatingAccountCallback)
+            d4.BeginInvoke(AddressOf fFull.CtlStopLimit1.setOperatingAccountCallbackEnd, d4)
+            Dim d5 As New ctlTrading._setOperatingAccountCallback(AddressOf fFull.CtlTrading1.setOperatingAccountCallback)
+            d5.BeginInvoke(AddressOf fFull.CtlTrading1.setOperatingAccountCallbackEnd, d5)
+            Dim d6 As New ctlTrading._setOperatingAccountCallback(AddressOf fSimpleOrderBook.CtlTrading1.setOperatingAccountCallback)
+            d6.BeginInvoke(AddressOf fSimpleOrderBook.CtlTrading1.setOperatingAccountCallbackEnd, d6)
+            Dim d7 As New ctlPositionsS._setOperatingAccountCallback(AddressOf fSimplePositions.CtlPositionsS1.setOperatingAccountCallback)
+            d7.BeginInvoke(AddressOf fSimplePositions.CtlPositionsS1.setOperatingAccountCallbackEnd, d7)
+            Dim d8 As New frmSimpleOrderSlip._setOperatingAccountCallback(AddressOf fSimpleOrderSlip.setOperatingAccountCallback)
+            d8.BeginInvoke(AddressOf fSimpleOrderSlip.setOperatingAccountCallbackEnd, d8)
+            Dim d9 As New frmGreyMarketTransfer._setOperatingAccountCallback(AddressOf fGreyTran.setOperatingAccountCallback)
+            d9.BeginInvoke(AddressOf fGreyTran.setOperatingAccountCallbackEnd, d9)
+        Catch ex As Exception
+            writeError("BroadcastOperatingAcct - " & ex.Message, False)
+        End Try
+    End Sub
+    Public Sub BroadcastIPOAccount()
+        Try
+            Dim d As New frmIPO._setOperatingAccountCallback(AddressOf fIPO.setOperatingAccountCallback)
+            d.BeginInvoke(AddressOf fIPO.setOperatingAccountCallbackEnd, d)
+        Catch ex As Exception
+            writeError("BroadcastIPOAccount - " & ex.Message, False)
+        End Try
+    End Sub
+    Public Sub BroadcastSBLAccount()
+        Try
+            Dim d As New frmSBLBooking._setSBLAccountCallback(AddressOf fSBLBooking.setSBLAccountCallback)
+            d.BeginInvoke(AddressOf fSBLBooking.setSBLAccountCallbackEnd, d)
+        Catch ex As Exception
+            writeError("BroadcastSBLAccount - " & ex.Message, False)
+        End Try
+    End Sub
+    Public Sub BroadcastMoneyAcct()
+        Try
+            Dim d As New frmMoney._setOperatingAccountCallback(AddressOf fMoney.setOperatingAccountCallback)
+            d.BeginInvoke(AddressOf fMoney.setOperatingAccountCallbackEnd, d)
+        Catch ex As Exception
+            writeError("BroadcastMoneyAcct - " & ex.Message, False)
+        End Try
+    End Sub
 
     Private Sub LogoutCallback(ByVal ar As IAsyncResult)
         CType(ar.AsyncState, WebServ.StockRM).Dispose()

@@ -1,0 +1,16 @@
+Public Class frmSimpleNews
+    Inherits PELDEVIO.Net.frmSimpleSlaveBase
+
+    Public Sub New()
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
+    Private Sub frmSimpleNews_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            AxWebBrowser1.Navigate(QUARAREL_NEWS_URL)
+        Catch ex As Exception
+            writeError("frmSimpleNews_Load - " & ex.Message, False)
+        End Try
+    End Sub
+End Class

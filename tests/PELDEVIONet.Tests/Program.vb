@@ -1,0 +1,146 @@
+' Runs each test as a user runs PELDEVIO.NET: in a program of its own, started in a fresh folder with
+' the stand-in server beside it. In the xunit runner a test's first line, Program.InRunner(), starts this
+' exe for that test and checks its outcome; in this exe the same test method then runs its body, which
+' starts modGlobal.Main (Program.Start) and drives the forms on their own thread (Program.UI). Message
+' boxes are read and answered as a user would (Program.Messages, Program.Answers).
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports System.Threading
+Imports Xunit
+
+Public Class Program
+
+    Private Const TEST_VARIABLE As String = "PELDEVIO_TEST"
+    Public Shared ReadOnly Messages As New List(Of String)
+    Public Shared ReadOnly Answers As New Queue(Of DialogResult)
+    Private Shared invoker As Control
+    Private Shared mainThread As Thread
+
+    ' Starts the calling test in a program of its own and checks that it passed; True in the runner,
+    ' False in that program, where the test goes on.
+    Public Shared Function InRunner() As Boolean
+        If Environment.GetEnvironmentVariable(TEST_VARIABLE) IsNot Nothing Then Return False
+        Dim test As MethodBase = New StackFrame(1).GetMethod()
+        Using server As New StandIn()
+            Dim dir As String = StandIn.NewFolder()
+            For Each folder As String In {StandIn.OutDir, AppDomain.CurrentDomain.BaseDirectory}
+                For Each f As String In Directory.GetFiles(folder)
+                    File.Copy(f, Path.Combine(dir, Path.GetFileName(f)), True)
+                Next
+            Next
+            Dim start As New ProcessStartInfo("mono", "PELDEVIONet.Tests.exe") With {.WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+            start.EnvironmentVariables(TEST_VARIABLE) = test.DeclaringType.FullName & " " & test.Name
+            start.EnvironmentVariables("PELDEVIO_PORT") = server.Port.ToString()
+            start.EnvironmentVariables("MONO_IOMAP") = "all"
+            Dim p As Process = Process.Start(start)
+            Dim err As Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
+            Dim out As String = p.StandardOutput.ReadToEnd()
+            If Not p.WaitForExit(180000) Then p.Kill()
+            Directory.Delete(dir, True)
+            Assert.True(p.ExitCode = 0, out & err.Result)
+        End Using
+        Return True
+    End Function
+
+    ' In the test's own program: runs the test named by the runner and ends with its outcome.
+    Public Shared Sub Main()
+        Dim name() As String = Environment.GetEnvironmentVariable(TEST_VARIABLE).Split(" "c)
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Environment.GetEnvironmentVariable("PELDEVIO_PORT"), True)
+        Dim code As Integer = 0
+        Try
+            Dim t As Type = Type.GetType(name(0))
+            t.GetMethod(name(1)).Invoke(Activator.CreateInstance(t), Nothing)
+        Catch ex As TargetInvocationException
+            Console.WriteLine(ex.InnerException.ToString())
+            Console.WriteLine("Messages shown: " & String.Join(" | ", Messages))
+            code = 1
+        End Try
+        Environment.Exit(code)
+    End Sub
+
+    ' The program's folder (Application.StartupPath), where its CONFIG and logs are.
+    Public Shared ReadOnly Property Folder As String
+        Get
+            Return AppDomain.CurrentDomain.BaseDirectory
+        End Get
+    End Property
+
+    ' Writes CONFIG\<name> before the program starts.
+    Public Shared Sub Config(ByVal name As String, ByVal ParamArray lines() As String)
+        Directory.CreateDirectory(Path.Combine(Folder, "CONFIG"))
+        File.WriteAllLines(Path.Combine(Folder, "CONFIG", name), lines)
+    End Sub
+
+    ' Starts modGlobal.Main on a UI thread of its own, as PELDEVIO.NET.exe does.
+    Public Shared Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        mainThread = New Thread(Sub()
+                                    invoker = New Control()
+                                    invoker.CreateControl()
+                                    Dim answering As New Windows.Forms.Timer() With {.Interval = 100}
+                                    AddHandler answering.Tick, AddressOf answerMessageBoxes
+                                    answering.Start()
+                                    ready.Set()
+                                    modGlobal.Main()
+                                End Sub)
+        mainThread.SetApartmentState(ApartmentState.STA)
+        mainThread.IsBackground = True
+        mainThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    ' Whether modGlobal.Main has returned.
+    Public Shared ReadOnly Property Ended As Boolean
+        Get
+            Return Not mainThread.IsAlive
+        End Get
+    End Property
+
+    ' Reads each message box the program shows and answers it with the next of Answers, else with its
+    ' first button (OK or Yes).
+    Private Shared Sub answerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                Dim text As String = CStr(field(f, "msgbox_text"))
+                Dim buttons As MessageBoxButtons = CType(field(f, "msgbox_buttons"), MessageBoxButtons)
+                SyncLock Messages
+                    Messages.Add(text)
+                    f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), If(buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK))
+                End SyncLock
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Shared Function field(ByVal f As Form, ByVal name As String) As Object
+        Return f.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+    End Function
+
+    ' Runs an action on the program's UI thread, as a user's click or key would.
+    Public Shared Sub UI(ByVal action As Action)
+        invoker.Invoke(action)
+    End Sub
+
+    Public Shared Function UI(Of T)(ByVal f As Func(Of T)) As T
+        Return DirectCast(invoker.Invoke(f), T)
+    End Function
+
+    ' Waits until the condition, read on the UI thread, holds; fails after the time.
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until UI(condition)
+            Assert.False(Ended, "the program ended before: " & what)
+            Assert.True(Now < until, "timed out waiting for: " & what)
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ' The errors the program has logged (its error log less the date line).
+    Public Shared Function ErrorLog() As String()
+        Dim logs() As String = Directory.GetFiles(Folder, "Error_*.log")
+        Return If(logs.Length = 0, {}, File.ReadAllLines(logs(0)).Where(Function(l) l <> Now.ToString("MMddyyyy")).ToArray())
+    End Function
+
+End Class
