@@ -21,4 +21,4 @@ else
     xvfb-run -a mono "$program"
 fi
 # The launcher ends once it has started the program: wait for the program too.
-while pgrep -f "mono PELDEVIO.NET.exe" >/dev/null; do sleep 1; done
+while pgrep -f "PELDEVIO.NET.exe" >/dev/null; do sleep 1; done
