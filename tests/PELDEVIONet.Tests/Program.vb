@@ -137,6 +137,22 @@ Public Class Program
         Loop
     End Sub
 
+    ' Logs in as a user does: user ID and password, Confirm, Accept on the disclaimer, Confirm on the
+    ' system message; then waits for the trading window (frmFull, or frmSimple in simple mode).
+    Public Shared Sub Login(ByVal user As String, ByVal password As String)
+        WaitFor(Function() fLogin.Visible, "the login window")
+        UI(Sub()
+               fLogin.txtUserID.Text = user
+               fLogin.txtPassword.Text = password
+               fLogin.btnConfirm.PerformClick()
+           End Sub)
+        WaitFor(Function() fDisclaimer.Visible, "the disclaimer")
+        UI(Sub() fDisclaimer.btnAccept.PerformClick())
+        WaitFor(Function() fMessage.Visible, "the system message")
+        UI(Sub() fMessage.btnConfirm.PerformClick())
+        WaitFor(Function() fFull.Visible OrElse fSimple.Visible, "the trading window", 60)
+    End Sub
+
     ' The errors the program has logged (its error log less the date line).
     Public Shared Function ErrorLog() As String()
         Dim logs() As String = Directory.GetFiles(Folder, "Error_*.log")
