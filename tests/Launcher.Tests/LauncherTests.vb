@@ -32,6 +32,7 @@ Public Class LauncherTests
             Assert.Equal(expected, FileVersionInfo.GetVersionInfo(Path.Combine(app, "PELDEVIO.NET.exe")).FileVersion)
             Assert.Equal(expected, File.ReadAllText(Path.Combine(app, "started.txt")))
             Assert.Empty(Directory.GetFiles(app, "*.update"))
+            Directory.Delete(app, True)
         End Using
     End Sub
 
