@@ -1049,6 +1049,8 @@ Module modGlobal
                 cSOrd = New clsStoredOrders
                 cSMoney = New clsStoredMoney
                 cOAlert = New clsOrderAlert
+                cAlias = New clsAlias
+                defineListGrey = New clsUserDefine
             End If
             '============command line paras=================================================
             Dim commands As String = Command()

@@ -101,7 +101,7 @@ Module modServer
     ' The 4 lines the launcher and the program read: broker/SOAP pairs, the user location, the blocked
     ' user-ID prefixes and the extended session's SOAP address, all pointing at this server.
     Private Function guidancePage() As String
-        Return File.ReadAllText(IO.Path.Combine(dataDir, "guidance.txt")).Replace("{soap}", baseUrl() & "/PELDEVIO/stockRM.asmx")
+        Return File.ReadAllText(IO.Path.Combine(dataDir, "guidance.txt")).Replace("{soap}", baseUrl() & "/PELDEVIO/stockRM.asmx").Replace("{extended}", baseUrl() & "/cyrirelats/ats.asmx")
     End Function
 
 End Module

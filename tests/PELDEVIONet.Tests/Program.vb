@@ -57,7 +57,13 @@ Public Class Program
             Console.WriteLine("Messages shown: " & String.Join(" | ", Messages))
             code = 1
         End Try
-        Environment.Exit(code)
+        ' Ends at once: Mono's finalizers of the forms' double buffers may throw at a normal exit.
+        Console.Out.Flush()
+        _exit(code)
+    End Sub
+
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Sub _exit(ByVal code As Integer)
     End Sub
 
     ' The program's folder (Application.StartupPath), where its CONFIG and logs are.
@@ -137,13 +143,18 @@ Public Class Program
         Loop
     End Sub
 
-    ' Logs in as a user does: user ID and password, Confirm, Accept on the disclaimer, Confirm on the
-    ' system message; then waits for the trading window (frmFull, or frmSimple in simple mode).
-    Public Shared Sub Login(ByVal user As String, ByVal password As String)
+    ' Logs in as a user does: user ID, then to the password box (the program then asks whether the user
+    ' has the full version), the display (0 full, where the user has it, or 1 simple), Confirm, Accept
+    ' on the disclaimer, Confirm on the system message; then waits for the trading window (frmFull, or
+    ' frmSimple in simple mode).
+    Public Shared Sub Login(ByVal user As String, ByVal password As String, Optional ByVal display As Integer = 0)
         WaitFor(Function() fLogin.Visible, "the login window")
         UI(Sub()
+               fLogin.txtUserID.Focus()
                fLogin.txtUserID.Text = user
+               fLogin.txtPassword.Focus()
                fLogin.txtPassword.Text = password
+               If fLogin.cbbTeletext.Enabled Then fLogin.cbbTeletext.SelectedIndex = display
                fLogin.btnConfirm.PerformClick()
            End Sub)
         WaitFor(Function() fDisclaimer.Visible, "the disclaimer")
