@@ -19,8 +19,9 @@ Public Class Program
     Private Shared mainThread As Thread
 
     ' Starts the calling test in a program of its own and checks that it passed; True in the runner,
-    ' False in that program, where the test goes on.
-    Public Shared Function InRunner() As Boolean
+    ' False in that program, where the test goes on. The program gets the command line made for the
+    ' server, if any, and the server's update folder in PELDEVIO_UPDATES.
+    Public Shared Function InRunner(Optional ByVal commandLine As Func(Of StandIn, String) = Nothing) As Boolean
         If Environment.GetEnvironmentVariable(TEST_VARIABLE) IsNot Nothing Then Return False
         Dim test As MethodBase = New StackFrame(1).GetMethod()
         Using server As New StandIn()
@@ -30,16 +31,17 @@ Public Class Program
                     File.Copy(f, Path.Combine(dir, Path.GetFileName(f)), True)
                 Next
             Next
-            Dim start As New ProcessStartInfo("mono", "PELDEVIONet.Tests.exe") With {.WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+            Dim start As New ProcessStartInfo("mono", "PELDEVIONet.Tests.exe " & If(commandLine Is Nothing, "", commandLine(server))) With {.WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
             start.EnvironmentVariables(TEST_VARIABLE) = test.DeclaringType.FullName & " " & test.Name
             start.EnvironmentVariables("PELDEVIO_PORT") = server.Port.ToString()
+            start.EnvironmentVariables("PELDEVIO_UPDATES") = server.UpdateDir
             start.EnvironmentVariables("MONO_IOMAP") = "all"
             Dim p As Process = Process.Start(start)
             Dim err As Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
-            Dim out As String = p.StandardOutput.ReadToEnd()
-            If Not p.WaitForExit(180000) Then p.Kill()
+            Dim out As Threading.Tasks.Task(Of String) = p.StandardOutput.ReadToEndAsync()
+            If Not p.WaitForExit(180000) Then p.Kill() : p.WaitForExit()
             Directory.Delete(dir, True)
-            Assert.True(p.ExitCode = 0, out & err.Result)
+            Assert.True(p.ExitCode = 0, out.Result & err.Result)
         End Using
         Return True
     End Function
@@ -139,6 +141,15 @@ Public Class Program
         Do Until UI(condition)
             Assert.False(Ended, "the program ended before: " & what)
             Assert.True(Now < until, "timed out waiting for: " & what)
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ' Waits until modGlobal.Main has returned; fails after the time.
+    Public Shared Sub WaitForEnd(Optional ByVal seconds As Integer = 30)
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until Ended
+            Assert.True(Now < until, "timed out waiting for the program to end")
             Thread.Sleep(100)
         Loop
     End Sub
