@@ -379,11 +379,12 @@ Public Class frmFull
                 End If
 
                 d = New _updateMyText(AddressOf updateMyText)
-                ' The feed calls this method, so the title update is posted to the form's UI
-                ' thread, and EndInvoke blocks this call until updateMyText has run. The turnover
+                ' The feed calls this method, so the title update runs on the form's UI thread,
+                ' and Invoke blocks this call until updateMyText has run (on the UI thread itself,
+                ' as for the status the form gets while it loads, it runs at once). The turnover
                 ' branch below never reaches this line, so a new turnover shows in the title only
                 ' after the next HKFEFeed update.
-                Me.EndInvoke(Me.BeginInvoke(d))
+                Me.Invoke(d)
             Case SEHKFeed
                 If key = "HSI" Then
                     If fid = 9 Then

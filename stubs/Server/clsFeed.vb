@@ -6,9 +6,9 @@
 '   to the program:   STATUS 1 Connection Active (at once)   UPDATE <service> <key> <fid> <value>
 ' In a value a backslash, tab, line feed and carriage return go as \\, \t, \n and \r. A monitor request
 ' is answered with the current value, if there is one, and every later change (Publish) is pushed to
-' each connection monitoring it. The market state is seeded from data\securities.txt, indexes.txt and
-' futures.txt. PFeeder is the same service as SEHKFeed, STKADV25 and PADV the same as STKADV; an update
-' names the service as the connection monitored it.
+' each connection monitoring it. The market state is seeded from data\securities.txt, teletext.txt,
+' indexes.txt and futures.txt. PFeeder is the same service as SEHKFeed, STKADV25 and PADV the same as
+' STKADV; an update names the service as the connection monitored it.
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
@@ -42,7 +42,8 @@ Public Class clsFeed
     End Function
 
     ' Sets a market value or an order, IPO, money or message record (STKADV/MAIADV fid 1) and pushes it
-    ' to every connection monitoring it. A change on HKFEFeed also sets the feeder's time (fid 201).
+    ' to every connection monitoring it. A change on HKFEFeed also sets the feeder's time (fid 201); a
+    ' last price there (fid 11) is kept in the price history (clsHistory) too.
     Public Shared Sub Publish(ByVal service As String, ByVal key As String, ByVal fid As Integer, ByVal value As String)
         SyncLock values
             Dim id As String = stateKey(service, key, fid)
@@ -52,10 +53,19 @@ Public Class clsFeed
                 If c.monitored.TryGetValue(id, name) Then c.update(name, key, fid, value)
             Next
         End SyncLock
+        If canonical(service) = "HKFEFeed" AndAlso fid = 11 Then clsHistory.Record(key, value)
         If canonical(service) = "HKFEFeed" AndAlso fid <> 201 Then
             Publish(service, key, 201, Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture))
         End If
     End Sub
+
+    ' The current value of a field, or Nothing.
+    Public Shared Function Value(ByVal service As String, ByVal key As String, ByVal fid As Integer) As String
+        Value = Nothing
+        SyncLock values
+            values.TryGetValue(stateKey(service, key, fid), Value)
+        End SyncLock
+    End Function
 
     ' GET /feed?service=SEHKFeed&key=5&fid=32&value=48.5 sets a market value and pushes it, so that price
     ' alerts and stop-limits can be tried. A new last price (SEHKFeed fid 5) moves the changes (7, 8) too.
@@ -90,6 +100,9 @@ Public Class clsFeed
             Publish("SEHKFeed", r("code"), 300, "S")
             Publish("SEHKFeed", r("code"), 138, If(r("cp") = "", "-", r("cp")))
             changes("SEHKFeed", r("code"))
+        Next
+        For Each r As Dictionary(Of String, String) In modData.Table("teletext")
+            seedRow("SEHKFeed", r("code"), r, "28=tradetypes* 136=text1 137=text2")
         Next
         For Each r As Dictionary(Of String, String) In modData.Table("indexes")
             seedRow("SEHKFeed", r("code"), r, "1=code 2=english 3=last 4=open 5=high 6=low 7=prevclose 9=turnover")
