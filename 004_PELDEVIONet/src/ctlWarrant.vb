@@ -450,7 +450,7 @@ Public Class ctlWarrant
     End Sub
 
     ''' <summary>
-    ''' Runs through the delegate's BeginInvoke, on a thread-pool thread. Each list is a
+    ''' Posted to the control's thread with its BeginInvoke, as it fills the grids. Each list is a
     ''' "~:~"-separated run of six fields per warrant: the code, then the values for fids 330, 138,
     ''' 331, 332 and 333.
     ''' </summary>
@@ -627,7 +627,7 @@ Public Class ctlWarrant
                     ' Otherwise both sides are fetched again in the background.
                     If IsNothing(call1) OrElse IsNothing(put1) Then
                         callBack = New _GetWarrantList(AddressOf GetWarrantList)
-                        callBack.BeginInvoke(AddressOf GetWarrantListCallback, callBack)
+                        Me.BeginInvoke(callBack)
                     Else
                         ' Copied rather than assigned, so clearing callWarrant and putWarrant
                         ' never empties the cache.
@@ -840,7 +840,7 @@ Public Class ctlWarrant
                 Me.putWarrant.Clear()
                 If IsNothing(call1) OrElse IsNothing(put1) Then
                     callBack = New _GetWarrantList(AddressOf GetWarrantList)
-                    callBack.BeginInvoke(AddressOf GetWarrantListCallback, callBack)
+                    Me.BeginInvoke(callBack)
                 Else
                     Dim testArray(call1.Count - 1) As String
                     call1.CopyTo(testArray, 0)
