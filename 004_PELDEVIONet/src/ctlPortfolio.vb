@@ -110,15 +110,15 @@ Public Class ctlPortfolio
         Dim i As Integer
         If lang = 0 Then
             For i = 1 To c1fgMain.Rows.Count - 1
-                c1fgMain.SetData(i, POT_COL_STOCK, cDCr.getRecord(Nothing, SEHKFeed, c1fgMain.GetData(i, POT_COL_GROUP), FrmFids.SCTY_NAME_1))
+                c1fgMain.SetData(i, POT_COL_NAME, cDCr.getRecord(Nothing, SEHKFeed, c1fgMain.GetData(i, POT_COL_STOCK), FrmFids.SCTY_NAME_1))
             Next
         ElseIf lang = 2 Then
             For i = 1 To c1fgMain.Rows.Count - 1
-                c1fgMain.SetData(i, POT_COL_STOCK, cDCr.getRecord(Nothing, SEHKFeed, c1fgMain.GetData(i, POT_COL_GROUP), FrmFids.SCTY_NAME_3))
+                c1fgMain.SetData(i, POT_COL_NAME, cDCr.getRecord(Nothing, SEHKFeed, c1fgMain.GetData(i, POT_COL_STOCK), FrmFids.SCTY_NAME_3))
             Next
         Else
             For i = 1 To c1fgMain.Rows.Count - 1
-                c1fgMain.SetData(i, POT_COL_STOCK, cDCr.getRecord(Nothing, SEHKFeed, c1fgMain.GetData(i, POT_COL_GROUP), FrmFids.SCTY_NAME_2))
+                c1fgMain.SetData(i, POT_COL_NAME, cDCr.getRecord(Nothing, SEHKFeed, c1fgMain.GetData(i, POT_COL_STOCK), FrmFids.SCTY_NAME_2))
             Next
         End If
 
