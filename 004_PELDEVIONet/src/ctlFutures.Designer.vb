@@ -228,7 +228,6 @@ Partial Class ctlFutures
         '
         'ctlFutures
         '
-        Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.labMonthD)
         Me.Controls.Add(Me.labMonth)
         Me.Controls.Add(Me.labComm)
@@ -238,6 +237,7 @@ Partial Class ctlFutures
         Me.Controls.Add(Me.cbbMonth)
         Me.Controls.Add(Me.cbbComm)
         Me.Controls.Add(Me.c1fgDepth)
+        Me.Controls.Add(Me.Panel1)
         Me.Name = "ctlFutures"
         Me.Size = New System.Drawing.Size(608, 304)
         CType(Me.c1fgDepth, System.ComponentModel.ISupportInitialize).EndInit()
