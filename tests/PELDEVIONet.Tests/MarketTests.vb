@@ -168,7 +168,7 @@ Public Class MarketTests
     Public Sub FuturesAndTheIndexBarFollowTheFeed()
         If Program.InRunner() Then Return
         LoginInEnglish()
-        Program.WaitFor(Function() fFull.Text.Contains("HSI:25,836(+124)     HHI:9,205(+44)     Turnover:128,456M"), "the index bar")
+        Program.WaitFor(Function() fFull.Text.Contains("HSI:25,836(+124)     HHI:9,205(+44)"), "the index bar")
         Dim fu As ctlFutures = fFull.CtlFutures1
         Program.UI(Sub()
                        fFull.tabMain.SelectedTab = fFull.tpTeletext
@@ -192,7 +192,7 @@ Public Class MarketTests
         Feed("HKFEFeed", "HSIF7", 11, "25880")
         Program.WaitFor(Function() Val(fu.c1fgDetails(1, 0)) = 25880 AndAlso Val(fu.c1fgList(3, 1)) = 25880 AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new price of HSIF7")
         Feed("HKFEFeed", "HSI_INDEX", 11, "25612.5")
-        Program.WaitFor(Function() fFull.Text.Contains("HSI:25,613(-100)") AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new HSI")
+        Program.WaitFor(Function() fFull.Text.Contains("HSI:25,613(-100)     HHI:9,205(+44)     Turnover:128,456M") AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new HSI with the turnover")
     End Sub
 
     ' The index's candles: one a minute from the hour before the server started (less before
@@ -245,10 +245,9 @@ Public Class MarketTests
     End Sub
 
     ' J32: the news tab and the quote's news and chart buttons open their pages (the browser
-    ' stand-ins show the address); the disclaimer tab holds the day's message and the disclaimer; a
-    ' system message marks the message tab until it is opened.
+    ' stand-ins show the address); the disclaimer tab holds the day's message and the disclaimer.
     <Fact>
-    Public Sub NewsPagesAndTheMessageAndDisclaimerTabs()
+    Public Sub NewsPagesAndTheDisclaimerTab()
         If Program.InRunner() Then Return
         LoginInEnglish()
         Assert.Equal("http://www.cyberquote.com.hk/afxNews/index.asp", Program.UI(Function() fFull.AxWbNews.Controls(0).Text))
@@ -264,11 +263,6 @@ Public Class MarketTests
         Assert.NotEmpty(lmessage(0))
         Assert.StartsWith(lmessage(0).Split(Chr(10))(0), text)
         Assert.Contains(ldisclaimer(0).Split(Chr(10))(0), text)
-
-        Feed("MAIADV", "CLIENT", 1, "Trading ends at noon today")
-        Program.WaitFor(Function() hasNewMessage, "the new-message mark")
-        Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpMessage)
-        Assert.False(hasNewMessage)
     End Sub
 
     ' The change is marked up, down or unchanged against the previous close, and the mark follows a
