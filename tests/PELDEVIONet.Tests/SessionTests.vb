@@ -33,7 +33,7 @@ Public Class SessionTests
         Assert.Equal(1, userType)
         Assert.Equal({"C1001", "C1002", "M1003", "C1004"}, cAct.keys.Cast(Of String).ToArray())
         Assert.Equal("IPMLDSN", permission)
-        Assert.Equal({9, 8, 3, 2}, {tradableStock.Count, futuresMonth.Count, cIPO.Count, warrantIssuer.Count})
+        Assert.Equal({26, 8, 3, 2}, {tradableStock.Count, futuresMonth.Count, cIPO.Count, warrantIssuer.Count})
         Assert.Equal("滙豐控股", ChineseStockList(1).sctyN)
         Assert.Equal("PEAK SECURITIES", cBkr.getBroker("2842").EngName)
         Assert.Equal("25712.18", cDCr.getRecord(Nothing, "HKFEFeed", "HSI_INDEX", 3))
@@ -70,7 +70,7 @@ Public Class SessionTests
 
         Assert.EndsWith("/cyrirelats/ats.asmx", SATSws.Url)
         Assert.Equal({"PFeeder", "PADV", "LD"}, {SEHKFeed, STKADV, permission})
-        Assert.Equal(9, defineListGrey.Count)
+        Assert.Equal(26, defineListGrey.Count)
         Assert.True(Program.UI(Function() fFull.Visible))
     End Sub
 
