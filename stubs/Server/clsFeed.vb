@@ -57,8 +57,17 @@ Public Class clsFeed
         End If
     End Sub
 
+    ' The current value of a field, or Nothing.
+    Public Shared Function Value(ByVal service As String, ByVal key As String, ByVal fid As Integer) As String
+        Value = Nothing
+        SyncLock values
+            values.TryGetValue(stateKey(service, key, fid), Value)
+        End SyncLock
+    End Function
+
     ' GET /feed?service=SEHKFeed&key=5&fid=32&value=48.5 sets a market value and pushes it, so that price
     ' alerts and stop-limits can be tried. A new last price (SEHKFeed fid 5) moves the changes (7, 8) too.
+    ' A change of a stock matches its outstanding orders against the new best prices (clsOrderBook).
     Public Shared Sub Control(ByVal ctx As HttpListenerContext)
         Dim q As Specialized.NameValueCollection = ctx.Request.QueryString
         Dim fid As Integer
@@ -68,6 +77,7 @@ Public Class clsFeed
         End If
         Publish(q("service"), q("key"), fid, q("value"))
         If canonical(q("service")) = "SEHKFeed" AndAlso fid = 5 Then changes(q("service"), q("key"))
+        If canonical(q("service")) = "SEHKFeed" Then clsOrderBook.Match(q("key"))
         modServer.reply(ctx, 200, "text/plain", Encoding.UTF8.GetBytes("OK"))
     End Sub
 
