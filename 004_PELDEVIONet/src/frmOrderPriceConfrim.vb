@@ -95,7 +95,9 @@ Public Class frmOrderPriceConfrim
             Me.txtPrice.ForeColor = Color.Black
             isConfirmed = True
 
-        Else
+        ElseIf DialogResult <> Windows.Forms.DialogResult.None Then
+            ' Mono raises Closing once more, with no result, when the hidden dialog's loop ends;
+            ' that keeps the answer given.
             isConfirmed = False
         End If
         Try

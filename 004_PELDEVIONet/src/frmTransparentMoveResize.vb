@@ -56,4 +56,16 @@ Partial Public Class frmTransparentMoveResize
         Me.Text = "PELDEVIO.NET " & System.Windows.Forms.Application.ProductVersion
     End Sub
 
+    ''' <summary>
+    ''' The dialogs end by hiding. Mono disables the other forms while a form is shown modal and
+    ''' enables them again only when it closes, so they are enabled here when a modal form hides.
+    ''' </summary>
+    Private Sub frmTransparentMoveResize_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Modal AndAlso Not Visible Then
+            For Each f As Form In Application.OpenForms
+                f.Enabled = True
+            Next
+        End If
+    End Sub
+
 End Class

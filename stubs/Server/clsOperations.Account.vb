@@ -65,9 +65,10 @@ Partial Public Class clsOperations
         Return String.Join("~:~", {a("accode"), d(2), d(9), d(10), a("bank"), a("bankaccount")})
     End Function
 
-    ' The holding less what outstanding sell orders already offer.
+    ' The holding less what outstanding sell orders already offer; 0 for an account the user may not use.
     Public Function GetNetQuantity(ByVal accode As String, ByVal Sctycode As Integer) As Long
         Dim net As Long = 0
+        If account(accode) Is Nothing Then Return 0
         For Each p As Dictionary(Of String, String) In holdings(accode)
             If p("code") = CStr(Sctycode) Then net += CLng(p("qty"))
         Next

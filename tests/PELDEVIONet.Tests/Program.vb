@@ -135,6 +135,12 @@ Public Class Program
         Return DirectCast(invoker.Invoke(f), T)
     End Function
 
+    ' Starts an action on the program's UI thread without waiting for it, as a click that opens a
+    ' modal dialog does.
+    Public Shared Sub Post(ByVal action As Action)
+        invoker.BeginInvoke(action)
+    End Sub
+
     ' Waits until the condition, read on the UI thread, holds; fails after the time.
     Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Integer = 30)
         Dim until As Date = Now.AddSeconds(seconds)
