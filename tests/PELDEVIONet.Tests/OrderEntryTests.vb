@@ -99,8 +99,9 @@ Public Class OrderEntryTests
         Program.WaitFor(Function() If(operatingAcct?.getPostion("5")?.Quantity, 0) = -2000, "the account's new holding")
     End Sub
 
-    ' J11: the simple window's ticket sends the order to the slip (reconfirm); over the trade limit the
-    ' slip wants the quantity again and refuses a wrong one, then sends the order and clears the ticket.
+    ' J11: the simple window's ticket sends a sale over the holding to the slip, which wants the
+    ' quantity again (over the trade limit), refuses a wrong one and a sale without the DSI tick; the tick
+    ' shows the DSI notice; then the slip sends the order and the ticket is cleared.
     <Fact>
     Public Sub SimpleTicketAndSlip()
         If Program.InRunner() Then Return
@@ -111,27 +112,33 @@ Public Class OrderEntryTests
         Program.UI(Sub() o.cbbO1Account.Text = "C1001")
         Program.UI(Sub() o.txtO1Stock.Focus())
         Program.UI(Sub()
-                       o.txtO1Stock.Text = "700"
-                       o.txtO1Side.Text = "B"
-                       o.txtO1Price.Text = "512"
-                       o.txtO1Quantity.Text = "1000"
+                       o.txtO1Stock.Text = "5"
+                       o.txtO1Side.Text = "A"
+                       o.txtO1Price.Text = "98.40"
+                       o.txtO1Quantity.Text = "6000"
                    End Sub)
         Program.UI(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o.cbbO1Type, {New KeyEventArgs(Keys.Enter)}))
         Dim slip As frmSimpleOrderSlip = fSimpleOrderSlip
-        Assert.True(Program.UI(Function() slip.btnConfirm.Visible AndAlso slip.txtConfirmQty.Visible))
-        Assert.Equal({"C1001", "700", "512.00", "1,000", "$512,000.00"}, Program.UI(Function() {slip.labAccountD.Text, slip.labStockD.Text, slip.labPriceD.Text, slip.labQuantityD.Text, slip.labAmountD.Text}))
+        Assert.True(Program.UI(Function() slip.btnConfirm.Visible AndAlso slip.txtConfirmQty.Visible AndAlso slip.cbDSI.Visible))
+        Assert.Equal({"C1001", "5", "98.40", "6,000", "$590,400.00", "4,000"}, Program.UI(Function() {slip.labAccountD.Text, slip.labStockD.Text, slip.labPriceD.Text, slip.labQuantityD.Text, slip.labAmountD.Text, slip.labOnHandD.Text}))
 
         Program.UI(Sub()
-                       slip.txtConfirmQty.Text = "100"
+                       slip.txtConfirmQty.Text = "600"
                        slip.btnConfirm.PerformClick()
                    End Sub)
-        Assert.Contains(linvalidQtyConfirm(0), Program.Messages)
+        Assert.Equal(linvalidQtyConfirm(0), Program.Messages.Last())
         Program.UI(Sub()
-                       slip.txtConfirmQty.Text = "1000"
+                       slip.txtConfirmQty.Text = "6000"
                        slip.btnConfirm.PerformClick()
                    End Sub)
+        Assert.Equal(lDSINotChecked(0), Program.Messages.Last())
+        Program.Post(Sub() slip.cbDSI.Checked = True)
+        Program.WaitFor(Function() Dialog(Of frmAgreement)() IsNot Nothing, "the DSI notice")
+        Program.UI(Sub() Dialog(Of frmAgreement)().btnAccept.PerformClick())
+        Program.WaitFor(Function() slip.cbDSI.Checked, "the DSI tick")
+        Program.UI(Sub() slip.btnConfirm.PerformClick())
         Assert.Equal({"", False}, Program.UI(Function() New Object() {o.txtO1Stock.Text, slip.btnConfirm.Visible}))
-        Program.WaitFor(Function() fSimpleOrderBook.CtlTrading1.c1fgLStkComplete.Rows.Count = 2, "the done order")
+        Program.WaitFor(Function() fSimpleOrderBook.CtlTrading1.c1fgLStkComplete.Rows.Count = 2, "the done sale")
     End Sub
 
     ' J12: "sell net" sells the account's net holding in whole lots: all 1,000 of C1001's 700.
