@@ -49,7 +49,8 @@ Public Class OrderEntryTests
     End Function
 
     ' J9: a buy at the ask is done at once; a buy below it waits until the market's ask comes down to
-    ' it (the feed's control request), then is done too, and the account reloads with the new holding.
+    ' it (the feed's control request), then is done too, and the account reloads with the new holding;
+    ' a stock traded in renminbi goes through InputOrderCNY.
     <Fact>
     Public Sub BuyOrdersAreDoneWhenTheAskMeetsThem()
         If Program.InRunner() Then Return
@@ -69,6 +70,10 @@ Public Class OrderEntryTests
         End Using
         Program.WaitFor(Function() book.c1fgLStkComplete.Rows.Count = 3 AndAlso book.c1fgLStkOutstanding.Rows.Count = 1, "the second done order")
         Program.WaitFor(Function() If(operatingAcct?.getPostion("5")?.Quantity, 0) = 6000, "the account's new holding")
+
+        Ticket("C1001", "80700", "470.20", "100")
+        Program.UI(Sub() fFull.CtlOrder1.btnBuy.PerformClick())
+        Program.WaitFor(Function() book.c1fgLStkComplete.Rows.Count = 4, "the done order in renminbi (InputOrderCNY)")
     End Sub
 
     ' J10: a sale over the holding goes to the confirmation, which wants the quantity again (over the
