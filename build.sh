@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Builds every project into out/, builds the native stand-ins, then runs every test project with
-# xunit.console 2.9.3 under Mono and Xvfb. Ends with the line "N passed, N failed"; exits non-zero on a
+# xunit.console 2.9.3 under Mono and Xvfb, one test at a time (each drives a whole program). Ends with the line "N passed, N failed"; exits non-zero on a
 # build error or a failed test.
 set -u
 cd "$(dirname "$0")"
@@ -18,7 +18,7 @@ runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 passed=0; failed=0
 for t in tests/*/bin/Debug/*.Tests.dll tests/*/bin/Debug/*.Tests.exe; do
     log=$(mktemp)
-    MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" -noshadow 2>&1 | tee "$log"
+    MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1 | tee "$log"
     total=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
     if [ -z "$total" ]; then
         failed=$((failed + 1))
