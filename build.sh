@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Builds every project into out/, builds the native stand-ins, then runs every test project with
-# xunit.console 2.9.3 under Mono and Xvfb, one test at a time (each drives a whole program). Ends with the line "N passed, N failed"; exits non-zero on a
-# build error or a failed test.
+# xunit.console 2.9.3 under Mono and Xvfb, one test at a time (each drives a whole program). Ends with
+# the line "N passed, N failed"; exits non-zero on a build error or a failed test.
 set -u
 cd "$(dirname "$0")"
 dotnet build PELDEVIO.sln -nologo -v q -clp:ErrorsOnly || exit 1
