@@ -244,14 +244,16 @@ Partial Public Class ctlTrading
                 rowIndex = c1fgIPOOutstanding.FindRow(ord.inNum, 0, columnName.RefNo, False)
                 If rowIndex <> -1 Then
                     row = c1fgIPOOutstanding.Rows(rowIndex)
+                    IpoOrdCnt -= 1
+                    If CStr(row.Item(columnName.amount)) <> "" Then IpoTurnover -= CDbl(row.Item(columnName.amount))
                 Else
                     row = c1fgIPOOutstanding.Rows.Insert(c1fgIPOOutstanding.Rows.Fixed)
                 End If
 
                 Call setIPOData(ord, row)
 
-                ' The count and turnover grow on every pending update that gets this far, whether
-                ' the row was found or inserted.
+                ' A found row's amount was taken off above, so the count and turnover follow the
+                ' outstanding rows.
                 IpoOrdCnt += 1
                 Dim ipo As clsIPOEntry
                 Try
@@ -279,15 +281,17 @@ Partial Public Class ctlTrading
                 Dim rowIndex As Integer
                 rowIndex = c1fgIPOOutstanding.FindRow(ord.inNum, 0, columnName.RefNo, False)
                 If rowIndex <> -1 Then
-
+                    ' Leaving the outstanding grid takes the order out of the count and turnover.
+                    IpoOrdCnt -= 1
+                    If CStr(c1fgIPOOutstanding(rowIndex, columnName.amount)) <> "" Then IpoTurnover -= CDbl(c1fgIPOOutstanding(rowIndex, columnName.amount))
+                    labIPOTurnover.Text = "Turnover: " & Format(IpoTurnover, "#,##0") & " (" & IpoOrdCnt & ")"
                     c1fgIPOOutstanding.Rows.Remove(rowIndex)
 
                 End If
 
 
                 rowIndex = c1fgIPOComplete.FindRow(ord.inNum, 0, columnName.RefNo, False)
-                ' A cancelled order only loses its complete row; the count and turnover are left
-                ' untouched.
+                ' A cancelled order only loses its complete row.
                 If cIpoOrd.isCancelOrder(ord) Then
                     If rowIndex <> -1 Then c1fgIPOComplete.Rows.Remove(rowIndex)
                 Else
@@ -299,26 +303,6 @@ Partial Public Class ctlTrading
                         row = c1fgIPOComplete.Rows.Insert(c1fgIPOComplete.Rows.Fixed)
                     End If
                     Call setIPOData(ord, row)
-
-                    ' The count and turnover fall each time a non-cancelled completion is applied,
-                    ' including repeated updates of an existing complete row.
-                    IpoOrdCnt -= 1
-
-                    Dim ipo As clsIPOEntry
-                    Try
-                        clsIPO.muxUpdateIPO.WaitOne()
-                        ipo = cIPO(ord.stkCode)
-                    Catch ex As Exception
-
-                    Finally
-                        clsIPO.muxUpdateIPO.ReleaseMutex()
-                    End Try
-
-                    If Not IsNothing(ipo) Then
-                        IpoTurnover -= CDbl(Format(ipo.GetAmount(ord.qty), "#,##0.00#"))
-                    End If
-
-                    labIPOTurnover.Text = "Turnover: " & Format(IpoTurnover, "#,##0") & " (" & IpoOrdCnt & ")"
                 End If
             End If
         Catch ex As Exception

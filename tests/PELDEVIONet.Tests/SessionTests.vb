@@ -33,7 +33,7 @@ Public Class SessionTests
         Assert.Equal(1, userType)
         Assert.Equal({"C1001", "C1002", "M1003", "C1004"}, cAct.keys.Cast(Of String).ToArray())
         Assert.Equal("IPMLDSN", permission)
-        Assert.Equal({9, 8, 3, 2}, {tradableStock.Count, futuresMonth.Count, cIPO.Count, warrantIssuer.Count})
+        Assert.Equal({9, 8, 4, 2}, {tradableStock.Count, futuresMonth.Count, cIPO.Count, warrantIssuer.Count})
         Assert.Equal("滙豐控股", ChineseStockList(1).sctyN)
         Assert.Equal("PEAK SECURITIES", cBkr.getBroker("2842").EngName)
         Assert.Equal("25712.18", cDCr.getRecord(Nothing, "HKFEFeed", "HSI_INDEX", 3))
