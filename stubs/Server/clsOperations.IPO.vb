@@ -2,10 +2,10 @@
 ' issues (data\ipos.txt, with the quantities one may apply for in data\ipoqty.txt). An application keeps
 ' what the client's IPO record shows (the 25 fields of the order record, clsSimpleOrder in the client):
 ' account, stock, pay type (side: F full, M 90%, N 95%, U 100%, 7 70%, 5 50% margin), quantity, price,
-' progress (O open, C withdrawn), message ("" until the back office has taken it, "*" after: a withdrawal
-' is taken at once), AE, inputer, withdrawer and its input number, which stays the same through its
-' changes and lies above the order book's. Every change is published as such a record on
-' the order feed (STKADV fid 1) under the keys "All", the account and its AE.
+' interest rate, progress (O open, C withdrawn), message ("" until the back office has taken it, "*"
+' after: a withdrawal is taken at once), AE, inputer, withdrawer and its input number, which stays the
+' same through its changes and lies above the order book's. Every change is published as such a record
+' on the order feed (STKADV fid 1) under the keys "All", the account and its AE.
 Imports System.Collections.Generic
 Imports System.Globalization
 
@@ -118,8 +118,16 @@ Partial Public Class clsOperations
 
     Private Function ipoRecord(ByVal p As clsIPOApplication) As String
         Return String.Join(SEP, New String() {"IPO", CStr(p.number), CStr(p.number), CStr(p.records), p.accode, CStr(p.stock), p.type, CStr(p.qty), _
-            p.price.ToString(CultureInfo.InvariantCulture), p.progress, p.time, "0", "0", "0", "0", p.msg, _
+            p.price.ToString(CultureInfo.InvariantCulture), p.progress, p.time, rate(p), "0", "0", "0", p.msg, _
             p.aecode, p.inputer, "", "", CStr(If(p.progress = "O", p.qty, 0)), p.withdrawBy, CStr(p.number), "", ""})
+    End Function
+
+    ' The interest rate of a margin application (the done-price field, which the client shows as such): the
+    ' 95% rate of its quantity for pay type N, the 90% one for the other margins, 0 for full pay.
+    Private Function rate(ByVal p As clsIPOApplication) As String
+        Dim q As Dictionary(Of String, String) = modData.Table("ipoqty").Find(Function(r) r("sctycode") = CStr(p.stock) AndAlso r("qty") = CStr(p.qty))
+        If q Is Nothing OrElse p.type = "F" Then Return "0"
+        Return q(If(p.type = "N", "interest95", "interest90"))
     End Function
 
     Private Sub publishIPO(ByVal p As clsIPOApplication)

@@ -87,7 +87,7 @@ Public Class IPOTests
         Program.WaitFor(Function() ipoTab.Rows.Count = ipoTab.Rows.Fixed + 2, "the application in the IPO tab")
 
         Assert.Equal(lipoOrderSuccess(1), Program.Messages.Last())
-        Assert.Equal({"C1001|CHAN TAI MAN|6688|500|N|95%Margin|6,464.50", "C1002|WONG SIU MING|6688|1,000|F|FULL|12,928.99"}, Rows(ipoTab).Select(Function(r) String.Join("|", r.Split("|"c).Take(7))).ToArray())
+        Assert.Equal({"C1001|CHAN TAI MAN|6688|500|N|95%Margin|6,464.50|4.20%", "C1002|WONG SIU MING|6688|1,000|F|FULL|12,928.99|0.00%"}, Rows(ipoTab).Select(Function(r) String.Join("|", r.Split("|"c).Take(8))).ToArray())
         Assert.Equal("Turnover: 19,393 (2)", Program.UI(Function() fFull.CtlTrading1.labIPOTurnover.Text))
     End Sub
 
