@@ -258,8 +258,9 @@ Module modFiles
                 If LayoutInformation <> "" Then
                     Dim cfgLayout() As String = Split(LayoutInformation, "~:~")
                     ' Layout data must come in groups of 6 fields. Any other count resets the file
-                    ' to empty.
+                    ' and the layout to empty.
                     If cfgLayout.Length Mod 6 <> 0 Then
+                        LayoutInformation = ""
                         sr.Close()
                         strInput = New FileStream(Application.StartupPath & "\CONFIG\LAYOUT.CFG", FileMode.Create)
                         strInput.Close()
