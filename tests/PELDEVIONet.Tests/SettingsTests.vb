@@ -15,15 +15,6 @@ Public Class SettingsTests
         Return File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", name))
     End Function
 
-    ' The exit ends modGlobal.Main; its thread is then gone, so this waits without Program.UI.
-    Private Shared Sub waitForTheEnd()
-        Dim until As Date = Now.AddSeconds(30)
-        Do Until Program.Ended
-            Assert.True(Now < until, "timed out waiting for the program to end")
-            Threading.Thread.Sleep(100)
-        Loop
-    End Sub
-
     <Fact>
     Public Sub SettingAndLayoutFilesThatFailTheirCheckAreEmptied()
         If Program.InRunner() Then Return
@@ -42,9 +33,81 @@ Public Class SettingsTests
 
         ' The exit writes the settings back; the layout stays reset.
         Program.UI(Sub() fLogin.btnCancel.PerformClick())
-        waitForTheEnd()
+        Program.WaitForEnd()
         Assert.Contains("SpreadLimit=9", configFile("SETTING.CFG"))
         Assert.Empty(configFile("LAYOUT.CFG"))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsComeFromTheFilesAndConfirmedOnesAreSavedAtExit()
+        If Program.InRunner() Then Return
+        configFiles("SETTING.CFG", "ACCOUNT.CFG")
+        Program.Config("SETTING.CFG", "quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=False", "TradeLimit=250000", "SpreadLimit=7", "popDone=False", "langCode=0")
+        Program.Config("ACCOUNT.CFG", "BOB~:~A1001~:~555 0101~:~Bob Chan", "ANN~:~A1002~:~555 0102~:~Ann Lee")
+        Program.Start()
+        Program.Login("ae01", "pass01")
+        Dim c As ctlSetting = fFull.CtlSetting1
+        Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpSetting)
+        Program.WaitFor(Function() c.Visible, "the Setting tab")
+
+        Assert.Equal({"False", "250,000", "7", "False", "True", "$50K", "ANN", "BOB", "False"}, Program.UI(Function() New String() {c.cbAlertAmount.Checked, c.txtAlertAmount.Text, c.txtSpreadLimit.Text, c.cbDonePopup.Checked, c.rbEnglish.Checked, c.c1fgQty.GetData(1, 4), c.c1fgAcctList.GetData(1, 0), c.c1fgAcctList.GetData(2, 0), c.btnSettingConfirm.Enabled}))
+        ' A right-click on the small panel shows the service and feed addresses.
+        Program.UI(Sub() c.panClickWSDL.GetType().GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.panClickWSDL, {New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)}))
+        Assert.Equal({"True", SATSws.Url, SEHKFeedIP.Substring(SEHKFeedIP.LastIndexOf("/"))}, Program.UI(Function() New String() {c.labSettingWSDL.Visible, c.labSettingWSDL.Text, c.labSettingSEHKFeedIP.Text}))
+
+        Program.UI(Sub()
+                       c.cbAlertAmount.Checked = True
+                       c.txtAlertAmount.Text = "1000000"
+                       c.cbPlaySound.Checked = False
+                       c.rbTraditional.Checked = True
+                       c.btnAdd.PerformClick()
+                       c.c1fgAcctList.SetData(3, 0, "CAT")
+                       c.c1fgAcctList.SetData(3, 1, "A1003")
+                       c.c1fgAcctList.Select(1, 0)
+                       c.btnRemove.PerformClick()
+                       c.btnSettingConfirm.PerformClick()
+                   End Sub)
+        ' The language re-labels every form at once.
+        Assert.Equal({lsetPlaySound(1), ltabSetting(1), ltabSetting(1), lconfirm(1)}, Program.UI(Function() New String() {c.cbPlaySound.Text, fFull.tpSetting.Text, fSimple.btnSetting.Text, fLogin.btnConfirm.Text}))
+
+        Program.UI(Sub() fFull.Close())
+        Program.WaitForEnd()
+        Dim setting() As String = configFile("SETTING.CFG")
+        For Each line As String In {"quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=True", "TradeLimit=1000000", "SpreadLimit=7", "popDone=False", "playSound=False", "langCode=1"}
+            Assert.Contains(line, setting)
+        Next
+        Assert.Equal({"BOB~:~A1001~:~555 0101~:~Bob Chan", "CAT~:~A1003~:~~:~"}, configFile("ACCOUNT.CFG").OrderBy(Function(l) l))
+    End Sub
+
+    <Fact>
+    Public Sub SimpleWindowsOpenAndCloseAndKeepTheirLayout()
+        If Program.InRunner() Then Return
+        configFiles("LAYOUT.CFG", "C1FGLAYOUT.CFG")
+        Program.Config("LAYOUT.CFG", "fSimple~:~300~:~10~:~168~:~75~:~True", "fSimpleNews~:~400~:~300~:~500~:~350~:~True", "fSimpleSetting~:~50~:~60~:~656~:~403~:~False")
+        Program.Config("C1FGLAYOUT.CFG", "fSimpleSetting~:~CtlSetting1~:~c1fgAcctList~:~40~:~100~:~70~:~80")
+        Program.Start()
+        Program.Login("ae02", "pass02")
+        Program.WaitFor(Function() fSimpleNews.Visible, "the news window")
+
+        Assert.Equal({New System.Drawing.Rectangle(300, 10, 168, 75), New System.Drawing.Rectangle(400, 300, 500, 350)}, Program.UI(Function() {fSimple.Bounds, fSimpleNews.Bounds}))
+        Assert.Equal({40, 100, 70, 80}, Program.UI(Function() Enumerable.Range(0, 4).Select(Function(i) fSimpleSetting.CtlSetting1.c1fgAcctList.Cols(i).Width).ToArray()))
+        ' Each button opens its window and closes it again; btnLayout unfolds the bar.
+        Dim windows As New Dictionary(Of Button, Form) From {{fSimple.btnNews, fSimpleNews}, {fSimple.btnSetting, fSimpleSetting}, {fSimple.btnPosition, fSimplePositions}, {fSimple.btnStore, fSimpleStore}, {fSimple.btnMessage, fSimpleMessage}, {fSimple.btnMRatio, fSimpleMargin}, {fSimple.btnINotes, fSimpleINotes}, {fSimple.btnUID, fSimpleOrder}}
+        For Each w As KeyValuePair(Of Button, Form) In windows
+            Dim shown As Boolean = Program.UI(Function() w.Value.Visible)
+            Program.UI(Sub() w.Key.PerformClick())
+            Assert.True(shown <> Program.UI(Function() w.Value.Visible), w.Value.Name)
+        Next
+        Program.UI(Sub() fSimple.btnLayout.PerformClick())
+        Assert.True(Program.UI(Function() fSimple.Height > 75))
+
+        Program.UI(Sub() fSimple.Close())
+        Program.WaitForEnd()
+        Dim layout() As String = configFile("LAYOUT.CFG")
+        Assert.Contains("fSimpleNews~:~400~:~300~:~500~:~350~:~False", layout)
+        Assert.Contains("fSimpleSetting~:~50~:~60~:~656~:~403~:~True", layout)
+        Assert.Equal(17, layout.Where(Function(l) Split(l, "~:~").Length = 6).Count)
+        Assert.Contains("fSimpleSetting~:~CtlSetting1~:~c1fgAcctList~:~40~:~100~:~70~:~80", configFile("C1FGLAYOUT.CFG"))
     End Sub
 
 End Class
