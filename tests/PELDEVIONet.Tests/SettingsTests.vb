@@ -55,18 +55,21 @@ Public Class SettingsTests
         Program.UI(Sub() c.panClickWSDL.GetType().GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.panClickWSDL, {New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)}))
         Assert.Equal({"True", SATSws.Url, SEHKFeedIP.Substring(SEHKFeedIP.LastIndexOf("/"))}, Program.UI(Function() New String() {c.labSettingWSDL.Visible, c.labSettingWSDL.Text, c.labSettingSEHKFeedIP.Text}))
 
-        Program.UI(Sub()
-                       c.cbAlertAmount.Checked = True
-                       c.txtAlertAmount.Text = "1000000"
-                       c.cbPlaySound.Checked = False
-                       c.rbTraditional.Checked = True
-                       c.btnAdd.PerformClick()
-                       c.c1fgAcctList.SetData(3, 0, "CAT")
-                       c.c1fgAcctList.SetData(3, 1, "A1003")
-                       c.c1fgAcctList.Select(1, 0)
-                       c.btnRemove.PerformClick()
-                       c.btnSettingConfirm.PerformClick()
-                   End Sub)
+        ' Changed while no message box holds the window (Mono disables the other forms meanwhile).
+        Program.WaitFor(Function()
+                            If Not fFull.Enabled Then Return False
+                            c.cbAlertAmount.Checked = True
+                            c.txtAlertAmount.Text = "1000000"
+                            c.cbPlaySound.Checked = False
+                            c.rbTraditional.Checked = True
+                            c.btnAdd.PerformClick()
+                            c.c1fgAcctList.SetData(3, 0, "CAT")
+                            c.c1fgAcctList.SetData(3, 1, "A1003")
+                            c.c1fgAcctList.Select(1, 0)
+                            c.btnRemove.PerformClick()
+                            c.btnSettingConfirm.PerformClick()
+                            Return True
+                        End Function, "the Setting tab to take input")
         ' The language re-labels every form at once.
         Assert.Equal({lsetPlaySound(1), ltabSetting(1), ltabSetting(1), lconfirm(1)}, Program.UI(Function() New String() {c.cbPlaySound.Text, fFull.tpSetting.Text, fSimple.btnSetting.Text, fLogin.btnConfirm.Text}))
 
