@@ -15,6 +15,15 @@ Public Class SettingsTests
         Return File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", name))
     End Function
 
+    ' Clicks as a user does until the click has taken effect: a message box shown from a worker thread
+    ' (the order panel's account lookup) disables the window meanwhile, and a click then does nothing.
+    Private Shared Sub click(ByVal b As Button, ByVal done As Func(Of Boolean))
+        Program.WaitFor(Function()
+                            If Not done() Then b.PerformClick()
+                            Return done()
+                        End Function, b.Name)
+    End Sub
+
     <Fact>
     Public Sub SettingAndLayoutFilesThatFailTheirCheckAreEmptied()
         If Program.InRunner() Then Return
@@ -43,7 +52,7 @@ Public Class SettingsTests
         If Program.InRunner() Then Return
         configFiles("SETTING.CFG", "ACCOUNT.CFG")
         Program.Config("SETTING.CFG", "quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=False", "TradeLimit=250000", "SpreadLimit=7", "popDone=False", "langCode=0")
-        Program.Config("ACCOUNT.CFG", "BOB~:~A1001~:~555 0101~:~Bob Chan", "ANN~:~A1002~:~555 0102~:~Ann Lee")
+        Program.Config("ACCOUNT.CFG", "BOB~:~C1001~:~555 0101~:~Bob Chan", "ANN~:~C1002~:~555 0102~:~Ann Lee")
         Program.Start()
         Program.Login("ae01", "pass01")
         Dim c As ctlSetting = fFull.CtlSetting1
@@ -55,31 +64,31 @@ Public Class SettingsTests
         Program.UI(Sub() c.panClickWSDL.GetType().GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.panClickWSDL, {New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)}))
         Assert.Equal({"True", SATSws.Url, SEHKFeedIP.Substring(SEHKFeedIP.LastIndexOf("/"))}, Program.UI(Function() New String() {c.labSettingWSDL.Visible, c.labSettingWSDL.Text, c.labSettingSEHKFeedIP.Text}))
 
-        ' Changed while no message box holds the window (Mono disables the other forms meanwhile).
-        Program.WaitFor(Function()
-                            If Not fFull.Enabled Then Return False
-                            c.cbAlertAmount.Checked = True
-                            c.txtAlertAmount.Text = "1000000"
-                            c.cbPlaySound.Checked = False
-                            c.rbTraditional.Checked = True
-                            c.btnAdd.PerformClick()
-                            c.c1fgAcctList.SetData(3, 0, "CAT")
-                            c.c1fgAcctList.SetData(3, 1, "A1003")
-                            c.c1fgAcctList.Select(1, 0)
-                            c.btnRemove.PerformClick()
-                            c.btnSettingConfirm.PerformClick()
-                            Return True
-                        End Function, "the Setting tab to take input")
+        Program.UI(Sub()
+                       c.cbAlertAmount.Checked = True
+                       c.txtAlertAmount.Text = "1000000"
+                       c.cbPlaySound.Checked = False
+                       c.rbTraditional.Checked = True
+                   End Sub)
+        click(c.btnAdd, Function() c.c1fgAcctList.Rows.Count = 4)
+        Program.UI(Sub()
+                       c.c1fgAcctList.SetData(3, 0, "CAT")
+                       c.c1fgAcctList.SetData(3, 1, "C1004")
+                       c.c1fgAcctList.Select(1, 0)
+                   End Sub)
+        click(c.btnRemove, Function() c.c1fgAcctList.Rows.Count = 3)
+        click(c.btnSettingConfirm, Function() Not c.btnSettingConfirm.Enabled)
         ' The language re-labels every form at once.
         Assert.Equal({lsetPlaySound(1), ltabSetting(1), ltabSetting(1), lconfirm(1)}, Program.UI(Function() New String() {c.cbPlaySound.Text, fFull.tpSetting.Text, fSimple.btnSetting.Text, fLogin.btnConfirm.Text}))
 
+        Program.WaitFor(Function() fFull.Enabled, "the window free of message boxes")
         Program.UI(Sub() fFull.Close())
         Program.WaitForEnd()
         Dim setting() As String = configFile("SETTING.CFG")
         For Each line As String In {"quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=True", "TradeLimit=1000000", "SpreadLimit=7", "popDone=False", "playSound=False", "langCode=1"}
             Assert.Contains(line, setting)
         Next
-        Assert.Equal({"BOB~:~A1001~:~555 0101~:~Bob Chan", "CAT~:~A1003~:~~:~"}, configFile("ACCOUNT.CFG").OrderBy(Function(l) l))
+        Assert.Equal({"BOB~:~C1001~:~555 0101~:~Bob Chan", "CAT~:~C1004~:~~:~"}, configFile("ACCOUNT.CFG").OrderBy(Function(l) l))
     End Sub
 
     <Fact>
@@ -98,12 +107,11 @@ Public Class SettingsTests
         Dim windows As New Dictionary(Of Button, Form) From {{fSimple.btnNews, fSimpleNews}, {fSimple.btnSetting, fSimpleSetting}, {fSimple.btnPosition, fSimplePositions}, {fSimple.btnStore, fSimpleStore}, {fSimple.btnMessage, fSimpleMessage}, {fSimple.btnMRatio, fSimpleMargin}, {fSimple.btnINotes, fSimpleINotes}, {fSimple.btnUID, fSimpleOrder}}
         For Each w As KeyValuePair(Of Button, Form) In windows
             Dim shown As Boolean = Program.UI(Function() w.Value.Visible)
-            Program.UI(Sub() w.Key.PerformClick())
-            Assert.True(shown <> Program.UI(Function() w.Value.Visible), w.Value.Name)
+            click(w.Key, Function() w.Value.Visible <> shown)
         Next
-        Program.UI(Sub() fSimple.btnLayout.PerformClick())
-        Assert.True(Program.UI(Function() fSimple.Height > 75))
+        click(fSimple.btnLayout, Function() fSimple.Height > 75)
 
+        Program.WaitFor(Function() fSimple.Enabled, "the window free of message boxes")
         Program.UI(Sub() fSimple.Close())
         Program.WaitForEnd()
         Dim layout() As String = configFile("LAYOUT.CFG")
