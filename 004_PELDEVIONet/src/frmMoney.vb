@@ -297,13 +297,13 @@ Partial Public Class frmMoney
                     labSettledMarginD.Text = Format(.settleMargin, "#,##0.##")
                 End With
 
+                accountUpdating = False
                 ' 2011-07-08 add courtesy time
                 If btnSubmitClicked Then
                     btnSubmitClicked = False
                     btnInSubmit.PerformClick()
                 End If
 
-                accountUpdating = False
             Else
                 ' The "account not available" message is shown only when this form asked for
                 ' the account. Other lookups that leave moneyAcct empty stay silent.
