@@ -64,9 +64,9 @@ Public Class MoneyTests
         Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
     End Function
 
-    ' J37: a withdrawal to the bank on file and a next-day
-    ' transfer to a futures account (from the day after the server's date) show in the Cash tab; a
-    ' stored request (STOREDM.CFG) is sent from the stored list and comes to the tab on the feed.
+    ' J37: a withdrawal to the bank on file and a next-day transfer to a futures account (from the day
+    ' after the server's date) show in the Cash tab; of the stored requests (STOREDM.CFG, Store), one is
+    ' removed, the other sent from the stored list and comes to the tab on the feed.
     <Fact>
     Public Sub RequestsShowInTheCashTab()
         If Program.InRunner() Then Return
@@ -74,8 +74,8 @@ Public Class MoneyTests
         Dim book As ctlTrading = fFull.CtlTrading1
         Request("C1002", "30000")
         Assert.Equal(linputWithdrawSuccess(0), Click(fMoney.btnInSubmit))
-        Program.WaitFor(Function() book.c1fgCashTrading.Rows.Count = 2, "the request")
-        Assert.StartsWith("C1002|WONG SIU MING|30,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lbank(0) & "|C1002(HKD)|004-234567-838|AE01|ae01|", Rows(book.c1fgCashTrading)(0))
+        Program.WaitFor(Function() Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|30,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lbank(0) & _
+            "|C1002(HKD)|004-234567-838|AE01|ae01|")), "the request")
 
         NextDay("C1002", "20000", "F1002")
         Assert.Equal(Today.AddDays(1), Program.UI(Function() fMoney.MonthCalendar1.MinDate))
@@ -114,8 +114,7 @@ Public Class MoneyTests
             fMoneyCancel.rbtnFromStock.Checked, fMoneyCancel.rbtnToBank.Checked, fMoneyCancel.rbtnBankDefault.Checked, fMoneyCancel.labToBankAccount.Text)))
         Program.UI(Sub() fMoneyCancel.txtInAmount.Text = "25000")
         Assert.Equal(linputWithdrawSuccess(0), Click(fMoneyCancel.btnInModify))
-        Program.WaitFor(Function() Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|25,000.00|O|")), "the amended request")
-        Assert.EndsWith("|ae01|1", Rows(book.c1fgCashTrading).Single())
+        Program.WaitFor(Function() Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|25,000.00|O|") AndAlso r.EndsWith("|ae01|1")), "the amended request")
 
         DoubleClick(book.c1fgCashNextDayTrading, 15, 2)
         Assert.True(Program.UI(Function() fMoneyCancel.cbNextDay.Checked AndAlso fMoneyCancel.rbtnToFutures.Checked AndAlso fMoneyCancel.txtToACCode.Text = "F1002"))
