@@ -372,13 +372,13 @@ Public Class ctlPositions
         SEHKFeed_Positions_Fids(5) = "2"
         SEHKFeed_Positions_Fids(6) = "3"
         SEHKFeed_Positions_Fids(7) = "4"
-        SEHKFeed_Positions_Fids(8) = "5"
+        SEHKFeed_Positions_Fids(8) = "326" '=currency - rate, before the nominal (5), which needs it
         SEHKFeed_Positions_Fids(9) = "7" '7     = CHANGE %
         SEHKFeed_Positions_Fids(10) = "32"
         SEHKFeed_Positions_Fids(11) = "33"
         SEHKFeed_Positions_Fids(12) = "14" '14  = TOVER 
         SEHKFeed_Positions_Fids(13) = "325" '=currency
-        SEHKFeed_Positions_Fids(14) = "326" '=currency - rate
+        SEHKFeed_Positions_Fids(14) = "5"
 
         ' Opens in the half view with the account summary shown, matching the hide label.
         c1fgPositions.Width = POSITIONS_HALF_WIDTH

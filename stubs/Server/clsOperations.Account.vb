@@ -51,10 +51,11 @@ Partial Public Class clsOperations
             a("hkduncleared"), a("cnyuncleared"), a("usduncleared"), a("hkdfundtrf"), a("cnyfundtrf"), a("usdfundtrf"), a("hkdchequedw"), a("cnychequedw"), a("usdchequedw")})
     End Function
 
-    ' code~:~quantity~:~average cost for each holding.
+    ' code~:~quantity~:~margin ratio for each holding (the client's margin rate column).
     Public Function GetPositions(ByVal accode As String) As String
-        If account(accode) Is Nothing Then Return ""
-        Return String.Join("~:~", holdings(accode).ConvertAll(Function(p) p("code") & "~:~" & p("qty") & "~:~" & p("cost")))
+        Dim a As Dictionary(Of String, String) = account(accode)
+        If a Is Nothing Then Return ""
+        Return String.Join("~:~", holdings(accode).ConvertAll(Function(p) p("code") & "~:~" & p("qty") & "~:~" & a("marginratio")))
     End Function
 
     ' accode~:~settled cash~:~unsettled (the day's cash flow)~:~settled margin value~:~bank~:~bank account.

@@ -1,0 +1,89 @@
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports C1.Win.C1FlexGrid
+Imports Xunit
+
+' Positions, the grey-market transfers, and the programs and portals the client opens (jobs J33, J39,
+' J44-J47); and the rules they rest on.
+Public Class PositionsTests
+
+    ' Raises a control's event as the user's mouse or key does (its protected On<Event> method).
+    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    ' Presses and releases a mouse button over a cell of a grid.
+    Private Shared Sub Click(ByVal grid As C1FlexGrid, ByVal row As Integer, ByVal col As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left)
+        Dim r As Object = GetType(C1FlexGrid).GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {row, col})
+        Dim e As New MouseEventArgs(button, 1, r.X + 2, r.Y + 2, 0)
+        Raise(grid, "OnMouseDown", e)
+        Raise(grid, "OnMouseUp", e)
+    End Sub
+
+    ' Moves a market value, as GET /feed?service=&key=&fid=&value= does.
+    Private Shared Sub Feed(ByVal service As String, ByVal key As String, ByVal fid As Integer, ByVal value As String)
+        Using w As New WebClient()
+            w.DownloadString(String.Format("http://127.0.0.1:{0}/feed?service={1}&key={2}&fid={3}&value={4}", Environment.GetEnvironmentVariable("PELDEVIO_PORT"), service, key, fid, Uri.EscapeDataString(value)))
+        End Using
+    End Sub
+
+    ' Starts with the CONFIG files given (the others empty) and logs in (display 0 full, 1 simple).
+    Private Shared Sub Login(ByVal user As String, ByVal password As String, ByVal display As Integer, ByVal ParamArray positions() As String)
+        For Each name As String In {"SETTING.CFG", "DEFINE.CFG", "STORED.CFG", "STOREDM.CFG", "OALERT.CFG", "SLIMIT.CFG", "ACCOUNT.CFG", "LAYOUT.CFG", "C1FGLAYOUT.CFG"}
+            Program.Config(name)
+        Next
+        Program.Config("POSITIONS.CFG", {Now.ToString("MMddyyyy")}.Concat(positions).ToArray())
+        Program.Start()
+        Program.Login(user, password, display)
+    End Sub
+
+    Private Shared Function Row(ByVal grid As C1FlexGrid, ByVal r As Integer, ByVal ParamArray cols() As Integer) As String()
+        Return Program.UI(Function() cols.Select(Function(c) CStr(grid(r, c))).ToArray())
+    End Function
+
+    ' J33: an account and Enter show its balance, equity and positions at live prices, with the cost
+    ' price, remark and highlight kept in POSITIONS.CFG; including the outstanding orders changes the
+    ' figures; a position click fills the ticket with the net quantity; a remark and a highlight set
+    ' are saved at exit.
+    <Fact>
+    Public Sub PositionsShowTheAccountAtLivePricesAndFillTheTicket()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 0, "C1001~:~700~:~420.5~:~True~:~core")
+        Assert.Matches("^\d+$", SATSws.InputOrder("C1001", "5", "A", "I", 400, 99.5, "AE01", "ae01", "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
+        Assert.Matches("^\d+$", SATSws.InputOrder("C1001", "700", "B", "I", 1000, 500, "AE01", "ae01", "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
+        Dim pos As ctlPositions = fFull.CtlPositions1
+        Program.UI(Sub()
+                       fFull.tabMain.SelectedTab = fFull.tpPositions
+                       pos.cbbACcode.Text = "C1001"
+                       Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   End Sub)
+        Program.WaitFor(Function() pos.c1fgPositions.Rows.Count = 3 AndAlso CStr(pos.c1fgPositions(2, 13)) = "512000", "the positions at their prices")
+        Assert.Equal({"CHAN TAI MAN", "500,000.00", "-500,000.00", "905,800.00", "452,900.00", "300,000.00"}, Row(pos.c1fgACInfo, 1, 1).Concat({4, 6, 9, 10, 14}.Select(Function(r) Row(pos.c1fgACInfo, r, 1)(0))).ToArray())
+        Assert.Equal({"5", "4000", "98.45", "0.5", Nothing, "393800", "196900"}, Row(pos.c1fgPositions, 1, 0, 2, 4, 10, 11, 13, 3))
+        Assert.Equal({"700", "1000", "512", "420.5", "91500", "True", "core"}, Row(pos.c1fgPositions, 2, 0, 2, 4, 11, 12, 14, 15))
+
+        Program.UI(Sub() pos.cbIncludeOutstanding.Checked = False)
+        Program.WaitFor(Function() CStr(pos.c1fgACInfo(6, 1)) = "0.00", "the cash flow without the outstanding purchase")
+        Assert.Equal("800,000.00", Row(pos.c1fgACInfo, 14, 1)(0))
+
+        Feed("SEHKFeed", "5", 5, "99.00")
+        Program.WaitFor(Function() CStr(pos.c1fgPositions(1, 13)) = "396000", "the new price of 5")
+        Program.UI(Sub() Click(pos.c1fgPositions, 1, 4))
+        Assert.Equal({"5", "99.00", "3,600"}, Program.UI(Function() {fFull.CtlOrder1.txtStock.Text, fFull.CtlOrder1.txtPrice.Text, fFull.CtlOrder1.txtQty.Text}))
+
+        Program.UI(Sub()
+                       Click(pos.c1fgPositions, 1, 0, MouseButtons.Right)
+                       pos.btnShow.PerformClick()
+                       Click(pos.c1fgPositions, 1, 11)
+                       Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("9"c))
+                       pos.c1fgPositions.Controls.OfType(Of TextBox)().First().Text = "90"
+                       pos.c1fgPositions.FinishEditing(False)
+                   End Sub)
+        Assert.Equal({"90", "36000", "True"}, Row(pos.c1fgPositions, 1, 11, 12, 14))
+        Program.UI(Sub() fFull.Close())
+        Program.WaitForEnd()
+        Assert.Equal({"C1001~:~5~:~90~:~True~:~", "C1001~:~700~:~420.5~:~True~:~core"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "POSITIONS.CFG")).Skip(1).OrderBy(Function(l) l).ToArray())
+    End Sub
+
+End Class
