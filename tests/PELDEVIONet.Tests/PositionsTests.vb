@@ -86,4 +86,120 @@ Public Class PositionsTests
         Assert.Equal({"C1001~:~5~:~90~:~True~:~", "C1001~:~700~:~420.5~:~True~:~core"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "POSITIONS.CFG")).Skip(1).OrderBy(Function(l) l).ToArray())
     End Sub
 
+    ' J33 in simple mode: the positions window shows the account and its holdings with their kept
+    ' remarks; a position click fills the simple ticket to sell the net quantity; a remark is saved.
+    <Fact>
+    Public Sub SimplePositionsShowTheAccountAndFillTheTicket()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 1, "C1002~:~939~:~6.5~:~False~:~bank")
+        Dim pos As ctlPositionsS = fSimplePositions.CtlPositionsS1
+        Program.UI(Sub()
+                       fSimple.btnPosition.PerformClick()
+                       pos.cbbACcode.Text = "C1002"
+                       Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   End Sub)
+        Program.WaitFor(Function() pos.c1fgPositions.Rows.Count = 2, "the position")
+        Assert.Equal({"WONG SIU MING", "80,000.00", "142,400.00", "80,000.00"}, {1, 4, 9, 14}.Select(Function(r) Row(pos.c1fgACInfo, r, 1)(0)).ToArray())
+        Assert.Equal({"939", "20,000", "0", "6.5", "bank"}, Row(pos.c1fgPositions, 1, 0, 1, 2, 3, 5))
+
+        Program.UI(Sub() Click(pos.c1fgPositions, 1, 1))
+        Assert.Equal({"C1002", "939", "A", "20,000"}, Program.UI(Function() {fSimpleOrder.cbbO1Account.Text, fSimpleOrder.txtO1Stock.Text, fSimpleOrder.txtO1Side.Text, fSimpleOrder.txtO1Quantity.Text}))
+        Program.UI(Sub()
+                       Click(pos.c1fgPositions, 1, 5)
+                       Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("s"c))
+                       pos.c1fgPositions.Controls.OfType(Of TextBox)().First().Text = "sell half"
+                       pos.c1fgPositions.FinishEditing(False)
+                       fSimple.Close()
+                   End Sub)
+        Program.WaitForEnd()
+        Assert.Equal({"C1002~:~939~:~6.5~:~False~:~sell half"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "POSITIONS.CFG")).Skip(1).ToArray())
+    End Sub
+
+    ' Shows an account on the positions tab and opens the grey-market transfer from it.
+    Private Shared Function OpenTransfer(ByVal accode As String) As ctlPositions
+        Dim pos As ctlPositions = fFull.CtlPositions1
+        Program.UI(Sub()
+                       fFull.tabMain.SelectedTab = fFull.tpPositions
+                       pos.cbbACcode.Text = accode
+                       Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   End Sub)
+        Program.WaitFor(Function() pos.c1fgACInfo(0, 1) IsNot Nothing, "the account")
+        Program.UI(Sub() pos.btnTransferStock.PerformClick())
+        Return pos
+    End Function
+
+    ' Chooses a stock and types a quantity in the transfer window, as the user does.
+    Private Shared Sub FillTransfer(ByVal code As String, ByVal qty As String)
+        Program.WaitFor(Function() fGreyTran.labACCodeD.Text <> "", "the account in the transfer window")
+        Program.UI(Sub()
+                       fGreyTran.cbbInStock.SelectedItem = code
+                       Raise(fGreyTran.cbbInStock, "OnSelectionChangeCommitted", EventArgs.Empty)
+                       fGreyTran.txtQty.Text = qty
+                       Raise(fGreyTran.txtQty, "OnKeyUp", New KeyEventArgs(Keys.D0))
+                   End Sub)
+    End Sub
+
+    ' Clicks the button and returns the message it shows.
+    Private Shared Function Submit(ByVal b As Button) As String
+        Dim shown As Integer = Program.Messages.Count
+        Program.UI(Sub() b.PerformClick())
+        Return Program.Messages.Skip(shown).FirstOrDefault()
+    End Function
+
+    ' J39: stock and then money go from the account to its grey-market account; the positions and the
+    ' balance show what is left.
+    <Fact>
+    Public Sub StockAndMoneyGoToTheGreyMarketAccount()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 0)
+        Dim pos As ctlPositions = OpenTransfer("C1001")
+        Program.WaitFor(Function() fGreyTran.Visible AndAlso fGreyTran.cbbInAccount.Text = "C1001", "the transfer window")
+        Assert.Contains("5", Program.UI(Function() fGreyTran.cbbInStock.Items.Cast(Of String).ToArray()))
+        FillTransfer("5", "1600")
+        Assert.Equal({"5", "HSBC HOLDINGS", "400", "1,600", "196,900.00", "800,000.00"}, Program.UI(Function() {fGreyTran.labTransStockD.Text, fGreyTran.labGANStockNameD.Text, fGreyTran.labGANLotD.Text, fGreyTran.labQuantityD.Text, fGreyTran.labAmountD.Text, fGreyTran.labAvailableD.Text}))
+        Assert.Equal(ltranStockSuccess(1), Submit(fGreyTran.btnInSubmit))
+        Program.UI(Sub() pos.btnRefresh.PerformClick())
+        Program.WaitFor(Function() CStr(pos.c1fgPositions(1, 2)) = "2400", "the holding left")
+        Assert.Equal(2400, SATSws.GetNetQuantity("C1001", 5))
+
+        Program.UI(Sub() pos.btnTransferStock.PerformClick())
+        Program.WaitFor(Function() fGreyTran.Visible AndAlso fGreyTran.labACCodeD.Text = "C1001", "the transfer window again")
+        Program.UI(Sub() fGreyTran.txtMoney.Text = "100000")
+        Assert.Equal(ltranMoneySuccess(1), Submit(fGreyTran.btnTranMoney))
+        Program.UI(Sub() pos.btnRefresh.PerformClick())
+        Program.WaitFor(Function() CStr(pos.c1fgACInfo(4, 1)) = "400,000.00", "the balance left")
+        Assert.False(Program.UI(Function() fGreyTran.Visible))
+    End Sub
+
+    ' The grey market closed: the positions' button says so and opens nothing; closed while the window
+    ' is open, the transfer is refused with the same message and nothing moves.
+    <Fact>
+    Public Sub ClosedGreyMarketRefusesTheTransfer()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 0)
+        Feed("PFeeder", "STATUS", 1, "F")
+        Dim pos As ctlPositions = OpenTransfer("C1001")
+        Assert.Equal(lcyrirelMartNotReady(1), Program.Messages.Last())
+        Assert.False(Program.UI(Function() fGreyTran.Visible))
+
+        Feed("PFeeder", "STATUS", 1, "T")
+        Program.UI(Sub() pos.btnTransferStock.PerformClick())
+        FillTransfer("5", "400")
+        Feed("PFeeder", "STATUS", 1, "F")
+        Assert.Equal(lcyrirelMartNotReady(1), Submit(fGreyTran.btnInSubmit))
+        Assert.Equal(4000, SATSws.GetNetQuantity("C1001", 5))
+    End Sub
+
+    ' More than the holding less what is offered for sale is refused, and nothing moves.
+    <Fact>
+    Public Sub TransferOverTheHoldingIsRefused()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 0)
+        Assert.Matches("^\d+$", SATSws.InputOrder("C1001", "5", "A", "I", 400, 99.5, "AE01", "ae01", "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
+        OpenTransfer("C1001")
+        FillTransfer("5", "4000")
+        Assert.Equal(ltranStockFail(1), Submit(fGreyTran.btnInSubmit))
+        Assert.Equal(3600, SATSws.GetNetQuantity("C1001", 5))
+    End Sub
+
 End Class
