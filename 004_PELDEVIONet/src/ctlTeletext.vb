@@ -986,7 +986,7 @@ Public Class ctlTeletext
         Dim p As New Process()
         p.StartInfo.RedirectStandardOutput = False
         p.StartInfo.UseShellExecute = True
-        p.Start(Application.StartupPath & "\PELDEVIO.NET.exe", userID & "~:~" & SATSws.GetEncryptStr(userID))
+        p.Start(IO.Path.Combine(Application.StartupPath, "PELDEVIO.NET.exe"), userID & "~:~" & SATSws.GetEncryptStr(userID))
         p.Dispose()
     End Sub
 

@@ -514,7 +514,7 @@ Public Class frmSimple
         runNewFunctions.StartInfo.RedirectStandardOutput = False
         runNewFunctions.StartInfo.UseShellExecute = True
 
-        System.Diagnostics.Process.Start(Application.StartupPath & "\PELDEVIO.NET.exe", userID & "~:~" & SATSws.GetEncryptStr(userID))
+        System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "PELDEVIO.NET.exe"), userID & "~:~" & SATSws.GetEncryptStr(userID))
         runNewFunctions.Dispose()
     End Sub
 

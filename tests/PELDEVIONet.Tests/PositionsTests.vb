@@ -202,4 +202,112 @@ Public Class PositionsTests
         Assert.Equal(3600, SATSws.GetNetQuantity("C1001", 5))
     End Sub
 
+    ' J45: the quote panel's stock-options button starts OATS.exe beside the program with the user, a
+    ' token, the language and the quoted stock.
+    <Fact>
+    Public Sub StockOptionsButtonStartsOATS()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 0)
+        Program.UI(Sub()
+                       fFull.CtlTeletext1.setCode("700")
+                       fFull.CtlTeletext1.btnStockOption.PerformClick()
+                   End Sub)
+        Assert.Equal({Application.StartupPath & "\OATS.exe ae01~:~" & SATSws.GetEncryptStr("ae01") & "~:~1~:~700"}, Program.Started())
+    End Sub
+
+    ' J44: the quote panel's grey-market button (an AE's) starts a second PELDEVIO.NET.exe with the user
+    ' and a token, which logs in to the extended session by itself.
+    <Fact>
+    Public Sub GreyMarketButtonStartsTheExtendedSessionWindow()
+        If Program.InRunner() Then Return
+        Login("ae03", "pass03", 0)
+        Program.UI(Sub() fFull.CtlTeletext1.btnGreyMarket.PerformClick())
+        Assert.Equal({Path.Combine(Application.StartupPath, "PELDEVIO.NET.exe") & " ae03~:~" & SATSws.GetEncryptStr("ae03")}, Program.Started())
+    End Sub
+
+    ' Registers the Excel RealTime stand-in (its copy in the program's folder) where Windows keeps it.
+    Private Shared Sub RegisterExcelRealTime()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Program.Folder, "registry"))
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\Excel RealTime.exe").SetValue("Path", Path.Combine(Program.Folder, "ExcelRT"))
+    End Sub
+
+    ' The page frmAdvertisement shows, if it is open.
+    Private Shared Function Advert() As String
+        Return Program.UI(Function() Application.OpenForms.OfType(Of frmAdvertisement)().Select(Function(f) f.ieBrowser.Controls(0).Text).FirstOrDefault())
+    End Function
+
+    ' J46: without Excel RealTime installed its button shows the advert; once it is registered, the
+    ' button starts its launcher with the user.
+    <Fact>
+    Public Sub ExcelRealTimeButtonStartsTheRegisteredLauncher()
+        If Program.InRunner() Then Return
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Program.Folder, "registry"))
+        Login("ae01", "pass01", 0)
+        Program.UI(Sub() fFull.CtlTeletext1.btnExcelRT.PerformClick())
+        Assert.Equal("http://www.quotes.example/promotion/ATS_ExcelRT.html", Advert())
+
+        RegisterExcelRealTime()
+        Program.UI(Sub() fFull.CtlTeletext1.btnExcelRT.PerformClick())
+        Assert.Equal({Path.Combine(Program.Folder, "ExcelRT") & "\Launcher.exe -o PELDEVIO ae01"}, Program.Started())
+    End Sub
+
+    ' Without the full version the simple bar's Excel RealTime button shows the advert, installed or not.
+    <Fact>
+    Public Sub ExcelRealTimeNeedsTheFullVersion()
+        If Program.InRunner() Then Return
+        RegisterExcelRealTime()
+        Login("ae02", "pass02", 1)
+        Program.UI(Sub() fSimple.btnShortSell.PerformClick())
+        Assert.Equal("http://www.quotes.example/promotion/ATS_ExcelRT.html", Advert())
+    End Sub
+
+    ' The addresses the browser windows show, with their sizes.
+    Private Shared Function Pages() As String()
+        Return Program.UI(Function() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Text.StartsWith("http")).Select(Function(f) f.Text & " " & f.Width & "x" & f.Height).ToArray())
+    End Function
+
+    ' J47: the quote panel's foreign-stock and unit-trust buttons open their portals with the user's
+    ' ID and token or password, in the chosen language.
+    <Fact>
+    Public Sub PortalButtonsOpenThePagesWithTheUser()
+        If Program.InRunner() Then Return
+        Login("ae01", "pass01", 0)
+        Program.UI(Sub()
+                       fFull.CtlTeletext1.btnForeignStock.PerformClick()
+                       fFull.CtlTeletext1.btnUnitTrust.PerformClick()
+                   End Sub)
+        Assert.Equal({"https://www.trading.example/NewPortal/Fostock/SA/fs_ZH/index.asp?userid=ae01&password=" & encryptPassword & " 1150x800",
+                      "https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=ae01&password=pass01 900x700"}, Pages())
+        Assert.Equal(SATSws.GetEncryptStr("ae01"), encryptPassword)
+    End Sub
+
+    ' J44-J47 in simple mode: the bar starts the grey-market window, OATS.exe (for no stock) and Excel
+    ' RealTime, opens the portals with the user and shows the margin-ratio and research-notes windows.
+    <Fact>
+    Public Sub SimpleBarStartsTheProgramsAndOpensThePortals()
+        If Program.InRunner() Then Return
+        RegisterExcelRealTime()
+        Login("ae01", "pass01", 1)
+        Dim token As String = SATSws.GetEncryptStr("ae01")
+        Program.UI(Sub() fSimple.btnFutures.PerformClick())
+        Assert.Equal({Path.Combine(Application.StartupPath, "PELDEVIO.NET.exe") & " ae01~:~" & token}, Program.Started())
+        Program.UI(Sub() fSimple.btnPlacement.PerformClick())
+        Assert.Equal({Application.StartupPath & "\OATS.exe ae01~:~" & token & "~:~1~:~1"}, Program.Started())
+        Program.UI(Sub() fSimple.btnShortSell.PerformClick())
+        Assert.Equal({Path.Combine(Program.Folder, "ExcelRT") & "\Launcher.exe -o PELDEVIO ae01"}, Program.Started())
+
+        Program.UI(Sub()
+                       fSimple.btnFSTeletext.PerformClick()
+                       fSimple.btnUnitTrust.PerformClick()
+                       fSimple.btnECheck.PerformClick()
+                       fSimple.btnMRatio.PerformClick()
+                       fSimple.btnINotes.PerformClick()
+                   End Sub)
+        Assert.Equal({"https://www.broker.example/Trade/Fostock/SA/fs_ZH/index.asp?userid=ae01&password=" & token & " 1150x800",
+                      "https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=ae01&password=pass01 900x700",
+                      "http://www.cyberquote.com.hk/redirect.asp 640x480"}, Pages())
+        Assert.Equal({MARGIN_URL, NOTES_URL}, Program.UI(Function() {fSimpleMargin.AxWebBrowser1.Controls(0).Text, fSimpleINotes.AxWebBrowser1.Controls(0).Text}))
+        Assert.True(Program.UI(Function() fSimpleMargin.Visible AndAlso fSimpleINotes.Visible))
+    End Sub
+
 End Class

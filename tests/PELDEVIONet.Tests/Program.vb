@@ -27,8 +27,10 @@ Public Class Program
         Using server As New StandIn()
             Dim dir As String = StandIn.NewFolder()
             For Each folder As String In {StandIn.OutDir, AppDomain.CurrentDomain.BaseDirectory}
-                For Each f As String In Directory.GetFiles(folder)
-                    File.Copy(f, Path.Combine(dir, Path.GetFileName(f)), True)
+                For Each f As String In Directory.GetFiles(folder, "*", SearchOption.AllDirectories)
+                    Dim target As String = Path.Combine(dir, f.Substring(folder.TrimEnd("/"c).Length + 1))
+                    Directory.CreateDirectory(Path.GetDirectoryName(target))
+                    File.Copy(f, target, True)
                 Next
             Next
             Dim start As New ProcessStartInfo("mono", "PELDEVIONet.Tests.exe " & If(commandLine Is Nothing, "", commandLine(server))) With {.WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
@@ -59,7 +61,9 @@ Public Class Program
             Console.WriteLine("Messages shown: " & String.Join(" | ", Messages))
             code = 1
         End Try
-        ' Ends at once: Mono's finalizers of the forms' double buffers may throw at a normal exit.
+        ' Ends at once, and the programs it started with it: Mono's finalizers of the forms' double
+        ' buffers may throw at a normal exit.
+        endPrograms(startedPrograms())
         Console.Out.Flush()
         _exit(code)
     End Sub
@@ -174,6 +178,39 @@ Public Class Program
         UI(Sub() fMessage.btnConfirm.PerformClick())
         WaitFor(Function() fFull.Visible OrElse fSimple.Visible, "the trading window", 60)
     End Sub
+
+    ' The command lines (the program run by mono and its arguments, joined by spaces) of the programs
+    ' the program has started, once there is one; each is ended.
+    Public Shared Function Started() As String()
+        WaitFor(Function() startedPrograms().Length > 0, "a program started")
+        Dim programs() As String = startedPrograms()
+        Started = programs.Select(Function(d) String.Join(" ", proc(d, "cmdline").TrimEnd(Chr(0)).Split(Chr(0)).Skip(1))).ToArray()
+        endPrograms(programs)
+    End Function
+
+    ' The /proc folders of the programs started from this one (they have its PELDEVIO_PORT).
+    Private Shared Function startedPrograms() As String()
+        Dim mark As String = Chr(0) & "PELDEVIO_PORT=" & Environment.GetEnvironmentVariable("PELDEVIO_PORT") & Chr(0)
+        Dim self As String = CStr(Process.GetCurrentProcess().Id)
+        Return Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)) AndAlso Path.GetFileName(d) <> self AndAlso proc(d, "cmdline").Contains(".exe") AndAlso (Chr(0) & proc(d, "environ")).Contains(mark)).ToArray()
+    End Function
+
+    Private Shared Sub endPrograms(ByVal programs() As String)
+        For Each d As String In programs
+            Try
+                Process.GetProcessById(CInt(Path.GetFileName(d))).Kill()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
+    Private Shared Function proc(ByVal d As String, ByVal name As String) As String
+        Try
+            Return File.ReadAllText(Path.Combine(d, name))
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
 
     ' The errors the program has logged (its error log less the date line).
     Public Shared Function ErrorLog() As String()
