@@ -87,7 +87,8 @@ Public Class PositionsTests
     End Sub
 
     ' J33 in simple mode: the positions window shows the account and its holdings with their kept
-    ' remarks; a position click fills the simple ticket to sell the net quantity; a remark is saved.
+    ' remarks; a position click fills the simple ticket to sell the net quantity; the transfer button
+    ' opens the grey-market transfer of the account; a remark is saved.
     <Fact>
     Public Sub SimplePositionsShowTheAccountAndFillTheTicket()
         If Program.InRunner() Then Return
@@ -104,6 +105,8 @@ Public Class PositionsTests
 
         Program.UI(Sub() Click(pos.c1fgPositions, 1, 1))
         Assert.Equal({"C1002", "939", "A", "20,000"}, Program.UI(Function() {fSimpleOrder.cbbO1Account.Text, fSimpleOrder.txtO1Stock.Text, fSimpleOrder.txtO1Side.Text, fSimpleOrder.txtO1Quantity.Text}))
+        Program.UI(Sub() pos.btnTransferStock.PerformClick())
+        Program.WaitFor(Function() fGreyTran.Visible AndAlso fGreyTran.labACCodeD.Text = "C1002", "the grey-market transfer of the account")
         Program.UI(Sub()
                        Click(pos.c1fgPositions, 1, 5)
                        Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("s"c))
