@@ -7,6 +7,12 @@ cd "$(dirname "$0")/out" || exit 1
 export MONO_IOMAP=all
 # What Windows always has and the code expects: the registry key HKCU\Console.
 mkdir -p "$HOME/.mono/registry/CurrentUser/console"
+# What Windows has where Excel RealTime is installed: its App Paths key (HKLM), pointing at the
+# stand-in in out/ExcelRT (Mono keeps HKLM under MONO_REGISTRY_PATH, HKCU there too).
+export MONO_REGISTRY_PATH="$PWD/registry"
+key="$MONO_REGISTRY_PATH/LocalMachine/software/microsoft/windows/currentversion/app paths/excel realtime.exe"
+mkdir -p "$key" "$MONO_REGISTRY_PATH/CurrentUser/console"
+printf '<values>\n<value name="Path" type="string">%s</value>\n</values>\n' "$PWD/ExcelRT" > "$key/values.xml"
 
 mono StandInServer.exe &
 server=$!

@@ -1,15 +1,13 @@
 ' Stand-in server: the grey market ("Cyrirel Mart", the extended session): whether it is open and the
 ' stocks it trades, and the transfers of stock and money between an account and its grey-market
-' account. The grey-market holdings are the rows of data\greypositions.txt (accode, code, qty, cost),
-' the grey-market cash is kept in memory. The market is open until a control request sets another
-' status than "T": GET /feed?service=PFeeder&key=STATUS&fid=1&value=F (and value=T opens it again).
+' account. The grey-market holdings are the rows of data\greypositions.txt (accode, code, qty, cost);
+' money goes there through InputWithdrawMoney type "X" (clsOperations.Money.vb). The market is open
+' until a control request sets another status than "T":
+' GET /feed?service=PFeeder&key=STATUS&fid=1&value=F (and value=T opens it again).
 Imports System.Collections.Generic
 Imports System.Globalization
 
 Partial Public Class clsOperations
-
-    ' accode -> grey-market cash
-    Private Shared greyCash As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
 
     Private Function greyStatus() As String
         Return If(clsFeed.Value("PFeeder", "STATUS", 1), "T")
@@ -61,34 +59,6 @@ Partial Public Class clsOperations
         target("cost") = ((held * Val(target("cost")) + qty * Val(source("cost"))) / (held + qty)).ToString("0.000", CultureInfo.InvariantCulture)
         target("qty") = CStr(held + qty)
         source("qty") = CStr(CLng(source("qty")) - qty)
-    End Sub
-
-    ' Type "X" moves the amount of cash from the account to its grey-market account when asked in the
-    ' normal session, back when asked in the extended one, no more than the cash there is: "T", or "F"
-    ' refused. The other types are the money book's requests (moneyRequest), "F" where no part of this
-    ' class answers them.
-    Public Function InputWithdrawMoney(ByVal accode As String, ByVal amount As Double, ByVal withdrawtype As String, ByVal aecode As String, ByVal inputer As String, ByVal msgtext As String) As String
-        Dim reply As String = "F"
-        If withdrawtype <> "X" Then
-            moneyRequest(accode, amount, withdrawtype, aecode, inputer, msgtext, reply)
-            Return reply
-        End If
-        Dim a As Dictionary(Of String, String) = account(accode)
-        If a Is Nothing OrElse greyStatus() <> "T" OrElse amount <= 0 Then Return "F"
-        SyncLock greyCash
-            Dim grey As Double = 0
-            greyCash.TryGetValue(a("accode"), grey)
-            Dim toGrey As Boolean = Not ctx.Request.Url.AbsolutePath.StartsWith("/cyrirelats/", StringComparison.OrdinalIgnoreCase)
-            If amount > If(toGrey, Val(a("balance")), grey) Then Return "F"
-            greyCash(a("accode")) = grey + If(toGrey, amount, -amount)
-            For Each column As String In {"balance", "hkdbal"}
-                a(column) = (Val(a(column)) + If(toGrey, -amount, amount)).ToString("0.00", CultureInfo.InvariantCulture)
-            Next
-        End SyncLock
-        Return "T"
-    End Function
-
-    Partial Private Sub moneyRequest(ByVal accode As String, ByVal amount As Double, ByVal withdrawtype As String, ByVal aecode As String, ByVal inputer As String, ByVal msgtext As String, ByRef reply As String)
     End Sub
 
 End Class

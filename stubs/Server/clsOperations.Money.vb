@@ -22,7 +22,7 @@ Partial Public Class clsOperations
             Return reply
         End If
         Dim a As Dictionary(Of String, String) = account(accode)
-        If a Is Nothing OrElse If(clsFeed.Value("PFeeder", "STATUS", 1), "T") <> "T" OrElse amount <= 0 Then Return "F"
+        If a Is Nothing OrElse greyStatus() <> "T" OrElse amount <= 0 Then Return "F"
         Dim toGrey As Boolean = Not ctx.Request.Url.AbsolutePath.StartsWith("/cyrirelats/", StringComparison.OrdinalIgnoreCase)
         SyncLock clsMoneyBook.Requests
             If amount > If(toGrey, clsMoneyBook.Available(a, Nothing), clsMoneyBook.Grey(a("accode"))) Then Return "F"
