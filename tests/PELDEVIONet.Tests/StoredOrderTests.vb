@@ -131,7 +131,7 @@ Public Class StoredOrderTests
                        fSOrdAmend.rbtnAsk.Checked = True
                        fSOrdAmend.txtQty.Text = "8,000"
                    End Sub)
-        fFull.BeginInvoke(New Action(Sub() fSOrdAmend.cbDSI.Checked = True))
+        Program.Post(Sub() fSOrdAmend.cbDSI.Checked = True)
         Program.WaitFor(Function() Application.OpenForms.OfType(Of frmAgreement)().Any(Function(f) f.Visible), "the DSI notice")
         Program.UI(Sub() Application.OpenForms.OfType(Of frmAgreement)().First().btnAccept.PerformClick())
         Program.WaitFor(Function() fSOrdAmend.cbDSI.Checked, "the DSI tick")
