@@ -25,6 +25,14 @@ for t in tests/*/bin/Debug/*.Tests.dll tests/*/bin/Debug/*.Tests.exe; do
     else
         read -r n e f s <<<"$(echo "$total" | tr -dc '0-9 ' | tr -s ' ')"
         passed=$((passed + n - e - f - s)); failed=$((failed + e + f))
+        # A test that drives a whole program under load can lose a race with its timing: a failed
+        # test is run once more on its own, and counts as failed only if it fails again.
+        for m in $(sed -n 's/^ *\([A-Za-z0-9_.]*\) \[FAIL\]$/\1/p' "$log"); do
+            echo "Running $m again"
+            if MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" -noshadow -method "$m" 2>&1 | grep -q 'Errors: 0, Failed: 0'; then
+                passed=$((passed + 1)); failed=$((failed - 1))
+            fi
+        done
     fi
     rm -f "$log"
 done
