@@ -374,7 +374,9 @@ Partial Public Class ctlTrading
     ''' Rebuilds every book grid from cOrd, cIpoOrd, cMoneyOrd, cNextDayMoneyOrd and cSBLPosition
     ''' with the check box filters: ac keeps the account in txtAccount, my the orders this user
     ''' entered, dn the done ones (as in updateOrder, dn does not hide pending or outstanding
-    ''' orders). Runs on a pool thread and ends by replaying the updates buffered meanwhile.
+    ''' orders). Its callers start it on a pool thread, which hands it to the UI thread and waits:
+    ''' grids and labels changed from another thread corrupt Mono's drawing. It ends by replaying the
+    ''' updates buffered meanwhile.
     ''' </summary>
     Private Sub LStkFilterRows(ByVal ac As Boolean, ByVal my As Boolean, ByVal dn As Boolean)
         Dim accode As String = ""
@@ -382,6 +384,10 @@ Partial Public Class ctlTrading
         Dim grids() As C1FlexGrid = {c1fgLStkOutstanding, c1fgLStkPending, c1fgLStkComplete, _
             c1fgSBLOutstanding, c1fgSBLPending, c1fgSBLComplete, c1fgSBLPosition, c1fgIPOOutstanding, _
             c1fgIPOComplete, c1fgCashTrading, c1fgCashComplete, c1fgCashNextDayTrading}
+        If InvokeRequired Then
+            Invoke(New _LStkFilterRows(AddressOf LStkFilterRows), ac, my, dn)
+            Return
+        End If
         Try
             If ac Then accode = txtAccount.Text
             If my Then inputer = userID

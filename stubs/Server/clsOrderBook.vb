@@ -52,6 +52,8 @@ Public Class clsOrderBook
             o.number = 100001 + Orders.Count
             Orders.Add(o)
             publish(o, "INPUT_OK")
+            Dim reason As String = screen(o)
+            If reason <> "" Then reject(o, reason)
         End SyncLock
         Match(o.stock)
         Return o.number
@@ -126,5 +128,58 @@ Public Class clsOrderBook
             clsFeed.Publish("STKADV", key, 1, record)
         Next
     End Sub
+
+    ' Set while ReInputOrderConfirm takes an order the user has confirmed: Add does not hold it.
+    <ThreadStatic> Public Shared Confirming As Boolean
+
+    ' Why the back office stops a new order, else "": a limit order more than 10% away from the last
+    ' price is rejected (20651); a purchase over the account's buying power (balance, allowance and
+    ' loan limit in data\accounts.txt) is held until the user confirms it (9999).
+    Private Shared Function screen(ByVal o As clsOrder) As String
+        Dim last As Double = Val(clsFeed.Value("SEHKFeed", o.stock, 5))
+        If o.price <> 0 AndAlso Math.Abs(o.price - last) > last / 10 Then Return "20651 Price more than 10% away from the last price"
+        Dim a As Dictionary(Of String, String) = modData.Table("accounts").Find(Function(r) r("accode") = o.accode)
+        If Not Confirming AndAlso o.side = "B" AndAlso o.qty * If(o.price = 0, last, o.price) > Val(a("balance")) + Val(a("allowance")) + Val(a("loanlimit")) Then
+            Return "9999 Over the account's buying power: held until confirmed"
+        End If
+        Return ""
+    End Function
+
+    ' Rejects what is outstanding of the order, for the reason given.
+    Private Shared Sub reject(ByVal o As clsOrder, ByVal reason As String)
+        Dim qty As Long = o.Outstanding
+        o.msg = reason
+        o.rejectedQty += qty
+        publish(o, "REJECT", rejected:=qty)
+    End Sub
+
+    ' Cuts the order's outstanding quantity by qty (all of it at most), withdrawn by the user given;
+    ' False when nothing is outstanding.
+    Public Shared Function Cancel(ByVal o As clsOrder, ByVal qty As Long, ByVal by As String) As Boolean
+        SyncLock Orders
+            qty = Math.Min(qty, o.Outstanding)
+            If qty <= 0 Then Return False
+            o.reducedQty += qty
+            o.withdrawBy = by
+            publish(o, "CANCEL_OK", reduced:=qty)
+        End SyncLock
+        Return True
+    End Function
+
+    ' Gives the order a new price and a new outstanding quantity in whole lots, no more than it has,
+    ' then matches it; False for an increase or an order with nothing outstanding. The order's quantity
+    ' becomes what is done plus the new quantity, as in the modify record the client reads.
+    Public Shared Function Modify(ByVal o As clsOrder, ByVal price As Double, ByVal qty As Long, ByVal by As String, ByVal lot As Long) As Boolean
+        SyncLock Orders
+            If qty <= 0 OrElse qty > o.Outstanding OrElse qty Mod lot <> 0 OrElse price < 0 OrElse (price = 0) <> (o.price = 0) Then Return False
+            o.price = price
+            o.qty = o.doneQty + o.rejectedQty + qty
+            o.reducedQty = 0
+            o.withdrawBy = by
+            publish(o, "MODIFY_OK")
+        End SyncLock
+        Match(o.stock)
+        Return True
+    End Function
 
 End Class
