@@ -269,6 +269,9 @@ Partial Public Class ctlTrading
             ' landscape and margin settings above before printing.
             c1fgLStkComplete.PrintGrid(sHeader, PrintGridFlags.ActualSize Or PrintGridFlags.ShowPageSetupDialog, sHeader, sText)
 
+        Catch ex As Exception
+        Finally
+            ' Also after a failure: where there is no printer, Mono refuses the page settings.
             For i As Integer = 0 To c1fgLStkComplete.Cols.Count - 1
                 Try
                     ' Each saved width is written back after printing, so the printout widths
@@ -280,7 +283,6 @@ Partial Public Class ctlTrading
 
             ' Redraw turns back on only after all widths are restored, so the grid repaints once.
             c1fgLStkComplete.Redraw = True
-        Catch ex As Exception
         End Try
     End Sub
 
@@ -312,6 +314,8 @@ Partial Public Class ctlTrading
             c1fgLStkOutstanding.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
             c1fgLStkOutstanding.PrintGrid(sHeader, PrintGridFlags.ActualSize Or PrintGridFlags.ShowPageSetupDialog, sHeader, sText)
 
+        Catch ex As Exception
+        Finally
             For i As Integer = 0 To c1fgLStkOutstanding.Cols.Count - 1
                 Try
                     c1fgLStkOutstanding.Cols.Item(i).Width = aWidthH(i)
@@ -320,7 +324,6 @@ Partial Public Class ctlTrading
             Next
 
             c1fgLStkOutstanding.Redraw = True
-        Catch ex As Exception
         End Try
     End Sub
 
@@ -352,6 +355,8 @@ Partial Public Class ctlTrading
             c1fgIPOOutstanding.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
             c1fgIPOOutstanding.PrintGrid(sHeader, PrintGridFlags.ActualSize Or PrintGridFlags.ShowPageSetupDialog, sHeader, sText)
 
+        Catch ex As Exception
+        Finally
             For i As Integer = 0 To c1fgIPOOutstanding.Cols.Count - 1
                 Try
                     c1fgIPOOutstanding.Cols.Item(i).Width = aWidthH(i)
@@ -360,7 +365,6 @@ Partial Public Class ctlTrading
             Next
 
             c1fgIPOOutstanding.Redraw = True
-        Catch ex As Exception
         End Try
     End Sub
 
@@ -391,6 +395,8 @@ Partial Public Class ctlTrading
             c1fgIPOComplete.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
             c1fgIPOComplete.PrintGrid(sHeader, PrintGridFlags.ActualSize Or PrintGridFlags.ShowPageSetupDialog, sHeader, sText)
 
+        Catch ex As Exception
+        Finally
             For i As Integer = 0 To c1fgIPOComplete.Cols.Count - 1
                 Try
                     c1fgIPOComplete.Cols.Item(i).Width = aWidthH(i)
@@ -399,7 +405,6 @@ Partial Public Class ctlTrading
             Next
 
             c1fgIPOComplete.Redraw = True
-        Catch ex As Exception
         End Try
     End Sub
 
@@ -431,6 +436,8 @@ Partial Public Class ctlTrading
             c1fgCashTrading.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
             c1fgCashTrading.PrintGrid(sHeader, PrintGridFlags.ActualSize Or PrintGridFlags.ShowPageSetupDialog, sHeader, sText)
 
+        Catch ex As Exception
+        Finally
             For i As Integer = 0 To c1fgCashTrading.Cols.Count - 1
                 Try
                     c1fgCashTrading.Cols.Item(i).Width = aWidthH(i)
@@ -439,7 +446,6 @@ Partial Public Class ctlTrading
             Next
 
             c1fgCashTrading.Redraw = True
-        Catch ex As Exception
         End Try
     End Sub
 

@@ -33,6 +33,8 @@ Partial Public Class ctlTrading
             ' The page setup dialog opens first, so the margins and landscape setting above are
             ' only defaults the user can change.
             c1fgCashComplete.PrintGrid(eT, C1.Win.C1FlexGrid.PrintGridFlags.FitToPageWidth Or C1.Win.C1FlexGrid.PrintGridFlags.ShowPageSetupDialog, eT, sT)
+        Catch ex As Exception
+        Finally
             ' This puts back the saved widths so the printed layout does not stay on screen.
             For j = 0 To c1fgCashComplete.Cols.Count - 1
                 Try
@@ -41,7 +43,6 @@ Partial Public Class ctlTrading
                 End Try
             Next
             c1fgCashComplete.Redraw = True
-        Catch ex As Exception
         End Try
     End Sub
     ''' <summary>

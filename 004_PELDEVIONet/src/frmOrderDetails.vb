@@ -514,10 +514,9 @@ Partial Public Class frmOrderDetails
             c1fgMain.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
 
             c1fgMain.PrintGrid(fTitle, PrintGridFlags.ShowPageSetupDialog, fTitle, bTitle)
-
-            c1fgMain.Redraw = True
         Catch ex As Exception
-
+        Finally
+            c1fgMain.Redraw = True
         End Try
     End Sub
     Private Sub PrintWorkerCallback(ByVal result As System.IAsyncResult)

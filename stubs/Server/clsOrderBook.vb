@@ -132,12 +132,12 @@ Public Class clsOrderBook
     ' Set while ReInputOrderConfirm takes an order the user has confirmed: Add does not hold it.
     <ThreadStatic> Public Shared Confirming As Boolean
 
-    ' Why the back office stops a new order, else "": a limit order more than 10% away from the last
+    ' Why the back office stops a new order, else "": a limit order more than 50% away from the last
     ' price is rejected (20651); a purchase over the account's buying power (balance, allowance and
     ' loan limit in data\accounts.txt) is held until the user confirms it (9999).
     Private Shared Function screen(ByVal o As clsOrder) As String
         Dim last As Double = Val(clsFeed.Value("SEHKFeed", o.stock, 5))
-        If o.price <> 0 AndAlso Math.Abs(o.price - last) > last / 10 Then Return "20651 Price more than 10% away from the last price"
+        If o.price <> 0 AndAlso Math.Abs(o.price - last) > last / 2 Then Return "20651 Price more than 50% away from the last price"
         Dim a As Dictionary(Of String, String) = modData.Table("accounts").Find(Function(r) r("accode") = o.accode)
         If Not Confirming AndAlso o.side = "B" AndAlso o.qty * If(o.price = 0, last, o.price) > Val(a("balance")) + Val(a("allowance")) + Val(a("loanlimit")) Then
             Return "9999 Over the account's buying power: held until confirmed"
