@@ -837,6 +837,9 @@ Module modGlobal
             Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Console", True).SetValue("LoadConIme", 0)
 
             SATSws = New rm.StockRM
+            ' Without "Expect: 100-continue": Mono's request can miss the answer that follows the
+            ' 100 Continue and wait for ever.
+            System.Net.ServicePointManager.Expect100Continue = False
             If IsNothing(tmrHeartbeat) Then
                 tmrHeartbeat = New Timers.Timer(60000)
                 tmrHeartbeat.AutoReset = True
