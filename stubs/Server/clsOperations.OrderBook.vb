@@ -22,7 +22,7 @@ Partial Public Class clsOperations
         Dim o As clsOrderBook.clsOrder = bookOrder(order_no)
         If o Is Nothing OrElse Not session.userID.Equals(ModifyBy, StringComparison.OrdinalIgnoreCase) Then Return False
         Dim lot As Long = CLng(modData.Table("securities").Find(Function(r) r("code") = o.stock)("lot"))
-        Return clsOrderBook.Modify(o, newPrice, newQty, session.userID, lot)
+        Return clsOrderBook.Modify(o, newPrice, newQty, ModifyBy, lot)
     End Function
 
     ' Withdraws reduceQty of an order's outstanding quantity (all of it at most), by the user logged in;
@@ -30,7 +30,7 @@ Partial Public Class clsOperations
     Public Function CancelOrder(ByVal order_no As Long, ByVal reduceQty As Long, ByVal withdrawby As String, ByVal ref1 As Long, ByVal ref2 As Long, ByVal usercode As String) As Boolean
         Dim o As clsOrderBook.clsOrder = bookOrder(order_no)
         If o Is Nothing OrElse Not session.userID.Equals(withdrawby, StringComparison.OrdinalIgnoreCase) Then Return False
-        Return clsOrderBook.Cancel(o, reduceQty, session.userID)
+        Return clsOrderBook.Cancel(o, reduceQty, withdrawby)
     End Function
 
     ' An order the user confirms after the back office held it: taken as InputOrder takes it, but not
