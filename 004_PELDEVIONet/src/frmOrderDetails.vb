@@ -55,10 +55,9 @@ Partial Public Class frmOrderDetails
         cbInputer.Checked = False
         cbStock.Checked = False
         actionLock = False
-        ' FilterOrders runs through BeginInvoke on the delegate, and postFilterOrders calls
-        ' EndInvoke on that same delegate to complete the call.
-        Dim fo As New _FilterOrders(AddressOf FilterOrders)
-        fo.BeginInvoke(AddressOf postFilterOrders, fo)
+        ' On this thread, as the check boxes filter: the grid and labels changed from a pool
+        ' thread corrupt Mono's drawing.
+        FilterOrders()
     End Sub
 
 

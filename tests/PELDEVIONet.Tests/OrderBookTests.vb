@@ -328,7 +328,7 @@ Public Class OrderBookTests
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 1, "the held order")
         Program.WaitFor(Function() Program.Messages.Any(Function(m) m.StartsWith(lorderRejected(0))), "the reject message")
         Click(book.c1fgLStkComplete, RowOf(book.c1fgLStkComplete, held), 0, twice:=True)
-        Program.WaitFor(Function() fOrdResubmit.Visible AndAlso Not fOrdResubmit.txtPrice.Visible, "the confirmation")
+        Program.WaitFor(Function() fOrdResubmit.Visible AndAlso fOrdResubmit.Enabled AndAlso Not fOrdResubmit.txtPrice.Visible, "the confirmation")
         Program.UI(Sub() fOrdResubmit.btnConfirm.PerformClick())
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 2, "the confirmed order done")
         Assert.StartsWith("939|" & lbid(0) & "|7.12|20000|20000|0|C1002|", Rows(book.c1fgLStkComplete)(0))
@@ -337,7 +337,7 @@ Public Class OrderBookTests
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 3, "the rejected order")
         Feed("SEHKFeed", "5", 5, "150.00")
         Click(book.c1fgLStkComplete, RowOf(book.c1fgLStkComplete, rejected), 0, twice:=True)
-        Program.WaitFor(Function() fOrdResubmit.Visible AndAlso fOrdResubmit.txtPrice.Visible, "the resubmission")
+        Program.WaitFor(Function() fOrdResubmit.Visible AndAlso fOrdResubmit.Enabled AndAlso fOrdResubmit.txtPrice.Visible, "the resubmission (once the reject message is answered)")
         Program.UI(Sub()
                        fOrdResubmit.txtPrice.Text = "160"
                        fOrdResubmit.txtQuantity.Text = "400"
