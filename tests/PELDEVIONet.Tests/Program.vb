@@ -51,9 +51,7 @@ Public Class Program
     ' In the test's own program: runs the test named by the runner and ends with its outcome.
     Public Shared Sub Main()
         Dim name() As String = Environment.GetEnvironmentVariable(TEST_VARIABLE).Split(" "c)
-        ' What PELDEVIO.NET.exe.config sets: the proxy, here the test's own server, and no 100-continue.
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Environment.GetEnvironmentVariable("PELDEVIO_PORT"), True)
-        ServicePointManager.Expect100Continue = False
         Dim code As Integer = 0
         Try
             Dim t As Type = Type.GetType(name(0))
