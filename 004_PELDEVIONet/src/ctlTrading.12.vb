@@ -73,9 +73,9 @@ Partial Public Class ctlTrading
             If _grd.RowSel < _grd.Rows.Fixed OrElse _
                 _grd.RowSel >= _grd.Rows.Count Then Return
 
-            Dim _accode As String = CStr(_grd.Item(_grd.RowSel, 0))
-            Dim _stkcode As String = CStr(_grd.Item(_grd.RowSel, 1))
-            Dim _quantity As Long = CLng(_grd.Item(_grd.RowSel, 2))
+            Dim _accode As String = CStr(_grd.Item(_grd.RowSel, 6))
+            Dim _stkcode As String = CStr(_grd.Item(_grd.RowSel, 0))
+            Dim _quantity As Long = CLng(_grd.Item(_grd.RowSel, 4))
 
 
             ' Rows here carry no bpmove column value, so zero is passed.

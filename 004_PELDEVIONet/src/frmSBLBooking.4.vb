@@ -228,7 +228,6 @@ Partial Public Class frmSBLBooking
         Try
             c1fgSBLCollateral.Redraw = False
             c1fgSBLCollateral.Rows.Count = c1fgSBLCollateral.Rows.Fixed
-            cbbInStock.Items.Clear()
             updateLoadingText(labI, 2)
             ' With no SBL account, temp stays empty and the header check below skips every row.
             If SBLAcct IsNot Nothing Then
@@ -277,11 +276,6 @@ Partial Public Class frmSBLBooking
                         r.Item(4) = reply(6 + i)
                     Next
                 End If
-            End If
-            If cbbInStock.Items.Count > 0 Then
-                cbbInStock.SelectedIndex = 0
-            Else
-                cbbInStock.SelectedIndex = -1
             End If
             c1fgSBLCollateral.Redraw = True
         Catch ex As Exception

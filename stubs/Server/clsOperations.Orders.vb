@@ -28,7 +28,7 @@ Partial Public Class clsOperations
         If side = "A" AndAlso qty > GetNetQuantity(accode, CInt(sctycode)) AndAlso dsi <> "T" AndAlso Not (shortSell = "Y" AndAlso CheckSBLAcct(accode) = "Y") Then Return "side_err"
         If qty <= 0 OrElse qty Mod CLng(s("lot")) <> 0 OrElse price < 0 OrElse (price = 0) <> (type = "A") Then Return "misc_err"
         Return CStr(clsOrderBook.Add(New clsOrderBook.clsOrder With {.accode = a("accode"), .stock = sctycode, .side = side, .qty = qty, .price = price, _
-            .aecode = a("aecode"), .inputer = session.userID, .inputMsgRef = If(shortSell = "Y", "Y", "")}))
+            .aecode = a("aecode"), .inputer = session.userID, .inputMsgRef = sblMark(a("accode"), sctycode, side, qty, price, shortSell, dsi)}))
     End Function
 
     ' The order book of the user, 100 records a page: those after input number inputNo (0 first, then

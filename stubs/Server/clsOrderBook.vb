@@ -29,7 +29,7 @@ Public Class clsOrderBook
         Public aecode As String
         Public inputer As String
         Public withdrawBy As String = ""
-        ' "Y" for a short sell
+        ' "Y" for a short sell, "B" for a buy-back or resell of borrowed stock (clsOperations.sblMark)
         Public inputMsgRef As String = ""
 
         Public ReadOnly Property Outstanding As Long
