@@ -247,6 +247,7 @@ Partial Public Class frmSBLBooking
     End Sub
 
     Private Sub postSetSBLAccountCallback()
+        If InvokeRequired Then Me.Invoke(New _postSetSBLAccountCallback(AddressOf postSetSBLAccountCallback)) : Exit Sub
         ' Returns early when the form's handle does not exist yet, since there would be no
         ' controls to fill.
         If Not Me.Created Then
@@ -324,8 +325,9 @@ Partial Public Class frmSBLBooking
         End Try
     End Sub
     ''' <summary>
-    ''' Starts the five refreshes asynchronously on thread-pool threads. They run side by side in no
-    ''' fixed order, so none of them may rely on another having finished. Each delegate is passed as
+    ''' Starts the five refreshes asynchronously on thread-pool threads; each does its work on the
+    ''' form's thread (under Mono controls take changes from their own thread only), in no fixed
+    ''' order, so none of them may rely on another having finished. Each delegate is passed as
     ''' its own AsyncState so that its end callback can cast it back and call EndInvoke.
     ''' </summary>
     Public Sub setSBLAccountCallback()

@@ -70,6 +70,7 @@ Partial Public Class frmSBLBooking
     End Sub
 
     Public Sub UpdateSBL()
+        If InvokeRequired Then Me.Invoke(New _UpdateSBL(AddressOf UpdateSBL)) : Exit Sub
         Dim temp As String = ""
         Dim labI As Integer = 0
         Dim reply() As String
@@ -116,11 +117,12 @@ Partial Public Class frmSBLBooking
         Finally
             Dim callBack As _PostUpdateSBLCallback
             callBack = New _PostUpdateSBLCallback(AddressOf PostUpdateSBLCallback)
-            ' Runs the post callback on the UI thread and blocks this worker until it finishes.
-            Me.EndInvoke(Me.BeginInvoke(callBack))
+            ' Runs the post callback (on the UI thread, where this load runs).
+            Me.Invoke(callBack)
         End Try
     End Sub
     Public Sub UpdateSBLCallback(ByVal iResult As IAsyncResult)
+        If InvokeRequired Then Me.Invoke(New AsyncCallback(AddressOf UpdateSBLCallback), iResult) : Exit Sub
         Try
             labLoading.ForeColor = Drawing.Color.Green
             labLoading.Text = lloaded(langCode)
@@ -151,6 +153,7 @@ Partial Public Class frmSBLBooking
     ''' records (account, stock, quantity, price, status, order number) for all the user's accounts.
     ''' </summary>
     Public Sub UpdateSBLPosition()
+        If InvokeRequired Then Me.Invoke(New _UpdateSBLPosition(AddressOf UpdateSBLPosition)) : Exit Sub
         Dim temp As String = ""
         Dim labI As Integer = 0
         Dim reply() As String
@@ -193,11 +196,12 @@ Partial Public Class frmSBLBooking
             c1fgPositionAvil.Redraw = True
             Dim callBack As _PostUpdateSBLPositionCallback
             callBack = New _PostUpdateSBLPositionCallback(AddressOf PostUpdateSBLPositionCallback)
-            Me.EndInvoke(Me.BeginInvoke(callBack))
+            Me.Invoke(callBack)
         End Try
     End Sub
 
     Public Sub UpdateSBLPositionCallback(ByVal iResult As IAsyncResult)
+        If InvokeRequired Then Me.Invoke(New AsyncCallback(AddressOf UpdateSBLPositionCallback), iResult) : Exit Sub
         Try
             labCancelLoading.ForeColor = Drawing.Color.Green
             labCancelLoading.Text = lloaded(langCode)
@@ -220,6 +224,7 @@ Partial Public Class frmSBLBooking
     End Sub
 
     Public Sub UpdateSBLCollateral()
+        If InvokeRequired Then Me.Invoke(New _UpdateSBLCollateral(AddressOf UpdateSBLCollateral)) : Exit Sub
         Dim temp As String = ""
         Dim labI As Integer = 0
         Dim reply() As String
@@ -283,10 +288,11 @@ Partial Public Class frmSBLBooking
         Finally
             Dim callBack As _PostUpdateSBLCollateralCallback
             callBack = New _PostUpdateSBLCollateralCallback(AddressOf PostUpdateSBLCollateralCallback)
-            Me.EndInvoke(Me.BeginInvoke(callBack))
+            Me.Invoke(callBack)
         End Try
     End Sub
     Public Sub UpdateSBLCollateralCallback(ByVal iResult As IAsyncResult)
+        If InvokeRequired Then Me.Invoke(New AsyncCallback(AddressOf UpdateSBLCollateralCallback), iResult) : Exit Sub
         Try
             labColLoading.ForeColor = Drawing.Color.Green
             labColLoading.Text = lloaded(langCode)
@@ -302,6 +308,7 @@ Partial Public Class frmSBLBooking
     End Sub
 
     Public Sub UpdateCombinePosition()
+        If InvokeRequired Then Me.Invoke(New _UpdateCombinePosition(AddressOf UpdateCombinePosition)) : Exit Sub
         Dim labI As Integer = 0
 
         ' Without an SBL account the grid is only cleared. No loading text is shown and no post
@@ -407,11 +414,12 @@ Partial Public Class frmSBLBooking
 
         Dim callBack As _PostUpdateCombinePositionCallback
         callBack = New _PostUpdateCombinePositionCallback(AddressOf PostUpdateCombinePositionCallback)
-        Me.EndInvoke(Me.BeginInvoke(callBack))
+        Me.Invoke(callBack)
 
     End Sub
 
     Public Sub UpdateCombinePositionCallback(ByVal iResult As IAsyncResult)
+        If InvokeRequired Then Me.Invoke(New AsyncCallback(AddressOf UpdateCombinePositionCallback), iResult) : Exit Sub
         Try
 
             labPosLoading.ForeColor = Drawing.Color.Green

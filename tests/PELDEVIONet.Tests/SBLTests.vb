@@ -52,13 +52,15 @@ Public Class SBLTests
                    End Sub)
     End Sub
 
-    ' Refreshes the combined positions until the stock's row is as given, then double-clicks its
+    ' Refreshes the combined positions (every two seconds) until the stock's row is as given, then double-clicks its
     ' column (1 booked: short sell, 2 short sold: buy back, 3 bought back: resell) and sends the order.
     Private Shared Sub SBLOrder(ByVal row As String, ByVal col As Integer, ByVal price As String, ByVal qty As String)
         Dim grid As C1FlexGrid = fSBLBooking.c1fgCombinePosition
         Program.UI(Sub() fSBLBooking.tabMain.SelectedTab = fSBLBooking.tpPosition)
+        Dim polls As Integer = 0
         Program.WaitFor(Function()
-                            If fSBLBooking.btnPosRefresh.Enabled Then fSBLBooking.btnPosRefresh.PerformClick()
+                            polls += 1
+                            If polls Mod 20 = 1 Then fSBLBooking.btnPosRefresh.PerformClick()
                             Return grid.Rows.Count = 2 AndAlso String.Join("|", Enumerable.Range(0, 4).Select(Function(c) CStr(grid(1, c)))) = row
                         End Function, "the combined position " & row)
         DoubleClick(grid, 1, col)
