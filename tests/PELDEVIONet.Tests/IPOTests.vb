@@ -37,11 +37,6 @@ Public Class IPOTests
         Dealer.CheckLogin("dl01", "pass04", "DEALER-PC")
     End Function
 
-    ' The rows of a grid from its first data row: the text of each cell, joined by "|".
-    Private Shared Function Rows(ByVal grid As C1FlexGrid) As String()
-        Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
-    End Function
-
     ' A double-click on the first application of the IPO tab, as a user's.
     Private Shared Sub DoubleClick(ByVal grid As C1FlexGrid)
         Program.UI(Sub()
@@ -87,7 +82,7 @@ Public Class IPOTests
         Program.WaitFor(Function() ipoTab.Rows.Count = ipoTab.Rows.Fixed + 2, "the application in the IPO tab")
 
         Assert.Equal(lipoOrderSuccess(1), Program.Messages.Last())
-        Assert.Equal({"C1001|CHAN TAI MAN|6688|500|N|95%Margin|6,464.50|4.20%", "C1002|WONG SIU MING|6688|1,000|F|FULL|12,928.99|0.00%"}, Rows(ipoTab).Select(Function(r) String.Join("|", r.Split("|"c).Take(8))).ToArray())
+        Assert.Equal({"C1001|CHAN TAI MAN|6688|500|N|95%Margin|6,464.50|4.20%", "C1002|WONG SIU MING|6688|1,000|F|FULL|12,928.99|0.00%"}, Program.Rows(ipoTab).Select(Function(r) String.Join("|", r.Split("|"c).Take(8))).ToArray())
         Assert.Equal("Turnover: 19,393 (2)", Program.UI(Function() fFull.CtlTrading1.labIPOTurnover.Text))
     End Sub
 
@@ -119,7 +114,7 @@ Public Class IPOTests
 
         Assert.Equal(lipoOrderSuccess(1), Program.Messages.Last())
         Assert.False(Program.UI(Function() fIPOResubmit.Visible))
-        Assert.StartsWith("C1001|CHAN TAI MAN|6688|400,000|N|95%Margin|5,171,594.24|", Rows(ipoTab)(0))
+        Assert.StartsWith("C1001|CHAN TAI MAN|6688|400,000|N|95%Margin|5,171,594.24|", Program.Rows(ipoTab)(0))
     End Sub
 
     ' J36: a double-click on an application opens it; Amend changes its quantity and pay type, Withdraw
@@ -143,7 +138,7 @@ Public Class IPOTests
                    End Sub)
         Program.WaitFor(Function() CStr(ipoTab(ipoTab.Rows.Fixed, 3)) = "5,000", "the amended application")
 
-        Assert.StartsWith("C1002|WONG SIU MING|6688|5,000|F|FULL|64,644.93|", Rows(ipoTab)(0))
+        Assert.StartsWith("C1002|WONG SIU MING|6688|5,000|F|FULL|64,644.93|", Program.Rows(ipoTab)(0))
         Assert.Equal("Turnover: 64,645 (1)", Program.UI(Function() fFull.CtlTrading1.labIPOTurnover.Text))
         DoubleClick(ipoTab)
         Program.UI(Sub() fIPOChange.btnWithdraw.PerformClick())

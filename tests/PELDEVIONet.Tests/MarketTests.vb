@@ -1,23 +1,9 @@
-Imports System.Net
-Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
 ' The market-data screens (jobs J27-J32): teletext, watch lists, warrants, futures and the index bar,
 ' the chart, news; and the rules they rest on. Prices are moved with the feed's control request.
 Public Class MarketTests
-
-    ' Raises a control's event as the user's mouse or key does (its protected On<Event> method).
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
-    ' Moves a market value, as GET /feed?service=&key=&fid=&value= does.
-    Private Shared Sub Feed(ByVal service As String, ByVal key As String, ByVal fid As Integer, ByVal value As String)
-        Using w As New WebClient()
-            w.DownloadString(String.Format("http://127.0.0.1:{0}/feed?service={1}&key={2}&fid={3}&value={4}", Environment.GetEnvironmentVariable("PELDEVIO_PORT"), service, key, fid, Uri.EscapeDataString(value)))
-        End Using
-    End Sub
 
     ' Starts with English texts and the CONFIG files given (the others empty) and logs in.
     Private Shared Sub LoginInEnglish(ByVal ParamArray defines() As String)
@@ -39,19 +25,19 @@ Public Class MarketTests
         Dim tele As ctlTeletext = fFull.CtlTeletext1
         Program.UI(Sub()
                        tele.txtTeleCode.Text = "5"
-                       Raise(tele.txtTeleCode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                       Program.Raise(tele.txtTeleCode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                    End Sub)
         Program.WaitFor(Function() tele.labTeleName.Text = "HSBC HOLDINGS" AndAlso CStr(tele.c1fgTeleBroker(1, 0)) = "6825" AndAlso fFull.CtlOrder1.txtPrice.Text = "98.45", "the quote of 5 and its last price in the ticket")
         Assert.Equal({"98.45", "+0.55", "400"}, Program.UI(Function() {tele.c1fgTeleStatic(ctlTeletext.NOMINAL_ROW, 1), tele.c1fgTeleStatic(ctlTeletext.CHANGE_ROW, 1), tele.c1fgTeleStatic(ctlTeletext.LOT_ROW, 1)}))
         Assert.Equal({"182400", "(12)", "4088"}, Program.UI(Function() {tele.c1fgTeleBest(0, 0), tele.c1fgTeleBest(0, 1), tele.c1fgTeleBroker(1, 5)}))
 
-        Program.UI(Sub() Raise(tele.labTeleBestB, "OnClick", EventArgs.Empty))
+        Program.UI(Sub() Program.Raise(tele.labTeleBestB, "OnClick", EventArgs.Empty))
         Assert.Equal({"5", "98.40", "400"}, Program.UI(Function() {fFull.CtlOrder1.txtStock.Text, fFull.CtlOrder1.txtPrice.Text, fFull.CtlOrder1.txtQty.Text}))
 
         Dim styles As New Dictionary(Of String, CellStyle)
         AddHandler tele.c1fgTeleBroker.OwnerDrawCell, Sub(s, e) styles(e.Text) = e.Style
         Program.UI(Sub()
-                       Raise(tele.c1fgTeleBroker, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+                       Program.Raise(tele.c1fgTeleBroker, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
                        tele.btnAdd.PerformClick()
                        tele.c1fgHLBrokerList(tele.c1fgHLBrokerList.Rows.Count - 1, 0) = 1799
                        tele.btnConfirm.PerformClick()
@@ -96,7 +82,7 @@ Public Class MarketTests
         Assert.Equal({3, "700", "300", "2"}, Program.UI(Function() New Object() {pf.c1fgMain.Rows.Count, CStr(pf.c1fgMain(1, 1)), CStr(pf.c1fgMain(1, 11)), CStr(pf.c1fgMain(1, 0))}))
         Program.UI(Sub()
                        pf.c1fgMain.Select(1, 5)
-                       Raise(pf.c1fgMain, "OnClick", EventArgs.Empty)
+                       Program.Raise(pf.c1fgMain, "OnClick", EventArgs.Empty)
                    End Sub)
         Assert.Equal({"700", "511.50", "300", "700"}, Program.UI(Function() {fFull.CtlOrder1.txtStock.Text, fFull.CtlOrder1.txtPrice.Text, fFull.CtlOrder1.txtQty.Text, fFull.CtlTeletext1.getCode()}))
     End Sub
@@ -111,7 +97,7 @@ Public Class MarketTests
         Program.UI(Sub()
                        fFull.tabMain.SelectedTab = fFull.tpWarrant
                        w.cbbStkCode.Text = "700"
-                       Raise(w.cbbStkCode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                       Program.Raise(w.cbbStkCode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                    End Sub)
         Program.WaitFor(Function() w.c1fgWarrant.Rows.Count = 2 AndAlso Val(w.c1fgWarrant(1, 4)) = 0.155 AndAlso Val(w.c1fgUnderlying(1, 2)) = 512, "the warrants of 700")
         Assert.Equal({"13579", "560.00", "100", "09/28/2027", "TENCENT"}, Program.UI(Function() {CStr(w.c1fgWarrant(1, 0)), CStr(w.c1fgWarrant(1, 1)), CStr(w.c1fgWarrant(1, 2)), CStr(w.c1fgWarrant(1, 3)), CStr(w.c1fgUnderlying(1, 1))}))
@@ -130,7 +116,7 @@ Public Class MarketTests
         Assert.Equal({"16001", "16002", "16003", "16004", "16005", "16006", "16007"}, Program.UI(Function() Enumerable.Range(1, w.c1fgWarrant.Rows.Count - 1).Select(Function(r) CStr(w.c1fgWarrant(r, 0))).ToArray()))
         Program.UI(Sub()
                        w.c1fgWarrant.Select(3, 0)
-                       Raise(w.c1fgWarrant, "OnClick", EventArgs.Empty)
+                       Program.Raise(w.c1fgWarrant, "OnClick", EventArgs.Empty)
                    End Sub)
         Program.WaitFor(Function() fFull.CtlTeletext1.labTeleName.Text = "XY-HSI @EC2704A", "the warrant's quote")
     End Sub
@@ -179,19 +165,19 @@ Public Class MarketTests
 
         Program.UI(Sub()
                        fu.cbbComm.SelectedItem = "HS"
-                       Raise(fu.cbbComm, "OnSelectionChangeCommitted", EventArgs.Empty)
+                       Program.Raise(fu.cbbComm, "OnSelectionChangeCommitted", EventArgs.Empty)
                    End Sub)
         Assert.Equal({"12/", "01/", "03/", "06/"}, Program.UI(Function() fu.cbbMonth.Items.Cast(Of String).Select(Function(m) m.Substring(0, 3)).ToArray()))
         Program.UI(Sub()
                        fu.cbbMonth.SelectedIndex = 1
-                       Raise(fu.cbbMonth, "OnSelectionChangeCommitted", EventArgs.Empty)
+                       Program.Raise(fu.cbbMonth, "OnSelectionChangeCommitted", EventArgs.Empty)
                    End Sub)
         Program.WaitFor(Function() Val(fu.c1fgDepth(2, 0)) = 33 AndAlso fFull.Text.EndsWith("HSIF7:25860"), "the depth of HSIF7")
         Assert.Equal({25860, 25770, 25859, 25860, 16, 10}, Program.UI(Function() {Val(fu.c1fgDetails(1, 0)), Val(fu.c1fgDetails(1, 1)), Val(fu.c1fgDepth(1, 4)), Val(fu.c1fgDepth(1, 5)), Val(fu.c1fgDepth(2, 4)), Val(fu.c1fgDepth(2, 5))}))
 
-        Feed("HKFEFeed", "HSIF7", 11, "25880")
+        Program.Feed("HKFEFeed", "HSIF7", 11, "25880")
         Program.WaitFor(Function() Val(fu.c1fgDetails(1, 0)) = 25880 AndAlso Val(fu.c1fgList(3, 1)) = 25880 AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new price of HSIF7")
-        Feed("HKFEFeed", "HSI_INDEX", 11, "25612.5")
+        Program.Feed("HKFEFeed", "HSI_INDEX", 11, "25612.5")
         Program.WaitFor(Function() fFull.Text.Contains("HSI:25,613(-100)     HHI:9,205(+44)     Turnover:128,456M") AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new HSI with the turnover")
     End Sub
 
@@ -217,7 +203,7 @@ Public Class MarketTests
         Assert.Equal(Math.Min(61, CInt(Now.TimeOfDay.TotalMinutes) + 1), Candles(g).Count)
         Assert.Equal("HSI_INDEX", Program.UI(Function() g.AxTChart.Header.Text(0)))
 
-        Feed("HKFEFeed", "HSI_INDEX", 11, "25990")
+        Program.Feed("HKFEFeed", "HSI_INDEX", 11, "25990")
         Program.WaitFor(Function() g.AxTChart.Series(0).asCandle.CloseValues.Value(g.AxTChart.Series(0).Count - 1) = 25990, "the new index in the last candle")
         Assert.Equal(25990, CDbl(Candles(g).Last()(2)))
     End Sub
@@ -229,7 +215,7 @@ Public Class MarketTests
         If Program.InRunner() Then Return
         LoginInEnglish()
         For i As Integer = 1 To 25
-            Feed("HKFEFeed", "HSI_INDEX", 11, If(i = 3, "26000", If(i = 23, "25500", CStr(25800 + i))))
+            Program.Feed("HKFEFeed", "HSI_INDEX", 11, If(i = 3, "26000", If(i = 23, "25500", CStr(25800 + i))))
         Next
         Dim g As ctlGraph = fFull.CtlGraph1
         Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpChart)
@@ -276,7 +262,7 @@ Public Class MarketTests
         AddHandler pf.c1fgMain.OwnerDrawCell, Sub(s, e) If e.Row = 1 AndAlso e.Col = 4 Then mark = e.Style
         Program.UI(Sub() pf.btnShow1.PerformClick())
         For Each m As String() In {({"98.45", "+0.56%", "Up"}), ({"97.90", "+0.00%", "NoChange"}), ({"96.00", "-1.94%", "Down"})}
-            Feed("SEHKFeed", "5", 5, m(0))
+            Program.Feed("SEHKFeed", "5", 5, m(0))
             Program.WaitFor(Function() CStr(pf.c1fgMain(1, 4)) = m(1), "the change " & m(1))
             Program.UI(Sub() pf.c1fgMain.Refresh())
             Assert.Same(pf.c1fgMain.Styles(m(2)), mark)

@@ -59,11 +59,6 @@ Public Class MoneyTests
         Program.WaitFor(Function() fMoneyCancel.Visible, "the amend form")
     End Sub
 
-    ' The rows of a grid from its first data row: the text of each cell, joined by "|".
-    Private Shared Function Rows(ByVal grid As C1FlexGrid) As String()
-        Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
-    End Function
-
     ' J37: a withdrawal to the bank on file and a next-day transfer to a futures account (from the day
     ' after the server's date) show in the Cash tab; of the stored requests (STOREDM.CFG, Store), one is
     ' removed, the other sent from the stored list and comes to the tab on the feed.
@@ -74,26 +69,26 @@ Public Class MoneyTests
         Dim book As ctlTrading = fFull.CtlTrading1
         Request("C1002", "30000")
         Assert.Equal(linputWithdrawSuccess(0), Click(fMoney.btnInSubmit))
-        Program.WaitFor(Function() Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|30,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lbank(0) & _
+        Program.WaitFor(Function() Program.Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|30,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lbank(0) & _
             "|C1002(HKD)|004-234567-838|AE01|ae01|")), "the request")
 
         NextDay("C1002", "20000", "F1002")
         Assert.Equal(Today.AddDays(1), Program.UI(Function() fMoney.MonthCalendar1.MinDate))
         Assert.Equal(linputWithdrawSuccess(0), Click(fMoney.btnInSubmit))
         Program.WaitFor(Function() book.c1fgCashNextDayTrading.Rows.Count = 2, "the next-day request")
-        Assert.Matches("^C1002\|WONG SIU MING\|20,000.00\|N\|False\|[0-9:]+\|" & lNextDay(0) & "\|" & lstock(0) & "\|" & lfutures(0) & "\|C1002\(HKD\)\|F1002\|AE01\|ae01\|", Rows(book.c1fgCashNextDayTrading)(0))
+        Assert.Matches("^C1002\|WONG SIU MING\|20,000.00\|N\|False\|[0-9:]+\|" & lNextDay(0) & "\|" & lstock(0) & "\|" & lfutures(0) & "\|C1002\(HKD\)\|F1002\|AE01\|ae01\|", Program.Rows(book.c1fgCashNextDayTrading)(0))
 
         Request("C1002", "1000")
         Assert.Equal(linputWithdrawStored(0), Click(fMoney.btnInStore))
         Program.UI(Sub() fMoney.tabMain.SelectedTab = fMoney.tpStoredMoneyWithdraw)
-        Assert.Equal({"C1002|5000|False|S|C|C1002(HKD)||AE01", "C1002|1000|False|S|D|C1002(HKD)|004-234567-838|AE01"}, Rows(fMoney.c1fgStoredMoney).Select(Function(r) r.Substring(r.IndexOf("|"c) + 1)))
+        Assert.Equal({"C1002|5000|False|S|C|C1002(HKD)||AE01", "C1002|1000|False|S|D|C1002(HKD)|004-234567-838|AE01"}, Program.Rows(fMoney.c1fgStoredMoney).Select(Function(r) r.Substring(r.IndexOf("|"c) + 1)))
         Program.UI(Sub() fMoney.c1fgStoredMoney.RowSel = 2)
         Program.UI(Sub() fMoney.btnStoredDelete.PerformClick())
         Program.UI(Sub() fMoney.c1fgStoredMoney.RowSel = 1)
         Assert.Equal(linputWithdrawSuccess(0), Click(fMoney.btnStoredSubmit))
-        Assert.Empty(Rows(fMoney.c1fgStoredMoney))
+        Assert.Empty(Program.Rows(fMoney.c1fgStoredMoney))
         Program.WaitFor(Function() book.c1fgCashTrading.Rows.Count = 3, "the stored request")
-        Assert.StartsWith("C1002|WONG SIU MING|5,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lchequeClient(0) & "|C1002(HKD)||", Rows(book.c1fgCashTrading)(0))
+        Assert.StartsWith("C1002|WONG SIU MING|5,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lchequeClient(0) & "|C1002(HKD)||", Program.Rows(book.c1fgCashTrading)(0))
     End Sub
 
     ' J38: a double-click on a request in the Cash tab opens it in frmMoneyCancel; Amend sends the new
@@ -114,19 +109,19 @@ Public Class MoneyTests
             fMoneyCancel.rbtnFromStock.Checked, fMoneyCancel.rbtnToBank.Checked, fMoneyCancel.rbtnBankDefault.Checked, fMoneyCancel.labToBankAccount.Text)))
         Program.UI(Sub() fMoneyCancel.txtInAmount.Text = "25000")
         Assert.Equal(linputWithdrawSuccess(0), Click(fMoneyCancel.btnInModify))
-        Program.WaitFor(Function() Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|25,000.00|O|") AndAlso r.EndsWith("|ae01|1")), "the amended request")
+        Program.WaitFor(Function() Program.Rows(book.c1fgCashTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|25,000.00|O|") AndAlso r.EndsWith("|ae01|1")), "the amended request")
 
         DoubleClick(book.c1fgCashNextDayTrading, 15, 2)
         Assert.True(Program.UI(Function() fMoneyCancel.cbNextDay.Checked AndAlso fMoneyCancel.rbtnToFutures.Checked AndAlso fMoneyCancel.txtToACCode.Text = "F1002"))
         Program.UI(Sub() fMoneyCancel.txtInAmount.Text = "15000")
         Click(fMoneyCancel.btnInModify)
-        Program.WaitFor(Function() Rows(book.c1fgCashNextDayTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|15,000.00|N|")), "the amended next-day request")
+        Program.WaitFor(Function() Program.Rows(book.c1fgCashNextDayTrading).Any(Function(r) r.StartsWith("C1002|WONG SIU MING|15,000.00|N|")), "the amended next-day request")
         DoubleClick(book.c1fgCashNextDayTrading, 15, 2)
         Assert.Equal(linputWithdrawCancelled(0), Click(fMoneyCancel.btnInDelete))
-        Program.WaitFor(Function() Rows(book.c1fgCashNextDayTrading).Any(Function(r) r.Contains("|C|False|")), "the cancelled next-day request")
+        Program.WaitFor(Function() Program.Rows(book.c1fgCashNextDayTrading).Any(Function(r) r.Contains("|C|False|")), "the cancelled next-day request")
         DoubleClick(book.c1fgCashTrading, 14, 1)
         Click(fMoneyCancel.btnInDelete)
-        Program.WaitFor(Function() book.c1fgCashTrading.Rows.Count = 1 AndAlso Rows(book.c1fgCashComplete).Any(Function(r) r.Contains("|C|False|" & lcancel(0) & "|")), "the cancelled request")
+        Program.WaitFor(Function() book.c1fgCashTrading.Rows.Count = 1 AndAlso Program.Rows(book.c1fgCashComplete).Any(Function(r) r.Contains("|C|False|" & lcancel(0) & "|")), "the cancelled request")
         Assert.Empty(Program.ErrorLog().Where(Function(l) {"Money", "Cash", "setIPOData", "clsSimpleOrder", "processUpdate"}.Any(Function(w) l.Contains(w))))
     End Sub
 

@@ -22,22 +22,6 @@ Public Class OrderBookTests
         Return CLng(dl.InputOrder(accode, stock, side, "I", qty, price, "", "dl01", "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
     End Function
 
-    ' Starts with the settings given (the other config files empty) and logs in as ae01 in the full
-    ' window (display 0) or the simple one (1).
-    Private Shared Sub StartAs(ByVal display As Integer, ByVal ParamArray settings() As String)
-        Program.Config("SETTING.CFG", settings)
-        For Each name As String In {"DEFINE.CFG", "STORED.CFG", "STOREDM.CFG", "OALERT.CFG", "SLIMIT.CFG", "ACCOUNT.CFG", "LAYOUT.CFG", "C1FGLAYOUT.CFG", "POSITIONS.CFG"}
-            Program.Config(name)
-        Next
-        Program.Start()
-        Program.Login("ae01", "pass01", display)
-    End Sub
-
-    ' The rows of a grid from its first data row: the text of each cell, joined by "|".
-    Private Shared Function Rows(ByVal grid As C1FlexGrid) As String()
-        Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
-    End Function
-
     Private Shared Function Count(ByVal grid As C1FlexGrid) As Integer
         Return grid.Rows.Count - grid.Rows.Fixed
     End Function
@@ -68,13 +52,6 @@ Public Class OrderBookTests
         Return Program.ErrorLog().Where(Function(l) Not l.Contains(" - request --- ") AndAlso Not l.Contains("Unknown operation")).ToArray()
     End Function
 
-    ' Sets a market value or pushes a record on the feed with the server's control request.
-    Private Shared Sub Feed(ByVal service As String, ByVal key As String, ByVal fid As Integer, ByVal value As String)
-        Using c As New WebClient()
-            c.DownloadString("http://127.0.0.1:" & Environment.GetEnvironmentVariable("PELDEVIO_PORT") & "/feed?service=" & service & "&key=" & key & "&fid=" & fid & "&value=" & Uri.EscapeDataString(value))
-        End Using
-    End Sub
-
     ' J16: the book loads at the start, follows the orders entered later, and filters by account, by
     ' the user's own orders and by the done ones; Refresh loads it again.
     <Fact>
@@ -84,10 +61,10 @@ Public Class OrderBookTests
         dl.CancelOrder(Order(dl, "C1001", "5", "B", 400, 98.0), 400, "dl01", 0, 0, "PELDEVIO.NET")
         Order(dl, "C1001", "5", "B", 800, 98.1)
         Order(dl, "C1002", "939", "B", 1000, 7.12)
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 1 AndAlso Count(book.c1fgLStkComplete) = 2, "the book")
-        Assert.Contains("|5|" & lbid(0) & "|98.10|800|0|0|C1001|CHAN TAI MAN|Queued|dl01|", Rows(book.c1fgLStkOutstanding)(0))
+        Assert.Contains("|5|" & lbid(0) & "|98.10|800|0|0|C1001|CHAN TAI MAN|Queued|dl01|", Program.Rows(book.c1fgLStkOutstanding)(0))
 
         Program.UI(Function() submitOrder("C1001", "700", 511.0, 100, "B", "I", "AE01", userID))
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 2, "the order entered")
@@ -107,7 +84,7 @@ Public Class OrderBookTests
                        book.cbDone.Checked = True
                    End Sub)
         Program.WaitFor(Function() book.btnRefresh.Enabled AndAlso Count(book.c1fgLStkComplete) = 2, "the done orders")
-        Assert.Equal({"C1002", "C1004"}, Rows(book.c1fgLStkComplete).Select(Function(r) r.Split("|"c)(6)).OrderBy(Function(a) a))
+        Assert.Equal({"C1002", "C1004"}, Program.Rows(book.c1fgLStkComplete).Select(Function(r) r.Split("|"c)(6)).OrderBy(Function(a) a))
 
         Program.UI(Sub() book.btnRefresh.PerformClick())
         Program.WaitFor(Function() book.btnRefresh.Enabled AndAlso Count(book.c1fgLStkOutstanding) = 2 AndAlso Count(book.c1fgLStkComplete) = 2, "the book loaded again")
@@ -122,7 +99,7 @@ Public Class OrderBookTests
         For i As Integer = 1 To 120
             Order(dl, "C1004", "939", "B", 1000, 7.0)
         Next
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Program.WaitFor(Function() Count(fFull.CtlTrading1.c1fgLStkOutstanding) = 120 AndAlso fFull.CtlTrading1.btnRefresh.Enabled, "the book")
         Assert.Equal(120, cOrd.Count)
     End Sub
@@ -133,14 +110,14 @@ Public Class OrderBookTests
     <Fact>
     Public Sub FeedRecordsGoToTheirBooks()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0", "popMessage=True")
+        Program.StartAs(0, "langCode=0", "popMessage=True")
         Dim book As ctlTrading = fFull.CtlTrading1
         Program.WaitFor(Function() book.btnRefresh.Enabled, "the book")
         Dim record As String = "{0}~:~900001~:~900001~:~1~:~C1001~:~{1}~:~B~:~1000~:~{2}~:~O~:~10:00:00 AM~:~0~:~0~:~0~:~0~:~{3}~:~AE01~:~ae01~:~~:~~:~1000~:~~:~{4}~:~~:~"
-        Feed("STKADV", "C1001", 1, String.Format(record, "INPUT_OK", "5", "98", "", 900001))
-        Feed("STKADV", "C1001", 1, String.Format(record, "", "0", "5000", "C->S->5000->0", 900002))
-        Feed("STKADV", "C1001", 1, String.Format(record, "", "2318", "10", "", 900003))
-        Feed("STKADV", "C1001", 1, "The market closes at noon today")
+        Program.Feed("STKADV", "C1001", 1, String.Format(record, "INPUT_OK", "5", "98", "", 900001))
+        Program.Feed("STKADV", "C1001", 1, String.Format(record, "", "0", "5000", "C->S->5000->0", 900002))
+        Program.Feed("STKADV", "C1001", 1, String.Format(record, "", "2318", "10", "", 900003))
+        Program.Feed("STKADV", "C1001", 1, "The market closes at noon today")
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 1 AndAlso Count(book.c1fgCashTrading) = 1 AndAlso Count(book.c1fgIPOOutstanding) = 1, "the three books")
         Program.WaitFor(Function() Application.OpenForms.OfType(Of frmMessageNotification).Any(Function(f) f.Visible AndAlso f.txtMessage.Text = "The market closes at noon today"), "the system message")
         Assert.Empty(Errors())
@@ -151,7 +128,7 @@ Public Class OrderBookTests
     <Fact>
     Public Sub AmendAnOrder()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Dim no As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 2000, 98.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 1, "the order")
@@ -162,7 +139,7 @@ Public Class OrderBookTests
                        fOrdCancel.txtQty.Text = "1,600"
                        fOrdCancel.btnAmend.PerformClick()
                    End Sub)
-        Program.WaitFor(Function() Rows(book.c1fgLStkOutstanding)(0).Contains("|98.10|1600|0|0|"), "the new price and quantity")
+        Program.WaitFor(Function() Program.Rows(book.c1fgLStkOutstanding)(0).Contains("|98.10|1600|0|0|"), "the new price and quantity")
         Assert.False(Program.UI(Function() fOrdCancel.Visible))
 
         Click(book.c1fgLStkOutstanding, RowOf(book.c1fgLStkOutstanding, no), 1, twice:=True)
@@ -170,7 +147,7 @@ Public Class OrderBookTests
                        fOrdCancel.txtQty.Text = "800"
                        fOrdCancel.btnAmend.PerformClick()
                    End Sub)
-        Program.WaitFor(Function() Rows(book.c1fgLStkOutstanding)(0).Contains("|98.10|1600|0|800|"), "the quantity withdrawn")
+        Program.WaitFor(Function() Program.Rows(book.c1fgLStkOutstanding)(0).Contains("|98.10|1600|0|800|"), "the quantity withdrawn")
         Assert.Empty(Errors())
     End Sub
 
@@ -178,7 +155,7 @@ Public Class OrderBookTests
     <Fact>
     Public Sub AmendRefusesAnIncreaseOrADoneOrder()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Dim no As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 800, 98.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 1, "the order")
@@ -189,7 +166,7 @@ Public Class OrderBookTests
                    End Sub)
         Assert.Equal(lnewQtyLargeError(0), Program.Messages.Last())
 
-        Feed("SEHKFeed", "5", 33, "98.00")
+        Program.Feed("SEHKFeed", "5", 33, "98.00")
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 1, "the order done")
         Program.UI(Sub()
                        fOrdCancel.txtPrc.Text = "98.05"
@@ -205,22 +182,22 @@ Public Class OrderBookTests
     <Fact>
     Public Sub WithdrawAnOrder()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Dim no As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 800, 98.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 1, "the order")
         Click(book.c1fgLStkOutstanding, RowOf(book.c1fgLStkOutstanding, no), 1, twice:=True)
         Program.UI(Sub() fOrdCancel.btnWithdraw.PerformClick())
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 0 AndAlso Count(book.c1fgLStkComplete) = 1, "the order withdrawn")
-        Assert.Contains("|C1001|CHAN TAI MAN||ae01|ae01|", Rows(book.c1fgLStkComplete)(0))
-        Assert.EndsWith("|Reduced||AE01", Rows(book.c1fgLStkComplete)(0))
+        Assert.Contains("|C1001|CHAN TAI MAN||ae01|ae01|", Program.Rows(book.c1fgLStkComplete)(0))
+        Assert.EndsWith("|Reduced||AE01", Program.Rows(book.c1fgLStkComplete)(0))
         Assert.Empty(Errors())
     End Sub
 
     <Fact>
     Public Sub WithdrawAnOrderInSimpleMode()
         If Program.InRunner() Then Return
-        StartAs(1, "langCode=0")
+        Program.StartAs(1, "langCode=0")
         Dim book As ctlTrading = fSimpleOrderBook.CtlTrading1
         Dim no As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 800, 98.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.WaitFor(Function() fSimpleOrderBook.Visible AndAlso Count(book.c1fgLStkOutstanding) = 1, "the order in the simple window's book")
@@ -238,7 +215,7 @@ Public Class OrderBookTests
         If Program.InRunner() Then Return
         Dim dl As WebServ.StockRM = Dealer()
         Dim theirs As Long = Order(dl, "C1001", "5", "B", 400, 98.0)
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Dim mine As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1002", "939", "B", "I", 1000, 7.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.UI(Function() SATSws.InputOrder("C1001", "700", "A", "I", 100, 520.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
@@ -249,7 +226,7 @@ Public Class OrderBookTests
         Program.UI(Sub() book.btnCancel.PerformClick())
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 1 AndAlso Count(book.c1fgLStkComplete) = 2, "the two orders cancelled")
         Assert.Equal({lotherInputer(0) & "dl01"}, Program.Messages.Where(Function(m) m.StartsWith(lotherInputer(0))))
-        Assert.Contains("|700|" & lask(0) & "|", Rows(book.c1fgLStkOutstanding)(0))
+        Assert.Contains("|700|" & lask(0) & "|", Program.Rows(book.c1fgLStkOutstanding)(0))
         Assert.Empty(Errors())
     End Sub
 
@@ -261,7 +238,7 @@ Public Class OrderBookTests
         For i As Integer = 1 To 11
             Order(dl, "C1004", "939", "B", 1000, 7.0)
         Next
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Program.WaitFor(Function() Count(book.c1fgLStkOutstanding) = 11 AndAlso book.btnRefresh.Enabled, "the orders")
         For r As Integer = 1 To 11
@@ -281,7 +258,7 @@ Public Class OrderBookTests
         If Program.InRunner() Then Return
         Dim dl As WebServ.StockRM = Dealer()
         Order(dl, "C1002", "939", "B", 1000, 7.12)
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Dim book As ctlTrading = fFull.CtlTrading1
         Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 800, 98.45, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
         Dim sold As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1001", "700", "A", "I", 100, 511.5, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
@@ -295,7 +272,7 @@ Public Class OrderBookTests
                        fOrdDetails.cbAccount.Checked = True
                    End Sub)
         Program.WaitFor(Function() Count(fOrdDetails.c1fgMain) = 2, "C1001's fills")
-        Assert.Contains("|C1001|700|511.5|100|2842|PEAK SECURITIES|", Rows(fOrdDetails.c1fgMain).Single(Function(r) r.Contains("|700|")))
+        Assert.Contains("|C1001|700|511.5|100|2842|PEAK SECURITIES|", Program.Rows(fOrdDetails.c1fgMain).Single(Function(r) r.Contains("|700|")))
 
         Click(book.c1fgLStkComplete, RowOf(book.c1fgLStkComplete, sold), 0, twice:=True)
         Program.WaitFor(Function() fOrdDetails.txtOrderNo.Text = CStr(sold) AndAlso Count(fOrdDetails.c1fgMain) = 1, "the fills of the order")
@@ -322,7 +299,7 @@ Public Class OrderBookTests
     <Fact>
     Public Sub ConfirmAHeldOrderAndResubmitARejectedOne()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0", "popReject=True")
+        Program.StartAs(0, "langCode=0", "popReject=True")
         Dim book As ctlTrading = fFull.CtlTrading1
         Dim held As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1002", "939", "B", "I", 20000, 7.12, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 1, "the held order")
@@ -331,11 +308,11 @@ Public Class OrderBookTests
         Program.WaitFor(Function() fOrdResubmit.Visible AndAlso fOrdResubmit.Enabled AndAlso Not fOrdResubmit.txtPrice.Visible, "the confirmation")
         Program.UI(Sub() fOrdResubmit.btnConfirm.PerformClick())
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 2, "the confirmed order done")
-        Assert.StartsWith("939|" & lbid(0) & "|7.12|20000|20000|0|C1002|", Rows(book.c1fgLStkComplete)(0))
+        Assert.StartsWith("939|" & lbid(0) & "|7.12|20000|20000|0|C1002|", Program.Rows(book.c1fgLStkComplete)(0))
 
         Dim rejected As Long = CLng(Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 400, 160.0, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET")))
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 3, "the rejected order")
-        Feed("SEHKFeed", "5", 5, "150.00")
+        Program.Feed("SEHKFeed", "5", 5, "150.00")
         Click(book.c1fgLStkComplete, RowOf(book.c1fgLStkComplete, rejected), 0, twice:=True)
         Program.WaitFor(Function() fOrdResubmit.Visible AndAlso fOrdResubmit.Enabled AndAlso fOrdResubmit.txtPrice.Visible, "the resubmission (once the reject message is answered)")
         Program.UI(Sub()
@@ -344,7 +321,7 @@ Public Class OrderBookTests
                        fOrdResubmit.btnConfirm.PerformClick()
                    End Sub)
         Program.WaitFor(Function() Count(book.c1fgLStkComplete) = 4, "the resubmitted order done")
-        Assert.StartsWith("5|" & lbid(0) & "|*160.00|400|400|0|C1001|", Rows(book.c1fgLStkComplete)(0))
+        Assert.StartsWith("5|" & lbid(0) & "|*160.00|400|400|0|C1001|", Program.Rows(book.c1fgLStkComplete)(0))
         Assert.Empty(Errors())
     End Sub
 
@@ -356,7 +333,7 @@ Public Class OrderBookTests
         File.WriteAllBytes(Path.Combine(Program.Folder, "done.wav"), {&H52, &H49, &H46, &H46, 4, 0, 0, 0, &H57, &H41, &H56, &H45})
         Dim noted As New FileStream(Path.Combine(Program.Folder, "stderr.txt"), FileMode.Create)
         dup2(CInt(noted.SafeFileHandle.DangerousGetHandle()), 2)
-        StartAs(0, "langCode=0", "popDone=True", "playSound=True")
+        Program.StartAs(0, "langCode=0", "popDone=True", "playSound=True")
         Program.UI(Function() SATSws.InputOrder("C1001", "5", "B", "I", 800, 98.45, "AE01", userID, "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
         Dim notice As Func(Of frmOrderNotification) = Function() Application.OpenForms.OfType(Of frmOrderNotification).FirstOrDefault(Function(f) f.Visible)
         Program.WaitFor(Function() notice() IsNot Nothing, "the fill notice")

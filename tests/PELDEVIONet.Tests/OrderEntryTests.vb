@@ -9,17 +9,6 @@ Imports Xunit
 ' 98.40, ask 98.45) and 1,000 of 700 (lot 100, bid 511.50, ask 512.00).
 Public Class OrderEntryTests
 
-    ' Starts with the settings given (the other config files empty) and logs in as ae01 in the full
-    ' window (display 0) or the simple one (1).
-    Private Shared Sub StartAs(ByVal display As Integer, ByVal ParamArray settings() As String)
-        Program.Config("SETTING.CFG", settings)
-        For Each name As String In {"DEFINE.CFG", "STORED.CFG", "STOREDM.CFG", "OALERT.CFG", "SLIMIT.CFG", "ACCOUNT.CFG", "LAYOUT.CFG", "C1FGLAYOUT.CFG", "POSITIONS.CFG"}
-            Program.Config(name)
-        Next
-        Program.Start()
-        Program.Login("ae01", "pass01", display)
-    End Sub
-
     ' Fills the ticket as a user does: the account (leaving the box loads it), the stock (leaving it
     ' brings the last price), then the price and quantity typed.
     Private Shared Sub Ticket(ByVal account As String, ByVal stock As String, ByVal price As String, ByVal qty As String)
@@ -43,11 +32,6 @@ Public Class OrderEntryTests
                    End Sub)
     End Sub
 
-    ' The rows of a grid from its first data row: the text of each cell, joined by "|".
-    Private Shared Function Rows(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid) As String()
-        Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
-    End Function
-
     ' The modal form of the type open on the program's UI thread, or Nothing.
     Private Shared Function Dialog(Of T As Form)() As T
         Return Program.UI(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
@@ -59,7 +43,7 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub BuyOrdersAreDoneWhenTheAskMeetsThem()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0", "orderReconfirm=False")
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False")
         Dim book As ctlTrading = fFull.CtlTrading1
         Ticket("C1001", "5", "98.45", "800")
         Program.UI(Sub() fFull.CtlOrder1.btnBuy.PerformClick())
@@ -68,7 +52,7 @@ Public Class OrderEntryTests
         Ticket("C1001", "5", "98.40", "1,200")
         Program.UI(Sub() fFull.CtlOrder1.btnBuy.PerformClick())
         Program.WaitFor(Function() book.c1fgLStkOutstanding.Rows.Count = 2, "the outstanding order")
-        Assert.Contains("|5|" & lbid(0) & "|98.40|1200|0|0|C1001|CHAN TAI MAN|", Rows(book.c1fgLStkOutstanding)(0))
+        Assert.Contains("|5|" & lbid(0) & "|98.40|1200|0|0|C1001|CHAN TAI MAN|", Program.Rows(book.c1fgLStkOutstanding)(0))
 
         Using c As New WebClient()
             c.DownloadString("http://127.0.0.1:" & Environment.GetEnvironmentVariable("PELDEVIO_PORT") & "/feed?service=SEHKFeed&key=5&fid=33&value=98.40")
@@ -87,7 +71,7 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub ConfirmationWantsTheQuantityAndTheDSINotice()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Ticket("C1001", "5", "98.40", "6,000")
         Program.UI(Sub() fFull.CtlOrder1.btnSell.PerformClick())
         Program.WaitFor(Function() fOrdConfirm.Visible, "the confirmation")
@@ -115,7 +99,7 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub SimpleTicketAndSlip()
         If Program.InRunner() Then Return
-        StartAs(1, "langCode=0")
+        Program.StartAs(1, "langCode=0")
         Dim o As frmSimpleOrder = fSimpleOrder
         Program.WaitFor(Function() o.Visible, "the simple order window")
         Program.UI(Sub() o.cbbO1Account.Focus())
@@ -155,11 +139,11 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub SellNetSellsTheHolding()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         Ticket("C1001", "700", "512.00", "")
         Program.UI(Sub() fFull.CtlOrder1.btnClear.PerformClick())
         Program.WaitFor(Function() fFull.CtlTrading1.c1fgLStkOutstanding.Rows.Count = 2, "the sale")
-        Assert.Contains("|700|" & lask(0) & "|512.00|1000|0|0|C1001|", Rows(fFull.CtlTrading1.c1fgLStkOutstanding)(0))
+        Assert.Contains("|700|" & lask(0) & "|512.00|1000|0|0|C1001|", Program.Rows(fFull.CtlTrading1.c1fgLStkOutstanding)(0))
     End Sub
 
     ' J13: with Store ticked a sale is kept, not sent; the order book's Store copies the outstanding
@@ -167,7 +151,7 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub OrdersAreStoredAndKept()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0", "orderReconfirm=False")
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False")
         Ticket("C1001", "5", "98.00", "800")
         Program.UI(Sub() fFull.CtlOrder1.btnBuy.PerformClick())
         Program.WaitFor(Function() fFull.CtlTrading1.c1fgLStkOutstanding.Rows.Count = 2, "the outstanding order")
@@ -178,7 +162,7 @@ Public Class OrderEntryTests
                    End Sub)
         Program.UI(Sub() fFull.CtlTrading1.btnStore.PerformClick())
         Assert.False(Program.UI(Function() fFull.CtlOrder1.cbStore.Checked))
-        Assert.Equal(2, Rows(fFull.CtlStoredOrder1.c1fgMain).Length)
+        Assert.Equal(2, Program.Rows(fFull.CtlStoredOrder1.c1fgMain).Length)
         Assert.Equal(1, Program.UI(Function() fFull.CtlTrading1.c1fgLStkOutstanding.Rows.Count - 1))
 
         Program.UI(Sub() fFull.Close())
@@ -193,11 +177,11 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub AccountSearchLoadsTheAccount()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Program.UI(Sub() fFull.CtlOrder1.btnAcctS.PerformClick())
         Program.WaitFor(Function() fAccounts.Visible, "the account search")
-        Assert.Equal(4, Rows(fAccounts.c1fgMain).Length)
-        Assert.Equal({"C1001", "M1003"}, Rows(fAccounts.c1fgSBL).Select(Function(r) r.Split("|"c)(0)).ToArray())
+        Assert.Equal(4, Program.Rows(fAccounts.c1fgMain).Length)
+        Assert.Equal({"C1001", "M1003"}, Program.Rows(fAccounts.c1fgSBL).Select(Function(r) r.Split("|"c)(0)).ToArray())
         Program.UI(Sub()
                        fAccounts.txtDisplayName.Text = "lee"
                        fAccounts.btnSelect.PerformClick()
@@ -213,7 +197,7 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub SecuritySearchPutsTheStockOnTheTicket()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0")
+        Program.StartAs(0, "langCode=0")
         Program.UI(Sub() fFull.CtlOrder1.btnStockS.PerformClick())
         Program.WaitFor(Function() fSctySearch.Visible, "the security search")
         Program.UI(Sub()
@@ -230,7 +214,7 @@ Public Class OrderEntryTests
     <Fact>
     Public Sub TicketRefusesWhatItCannotSend()
         If Program.InRunner() Then Return
-        StartAs(0, "langCode=0", "orderReconfirm=False", "checkSpreadLimit=True", "SpreadLimit=15")
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "checkSpreadLimit=True", "SpreadLimit=15")
         Dim t As ctlOrder = fFull.CtlOrder1
         Ticket("C1001", "5", "98.45", "900")
         Program.UI(Sub() t.btnBuy.PerformClick())

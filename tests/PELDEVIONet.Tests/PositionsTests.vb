@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net
 Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
@@ -8,24 +7,12 @@ Imports Xunit
 ' J44-J47); and the rules they rest on.
 Public Class PositionsTests
 
-    ' Raises a control's event as the user's mouse or key does (its protected On<Event> method).
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ' Presses and releases a mouse button over a cell of a grid.
     Private Shared Sub Click(ByVal grid As C1FlexGrid, ByVal row As Integer, ByVal col As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left)
         Dim r As Object = GetType(C1FlexGrid).GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {row, col})
         Dim e As New MouseEventArgs(button, 1, r.X + 2, r.Y + 2, 0)
-        Raise(grid, "OnMouseDown", e)
-        Raise(grid, "OnMouseUp", e)
-    End Sub
-
-    ' Moves a market value, as GET /feed?service=&key=&fid=&value= does.
-    Private Shared Sub Feed(ByVal service As String, ByVal key As String, ByVal fid As Integer, ByVal value As String)
-        Using w As New WebClient()
-            w.DownloadString(String.Format("http://127.0.0.1:{0}/feed?service={1}&key={2}&fid={3}&value={4}", Environment.GetEnvironmentVariable("PELDEVIO_PORT"), service, key, fid, Uri.EscapeDataString(value)))
-        End Using
+        Program.Raise(grid, "OnMouseDown", e)
+        Program.Raise(grid, "OnMouseUp", e)
     End Sub
 
     ' Starts with the CONFIG files given (the others empty) and logs in (display 0 full, 1 simple).
@@ -56,7 +43,7 @@ Public Class PositionsTests
         Program.UI(Sub()
                        fFull.tabMain.SelectedTab = fFull.tpPositions
                        pos.cbbACcode.Text = "C1001"
-                       Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Program.Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    End Sub)
         Program.WaitFor(Function() pos.c1fgPositions.Rows.Count = 3 AndAlso CStr(pos.c1fgPositions(2, 13)) = "512000", "the positions at their prices")
         Assert.Equal({"CHAN TAI MAN", "500,000.00", "-500,000.00", "905,800.00", "452,900.00", "300,000.00"}, Row(pos.c1fgACInfo, 1, 1).Concat({4, 6, 9, 10, 14}.Select(Function(r) Row(pos.c1fgACInfo, r, 1)(0))).ToArray())
@@ -67,7 +54,7 @@ Public Class PositionsTests
         Program.WaitFor(Function() CStr(pos.c1fgACInfo(6, 1)) = "0.00", "the cash flow without the outstanding purchase")
         Assert.Equal("800,000.00", Row(pos.c1fgACInfo, 14, 1)(0))
 
-        Feed("SEHKFeed", "5", 5, "99.00")
+        Program.Feed("SEHKFeed", "5", 5, "99.00")
         Program.WaitFor(Function() CStr(pos.c1fgPositions(1, 13)) = "396000", "the new price of 5")
         Program.UI(Sub() Click(pos.c1fgPositions, 1, 4))
         Assert.Equal({"5", "99.00", "3,600"}, Program.UI(Function() {fFull.CtlOrder1.txtStock.Text, fFull.CtlOrder1.txtPrice.Text, fFull.CtlOrder1.txtQty.Text}))
@@ -76,7 +63,7 @@ Public Class PositionsTests
                        Click(pos.c1fgPositions, 1, 0, MouseButtons.Right)
                        pos.btnShow.PerformClick()
                        Click(pos.c1fgPositions, 1, 11)
-                       Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("9"c))
+                       Program.Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("9"c))
                        pos.c1fgPositions.Controls.OfType(Of TextBox)().First().Text = "90"
                        pos.c1fgPositions.FinishEditing(False)
                    End Sub)
@@ -97,7 +84,7 @@ Public Class PositionsTests
         Program.UI(Sub()
                        fSimple.btnPosition.PerformClick()
                        pos.cbbACcode.Text = "C1002"
-                       Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Program.Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    End Sub)
         Program.WaitFor(Function() pos.c1fgPositions.Rows.Count = 2, "the position")
         Assert.Equal({"WONG SIU MING", "80,000.00", "142,400.00", "80,000.00"}, {1, 4, 9, 14}.Select(Function(r) Row(pos.c1fgACInfo, r, 1)(0)).ToArray())
@@ -109,7 +96,7 @@ Public Class PositionsTests
         Program.WaitFor(Function() fGreyTran.Visible AndAlso fGreyTran.labACCodeD.Text = "C1002", "the grey-market transfer of the account")
         Program.UI(Sub()
                        Click(pos.c1fgPositions, 1, 5)
-                       Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("s"c))
+                       Program.Raise(pos.c1fgPositions, "OnKeyPress", New KeyPressEventArgs("s"c))
                        pos.c1fgPositions.Controls.OfType(Of TextBox)().First().Text = "sell half"
                        pos.c1fgPositions.FinishEditing(False)
                        fSimple.Close()
@@ -124,7 +111,7 @@ Public Class PositionsTests
         Program.UI(Sub()
                        fFull.tabMain.SelectedTab = fFull.tpPositions
                        pos.cbbACcode.Text = accode
-                       Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                       Program.Raise(pos.cbbACcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    End Sub)
         Program.WaitFor(Function() pos.c1fgACInfo(0, 1) IsNot Nothing, "the account")
         Program.UI(Sub() pos.btnTransferStock.PerformClick())
@@ -136,9 +123,9 @@ Public Class PositionsTests
         Program.WaitFor(Function() fGreyTran.labACCodeD.Text <> "", "the account in the transfer window")
         Program.UI(Sub()
                        fGreyTran.cbbInStock.SelectedItem = code
-                       Raise(fGreyTran.cbbInStock, "OnSelectionChangeCommitted", EventArgs.Empty)
+                       Program.Raise(fGreyTran.cbbInStock, "OnSelectionChangeCommitted", EventArgs.Empty)
                        fGreyTran.txtQty.Text = qty
-                       Raise(fGreyTran.txtQty, "OnKeyUp", New KeyEventArgs(Keys.D0))
+                       Program.Raise(fGreyTran.txtQty, "OnKeyUp", New KeyEventArgs(Keys.D0))
                    End Sub)
     End Sub
 
@@ -180,15 +167,15 @@ Public Class PositionsTests
     Public Sub ClosedGreyMarketRefusesTheTransfer()
         If Program.InRunner() Then Return
         Login("ae01", "pass01", 0)
-        Feed("PFeeder", "STATUS", 1, "F")
+        Program.Feed("PFeeder", "STATUS", 1, "F")
         Dim pos As ctlPositions = OpenTransfer("C1001")
         Assert.Equal(lcyrirelMartNotReady(1), Program.Messages.Last())
         Assert.False(Program.UI(Function() fGreyTran.Visible))
 
-        Feed("PFeeder", "STATUS", 1, "T")
+        Program.Feed("PFeeder", "STATUS", 1, "T")
         Program.UI(Sub() pos.btnTransferStock.PerformClick())
         FillTransfer("5", "400")
-        Feed("PFeeder", "STATUS", 1, "F")
+        Program.Feed("PFeeder", "STATUS", 1, "F")
         Assert.Equal(lcyrirelMartNotReady(1), Submit(fGreyTran.btnInSubmit))
         Assert.Equal(4000, SATSws.GetNetQuantity("C1001", 5))
     End Sub

@@ -145,6 +145,34 @@ Public Class Program
         invoker.BeginInvoke(action)
     End Sub
 
+    ' Starts with the settings given (the other config files empty) and logs in as ae01 in the full
+    ' window (display 0) or the simple one (1).
+    Public Shared Sub StartAs(ByVal display As Integer, ByVal ParamArray settings() As String)
+        Config("SETTING.CFG", settings)
+        For Each name As String In {"DEFINE.CFG", "STORED.CFG", "STOREDM.CFG", "OALERT.CFG", "SLIMIT.CFG", "ACCOUNT.CFG", "LAYOUT.CFG", "C1FGLAYOUT.CFG", "POSITIONS.CFG"}
+            Config(name)
+        Next
+        Start()
+        Login("ae01", "pass01", display)
+    End Sub
+
+    ' The rows of a grid from its first data row: the text of each cell, joined by "|".
+    Public Shared Function Rows(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid) As String()
+        Return UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
+    End Function
+
+    ' Raises a control's event as the user's mouse or key does (its protected On<Event> method).
+    Public Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    ' Sets a market value or pushes a record on the feed, as GET /feed?service=&key=&fid=&value= does.
+    Public Shared Sub Feed(ByVal service As String, ByVal key As String, ByVal fid As Integer, ByVal value As String)
+        Using w As New WebClient()
+            w.DownloadString(String.Format("http://127.0.0.1:{0}/feed?service={1}&key={2}&fid={3}&value={4}", Environment.GetEnvironmentVariable("PELDEVIO_PORT"), service, key, fid, Uri.EscapeDataString(value)))
+        End Using
+    End Sub
+
     ' Waits until the condition, read on the UI thread, holds; fails after the time.
     Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Integer = 30)
         Dim until As Date = Now.AddSeconds(seconds)

@@ -8,19 +8,6 @@ Imports Xunit
 ' 98.45); the lenders offer 200,000 of 5 and 20,000 of 700.
 Public Class SBLTests
 
-    Private Shared Sub StartAs()
-        Program.Config("SETTING.CFG", "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
-        For Each name As String In {"DEFINE.CFG", "STORED.CFG", "STOREDM.CFG", "OALERT.CFG", "SLIMIT.CFG", "ACCOUNT.CFG", "LAYOUT.CFG", "C1FGLAYOUT.CFG", "POSITIONS.CFG"}
-            Program.Config(name)
-        Next
-        Program.Start()
-        Program.Login("ae01", "pass01")
-    End Sub
-
-    Private Shared Function Rows(ByVal grid As C1FlexGrid) As String()
-        Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
-    End Function
-
     ' A user's double-click on a cell.
     Private Shared Sub DoubleClick(ByVal grid As C1FlexGrid, ByVal row As Integer, ByVal col As Integer)
         Program.UI(Sub()
@@ -77,12 +64,12 @@ Public Class SBLTests
     <Fact>
     Public Sub BookingWindowShowsLendableStockAndCollateral()
         If Program.InRunner() Then Return
-        StartAs()
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         OpenBooking()
-        Program.WaitFor(Function() Rows(fSBLBooking.c1fgSBLAvil).Select(Function(r) String.Join("|", r.Split("|"c).Take(2))).SequenceEqual({"5|200,000", "700|20,000", "939|500,000"}), "the lendable stock")
-        Program.WaitFor(Function() Rows(fSBLBooking.c1fgSBLCollateral).SequenceEqual({"0|Cash Collateral|500,000.00|Settled|C|"}) AndAlso fSBLBooking.labCollateralTotalD.Text = "500,000.00", "the collateral")
+        Program.WaitFor(Function() Program.Rows(fSBLBooking.c1fgSBLAvil).Select(Function(r) String.Join("|", r.Split("|"c).Take(2))).SequenceEqual({"5|200,000", "700|20,000", "939|500,000"}), "the lendable stock")
+        Program.WaitFor(Function() Program.Rows(fSBLBooking.c1fgSBLCollateral).SequenceEqual({"0|Cash Collateral|500,000.00|Settled|C|"}) AndAlso fSBLBooking.labCollateralTotalD.Text = "500,000.00", "the collateral")
         Assert.StartsWith("Short selling with borrowed stock", Program.UI(Function() fSBLBooking.txtPromote.Text))
-        Assert.Empty(Rows(fSBLBooking.c1fgCombinePosition))
+        Assert.Empty(Program.Rows(fSBLBooking.c1fgCombinePosition))
     End Sub
 
     ' J41: a booking is kept and delivered, shows on the cancel tab, in the combined positions and the
@@ -91,12 +78,12 @@ Public Class SBLTests
     <Fact>
     Public Sub BookingAndCancellingIt()
         If Program.InRunner() Then Return
-        StartAs()
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         OpenBooking()
         Book("5", "800")
-        Program.WaitFor(Function() Rows(fSBLBooking.c1fgPositionAvil).SequenceEqual({"5|800|98.45"}) AndAlso Rows(fSBLBooking.c1fgSBLAvil).Any(Function(r) r.StartsWith("5|199,200|")), "the booking")
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLPosition).Any(Function(r) r.StartsWith("C1001|5|800|98.45|Booking Stock|H")), "the order book's SBL position")
-        Program.WaitFor(Function() fSBLBooking.labCollateralTodayD.Text = "19,690.00" AndAlso Rows(fSBLBooking.c1fgSBLCollateral).Contains("1|5|800|For Booking Stock|B|"), "the collateral")
+        Program.WaitFor(Function() Program.Rows(fSBLBooking.c1fgPositionAvil).SequenceEqual({"5|800|98.45"}) AndAlso Program.Rows(fSBLBooking.c1fgSBLAvil).Any(Function(r) r.StartsWith("5|199,200|")), "the booking")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLPosition).Any(Function(r) r.StartsWith("C1001|5|800|98.45|Booking Stock|H")), "the order book's SBL position")
+        Program.WaitFor(Function() fSBLBooking.labCollateralTodayD.Text = "19,690.00" AndAlso Program.Rows(fSBLBooking.c1fgSBLCollateral).Contains("1|5|800|For Booking Stock|B|"), "the collateral")
 
         Program.UI(Sub() fSBLBooking.tabMain.SelectedTab = fSBLBooking.tpBookingReturn)
         Program.WaitFor(Function() fSBLBooking.btnCancelSubmit.Enabled, "the cancel inputs")
@@ -109,20 +96,20 @@ Public Class SBLTests
                        fSBLBooking.txtCancelQuantityNum.Text = "400"
                        fSBLBooking.btnCancelSubmit.PerformClick()
                    End Sub)
-        Program.WaitFor(Function() Rows(fSBLBooking.c1fgPositionAvil).SequenceEqual({"5|400|98.45"}) AndAlso Rows(fSBLBooking.c1fgSBLAvil).Any(Function(r) r.StartsWith("5|199,600|")), "the cancelled part")
+        Program.WaitFor(Function() Program.Rows(fSBLBooking.c1fgPositionAvil).SequenceEqual({"5|400|98.45"}) AndAlso Program.Rows(fSBLBooking.c1fgSBLAvil).Any(Function(r) r.StartsWith("5|199,600|")), "the cancelled part")
     End Sub
 
     ' isValidBooking's server side: a booking over what the lenders offer is refused and logged.
     <Fact>
     Public Sub BookingOverTheLendableQuantityIsRefused()
         If Program.InRunner() Then Return
-        StartAs()
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         OpenBooking()
         Book("700", "20100")
         Assert.Equal(lmiscError(0), Program.Messages.Last())
         Assert.Contains(Program.ErrorLog(), Function(l) l.EndsWith("InputSBLBooking failed : [N]"))
-        Program.WaitFor(Function() fSBLBooking.btnInSubmit.Enabled AndAlso Rows(fSBLBooking.c1fgSBLAvil).Any(Function(r) r.StartsWith("700|20,000|")), "the reloaded lendable stock")
-        Assert.Empty(Rows(fSBLBooking.c1fgPositionAvil))
+        Program.WaitFor(Function() fSBLBooking.btnInSubmit.Enabled AndAlso Program.Rows(fSBLBooking.c1fgSBLAvil).Any(Function(r) r.StartsWith("700|20,000|")), "the reloaded lendable stock")
+        Assert.Empty(Program.Rows(fSBLBooking.c1fgPositionAvil))
     End Sub
 
     ' J42: booked stock is sold short from the combined positions, bought back, then resold; each order
@@ -130,17 +117,17 @@ Public Class SBLTests
     <Fact>
     Public Sub ShortSellBuyBackAndResell()
         If Program.InRunner() Then Return
-        StartAs()
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         OpenBooking()
         Book("5", "800")
         SBLOrder("5|800|0|0", 1, "98.40", "800")
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
         SBLOrder("5|800|-800|0", 2, "98.45", "800")
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 2, "the buy-back done")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 2, "the buy-back done")
         SBLOrder("5|800|-800|800", 3, "98.40", "800")
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 3, "the resell done")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 3, "the resell done")
         Assert.Equal({"5|" & lask(0) & "|98.40|800|800|0|C1001", "5|" & lask(0) & "|98.40|800|800|0|C1001", "5|" & lbid(0) & "|98.45|800|800|0|C1001"}.OrderBy(Function(r) r), _
-                     Rows(fFull.CtlTrading1.c1fgSBLComplete).Select(Function(r) String.Join("|", r.Split("|"c).Take(7))).OrderBy(Function(r) r))
+                     Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Select(Function(r) String.Join("|", r.Split("|"c).Take(7))).OrderBy(Function(r) r))
         SBLOrder("5|800|-1600|800", 2, "98.45", "1200")
         Assert.Equal(lBookedQtyNotEnough(0), Program.Messages.Last())
     End Sub
@@ -150,13 +137,13 @@ Public Class SBLTests
     <Fact>
     Public Sub FailedOrderCancelsItsCheck()
         If Program.InRunner() Then Return
-        StartAs()
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         OpenBooking()
         Book("5", "800")
         SBLOrder("5|800|0|0", 1, "0", "800")
         Assert.Equal(lmiscError(0), Program.Messages.Last())
         SBLOrder("5|800|0|0", 1, "98.40", "800")
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
     End Sub
 
     ' J43: a done SBL order's row opens the return of the borrowed stock; the return is kept
@@ -164,17 +151,17 @@ Public Class SBLTests
     <Fact>
     Public Sub ReturnBorrowedStock()
         If Program.InRunner() Then Return
-        StartAs()
+        Program.StartAs(0, "langCode=0", "orderReconfirm=False", "TradeLimit=1000000")
         OpenBooking()
         Book("5", "800")
         SBLOrder("5|800|0|0", 1, "98.40", "400")
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
         DoubleClick(fFull.CtlTrading1.c1fgSBLComplete, 1, 0)
         Program.WaitFor(Function() fSBLReturn.Visible, "the return window")
         Assert.Equal({"C1001", "5", "400"}, Program.UI(Function() {fSBLReturn.labAccountD.Text, fSBLReturn.labStockD.Text, fSBLReturn.labQuantityD.Text}))
         Program.UI(Sub() fSBLReturn.btnConfirm.PerformClick())
         Assert.Equal(lShortSellReturnSuccess(0), Program.Messages.Last())
-        Program.WaitFor(Function() Rows(fFull.CtlTrading1.c1fgSBLReturn).Any(Function(r) r.StartsWith("C1001|5|400|") AndAlso r.EndsWith("|AE01|O")), "the return listed")
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLReturn).Any(Function(r) r.StartsWith("C1001|5|400|") AndAlso r.EndsWith("|AE01|O")), "the return listed")
     End Sub
 
 End Class

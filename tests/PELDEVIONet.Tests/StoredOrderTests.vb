@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net
 Imports Xunit
 
 ' Stored orders, stop-limit orders and price alerts (J23-J26): the Stored order, Stop limit and Order
@@ -27,18 +26,6 @@ Public Class StoredOrderTests
         Program.Login("ae01", "pass01", display)
     End Sub
 
-    ' Moves a price of the market with the feed's control request.
-    Private Shared Sub Feed(ByVal stock As String, ByVal fid As Integer, ByVal value As String)
-        Using c As New WebClient()
-            c.DownloadString("http://127.0.0.1:" & Environment.GetEnvironmentVariable("PELDEVIO_PORT") & "/feed?service=SEHKFeed&key=" & stock & "&fid=" & fid & "&value=" & value)
-        End Using
-    End Sub
-
-    ' The rows of a grid from its first data row: the text of each cell, joined by "|".
-    Private Shared Function Rows(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid) As String()
-        Return Program.UI(Function() Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToArray())
-    End Function
-
     ' Selects the grid row of the stored order with the key given (its hidden column 0).
     Private Shared Sub SelectKey(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal key As Integer)
         Program.UI(Sub() grid.RowSel = grid.FindRow(key, grid.Rows.Fixed, 0, True))
@@ -62,7 +49,7 @@ Public Class StoredOrderTests
         StartAs(0, {"C1001~:~5~:~98.40~:~800~:~B~:~E~:~F"}, "langCode=0")
         Dim s As ctlStoredOrder = fFull.CtlStoredOrder1
         Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpStoredOrder)
-        Assert.Equal(1, Rows(s.c1fgMain).Length)
+        Assert.Equal(1, Program.Rows(s.c1fgMain).Length)
         Program.UI(Sub()
                        s.c1fgMain.RowSel = 1
                        s.btnSubmit.PerformClick()
@@ -70,7 +57,7 @@ Public Class StoredOrderTests
         Program.WaitFor(Function() fOrdConfirm.Visible, "the confirmation")
         Program.UI(Sub() fOrdConfirm.btnConfirm.PerformClick())
         Program.WaitFor(Function() fFull.CtlTrading1.c1fgLStkOutstanding.Rows.Count = 2, "the order in the book")
-        Assert.Empty(Rows(s.c1fgMain))
+        Assert.Empty(Program.Rows(s.c1fgMain))
         Assert.Equal(0, cSOrd.Count)
     End Sub
 
@@ -90,7 +77,7 @@ Public Class StoredOrderTests
         Program.WaitFor(Function() fSimpleOrderSlip.Visible AndAlso fSimpleOrderSlip.btnConfirm.Visible, "the slip")
         Program.UI(Sub() fSimpleOrderSlip.btnConfirm.PerformClick())
         Program.WaitFor(Function() fSimpleOrderBook.CtlTrading1.c1fgLStkOutstanding.Rows.Count = 2, "the order in the book")
-        Assert.Empty(Rows(s.c1fgMain))
+        Assert.Empty(Program.Rows(s.c1fgMain))
     End Sub
 
     ' An odd lot (500 of 5, lot 400) is refused at Submit and stays stored; Remove all, confirmed,
@@ -107,11 +94,11 @@ Public Class StoredOrderTests
                    End Sub)
         Assert.Equal(loddLot(0), Program.Messages.Last())
         Assert.False(Program.UI(Function() fOrdConfirm.Visible))
-        Assert.Equal(1, Rows(s.c1fgMain).Length)
+        Assert.Equal(1, Program.Rows(s.c1fgMain).Length)
 
         Program.UI(Sub() s.btnRemoveAll.PerformClick())
         Assert.Equal(lclearStore(0), Program.Messages.Last())
-        Assert.Empty(Rows(s.c1fgMain))
+        Assert.Empty(Program.Rows(s.c1fgMain))
         Assert.Equal(0, cSOrd.Count)
     End Sub
 
@@ -137,14 +124,14 @@ Public Class StoredOrderTests
         Program.WaitFor(Function() fSOrdAmend.cbDSI.Checked, "the DSI tick")
         Program.UI(Sub() fSOrdAmend.btnAmend.PerformClick())
         Assert.False(Program.UI(Function() fSOrdAmend.Visible))
-        Assert.Contains("0|C1001||5|98.4|0|8,000|A|E|T", Rows(s.c1fgMain))
+        Assert.Contains("0|C1001||5|98.4|0|8,000|A|E|T", Program.Rows(s.c1fgMain))
 
         SelectKey(s.c1fgMain, 1)
         Program.UI(Sub() s.btnAmend.PerformClick())
         Program.UI(Sub() fSOrdAmend.btnWithdraw.PerformClick())
         SelectKey(s.c1fgMain, 2)
         Program.UI(Sub() s.btnRemove.PerformClick())
-        Assert.Equal(2, Rows(s.c1fgMain).Length)
+        Assert.Equal(2, Program.Rows(s.c1fgMain).Length)
         Program.UI(Sub() fFull.Close())
         Program.WaitForEnd()
         Assert.Equal({"C1001~:~5~:~98.4~:~8000~:~A~:~E~:~T", "C1001~:~388~:~402.4~:~100~:~A~:~E~:~F"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "STORED.CFG")).OrderBy(Function(l) l.Substring(10)).ToArray())
@@ -159,7 +146,7 @@ Public Class StoredOrderTests
         StartAs(0, {}, {"C1001~:~700~:~500~:~1~:~0~:~700~:~500~:~100~:~0~:~0"}, {}, "langCode=0", "orderReconfirm=False")
         Dim t As ctlStopLimit = fFull.CtlStopLimit1
         Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpStopLimit)
-        Assert.Equal({"0|C1001||700|B|<=|500||700|500|100|B|E"}, Rows(t.c1fgMain))
+        Assert.Equal({"0|C1001||700|B|<=|500||700|500|100|B|E"}, Program.Rows(t.c1fgMain))
         Program.UI(Sub()
                        t.c1fgMain.RowSel = 1
                        t.btnRemove.PerformClick()
@@ -175,14 +162,14 @@ Public Class StoredOrderTests
                        t.txtInQuantity.Text = "400"
                        t.btnAdd.PerformClick()
                    End Sub)
-        Assert.Equal({"1|C1001||5|L|>=|99||5|99|400|B|E"}, Rows(t.c1fgMain))
+        Assert.Equal({"1|C1001||5|L|>=|99||5|99|400|B|E"}, Program.Rows(t.c1fgMain))
         Edit(t.c1fgMain, 1, 10, "800")
         Assert.Equal(800, CType(cSLimit(1), clsAStopLimit).inQuantity)
 
-        Feed("5", 5, "99")
+        Program.Feed("SEHKFeed", "5", 5, "99")
         Program.WaitFor(Function() t.c1fgMain.Rows.Count = 1 AndAlso cSLimit.Count = 0, "the rule to go")
         Program.WaitFor(Function() fFull.CtlTrading1.c1fgLStkComplete.Rows.Count = 2, "the order")
-        Assert.StartsWith("5|" & lbid(0) & "|*99.00|800|800|0|C1001|", Rows(fFull.CtlTrading1.c1fgLStkComplete)(0))
+        Assert.StartsWith("5|" & lbid(0) & "|*99.00|800|800|0|C1001|", Program.Rows(fFull.CtlTrading1.c1fgLStkComplete)(0))
     End Sub
 
     ' The price alerts shown (frmOrderAlert pop-ups): stock, target and the price that set it off.
@@ -199,7 +186,7 @@ Public Class StoredOrderTests
         StartAs(0, {}, {}, {"C1001~:~700~:~500~:~1~:~0"}, "langCode=0")
         Dim a As ctlOrderAlert = fFull.CtlOrderAlert1
         Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpOrderAlert)
-        Assert.Equal({"0|C1001|700|B|<=|500|True"}, Rows(a.c1fgMain))
+        Assert.Equal({"0|C1001|700|B|<=|500|True"}, Program.Rows(a.c1fgMain))
         Program.UI(Sub()
                        a.c1fgMain.RowSel = 1
                        a.btnRemove.PerformClick()
@@ -210,13 +197,13 @@ Public Class StoredOrderTests
                        a.txtPrice.Text = "98.50"
                        a.btnAdd.PerformClick()
                    End Sub)
-        Assert.Equal({"1|C1001|5|B|>=|98.5|True"}, Rows(a.c1fgMain))
+        Assert.Equal({"1|C1001|5|B|>=|98.5|True"}, Program.Rows(a.c1fgMain))
         Edit(a.c1fgMain, 1, 5, "98.60")
 
-        Feed("5", 32, "98.60")
+        Program.Feed("SEHKFeed", "5", 32, "98.60")
         Program.WaitFor(Function() Popups().Length = 1, "the alert")
         Assert.Equal({"5 >= 98.6 at 98.60"}, Popups())
-        Assert.Equal({"1|C1001|5|B|>=|98.60|False"}, Rows(a.c1fgMain))
+        Assert.Equal({"1|C1001|5|B|>=|98.60|False"}, Program.Rows(a.c1fgMain))
         Assert.False(CType(cOAlert(1), clsAnOrderAlert).active)
     End Sub
 
@@ -226,16 +213,16 @@ Public Class StoredOrderTests
     Public Sub StopLimitAndAlertCompareTheirOwnPriceType()
         If Program.InRunner() Then Return
         StartAs(0, {}, {"C1001~:~388~:~400~:~1~:~0~:~388~:~400~:~100~:~0~:~0"}, {"C1001~:~700~:~515~:~0~:~1"}, "langCode=0", "orderReconfirm=False")
-        Feed("388", 32, "400.20")
-        Feed("388", 33, "399.80")
-        Feed("700", 33, "514.90")
-        Feed("700", 32, "516")
-        Feed("700", 33, "515")
+        Program.Feed("SEHKFeed", "388", 32, "400.20")
+        Program.Feed("SEHKFeed", "388", 33, "399.80")
+        Program.Feed("SEHKFeed", "700", 33, "514.90")
+        Program.Feed("SEHKFeed", "700", 32, "516")
+        Program.Feed("SEHKFeed", "700", 33, "515")
         Program.WaitFor(Function() Popups().Length = 1, "the alert")
         Assert.Equal({"700 >= 515 at 515"}, Popups())
         Assert.Equal(1, cSLimit.Count)
 
-        Feed("388", 32, "400")
+        Program.Feed("SEHKFeed", "388", 32, "400")
         Program.WaitFor(Function() cSLimit.Count = 0, "the stop-limit")
         Program.WaitFor(Function() fFull.CtlTrading1.c1fgLStkComplete.Rows.Count + fFull.CtlTrading1.c1fgLStkOutstanding.Rows.Count = 3, "the order")
     End Sub
@@ -246,9 +233,9 @@ Public Class StoredOrderTests
     Public Sub AlertIsSuppressedInThePreOpening()
         If Program.InRunner() Then Return
         StartAs(0, {}, {}, {"C1001~:~2800~:~26~:~0~:~2", "C1001~:~1398~:~6~:~0~:~2", "C1001~:~5~:~99~:~0~:~2"}, "langCode=0")
-        Feed("2800", 5, "26.50")
-        Feed("1398", 5, "6")
-        Feed("5", 5, "99")
+        Program.Feed("SEHKFeed", "2800", 5, "26.50")
+        Program.Feed("SEHKFeed", "1398", 5, "6")
+        Program.Feed("SEHKFeed", "5", 5, "99")
         Program.WaitFor(Function() Popups().Length = 1, "the alert")
         Assert.Equal({"5 >= 99 at 99"}, Popups())
         Assert.Equal({True, True, False}, cOAlert.Values.Cast(Of clsAnOrderAlert)().OrderBy(Function(a) a.key).Select(Function(a) a.active).ToArray())
