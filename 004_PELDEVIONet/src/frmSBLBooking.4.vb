@@ -115,10 +115,7 @@ Partial Public Class frmSBLBooking
             ' record can be seen.
             writeError("GetSBLInfo failed : [" & temp & "]", False)
         Finally
-            Dim callBack As _PostUpdateSBLCallback
-            callBack = New _PostUpdateSBLCallback(AddressOf PostUpdateSBLCallback)
-            ' Runs the post callback (on the UI thread, where this load runs).
-            Me.Invoke(callBack)
+            PostUpdateSBLCallback()
         End Try
     End Sub
     Public Sub UpdateSBLCallback(ByVal iResult As IAsyncResult)
@@ -194,9 +191,7 @@ Partial Public Class frmSBLBooking
             writeError("GetSBLPositions failed : " & ex.Message & "[" & temp & "]", False)
         Finally
             c1fgPositionAvil.Redraw = True
-            Dim callBack As _PostUpdateSBLPositionCallback
-            callBack = New _PostUpdateSBLPositionCallback(AddressOf PostUpdateSBLPositionCallback)
-            Me.Invoke(callBack)
+            PostUpdateSBLPositionCallback()
         End Try
     End Sub
 
@@ -286,9 +281,7 @@ Partial Public Class frmSBLBooking
         Catch ex As Exception
             writeError("GetSBLCollateral failed : " & ex.ToString & "[" & temp & "]", False)
         Finally
-            Dim callBack As _PostUpdateSBLCollateralCallback
-            callBack = New _PostUpdateSBLCollateralCallback(AddressOf PostUpdateSBLCollateralCallback)
-            Me.Invoke(callBack)
+            PostUpdateSBLCollateralCallback()
         End Try
     End Sub
     Public Sub UpdateSBLCollateralCallback(ByVal iResult As IAsyncResult)
@@ -412,9 +405,7 @@ Partial Public Class frmSBLBooking
         c1fgCombinePosition.Redraw = True
 
 
-        Dim callBack As _PostUpdateCombinePositionCallback
-        callBack = New _PostUpdateCombinePositionCallback(AddressOf PostUpdateCombinePositionCallback)
-        Me.Invoke(callBack)
+        PostUpdateCombinePositionCallback()
 
     End Sub
 

@@ -6,10 +6,6 @@ Partial Public Class frmSBLBooking
 
 #End Region
 
-    Public Delegate Sub _PostUpdateCombinePositionCallback()
-    Public Delegate Sub _PostUpdateSBLCallback()
-    Public Delegate Sub _PostUpdateSBLCollateralCallback()
-    Public Delegate Sub _PostUpdateSBLPositionCallback()
     Public Delegate Sub _UpdateCombinePosition()
     Public Delegate Sub _UpdateSBL()
     Public Delegate Sub _UpdateSBLCollateral()
