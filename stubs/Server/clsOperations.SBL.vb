@@ -34,13 +34,10 @@ Partial Public Class clsOperations
         Return a
     End Function
 
-    ' Whether the user may see the account's SBL book: every account for a supervisor (type 0) or a
-    ' dealer (3), those of the user's AE code for the others.
+    ' Whether the user, logged in, may see the account's SBL book: whether he may use the account.
     Private Function sblVisible(ByVal userid As String, ByVal accode As String) As Boolean
         Dim u As Dictionary(Of String, String) = user(userid)
-        Dim a As Dictionary(Of String, String) = modData.Table("accounts").Find(Function(r) r("accode") = accode)
-        Return u IsNot Nothing AndAlso u("userid").Equals(session.userID, StringComparison.OrdinalIgnoreCase) AndAlso _
-            (u("type") = "0" OrElse u("type") = "3" OrElse (a IsNot Nothing AndAlso a("aecode") = u("aecode")))
+        Return u IsNot Nothing AndAlso u("userid").Equals(session.userID, StringComparison.OrdinalIgnoreCase) AndAlso account(accode) IsNot Nothing
     End Function
 
     ' The SBL kind of an order in the book: "S" a short sell (marked Y), "K" a buy-back or "N" a resell
