@@ -26,7 +26,7 @@ Public Class Program
         Dim test As MethodBase = New StackFrame(1).GetMethod()
         Using server As New StandIn()
             Dim dir As String = StandIn.NewFolder()
-            For Each folder As String In {StandIn.OutDir, AppDomain.CurrentDomain.BaseDirectory}
+            For Each folder As String In {StandIn.OutDir, Path.GetDirectoryName(GetType(Program).Assembly.Location)}
                 For Each f As String In Directory.GetFiles(folder, "*", SearchOption.AllDirectories)
                     Dim target As String = Path.Combine(dir, f.Substring(folder.TrimEnd("/"c).Length + 1))
                     Directory.CreateDirectory(Path.GetDirectoryName(target))

@@ -32,7 +32,7 @@ Public Class StandIn
     ' The folder every program and stand-in is built into.
     Public Shared ReadOnly Property OutDir As String
         Get
-            Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+            Dim d As New DirectoryInfo(Path.GetDirectoryName(GetType(StandIn).Assembly.Location))
             Do Until File.Exists(Path.Combine(d.FullName, "out", "StandInServer.exe"))
                 d = d.Parent
             Loop
