@@ -15,12 +15,16 @@ mkdir -p "$HOME/.mono/registry/CurrentUser/console"
 
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# xunit "$t" within the seconds given, with the options after them. -noappdomain: Mono may hang
+# unloading the tests' domain at the end (a timer thread aborted); a run that hangs all the same is
+# stopped and counts as failed.
+xunit() {
+    MONO_IOMAP=all timeout -k 60 "$1" xvfb-run -a mono "$runner" "$t" -noshadow -noappdomain "${@:2}" 2>&1
+}
 passed=0; failed=0
 for t in tests/*/bin/Debug/*.Tests.dll tests/*/bin/Debug/*.Tests.exe; do
     log=$(mktemp)
-    # -noappdomain: Mono may hang unloading the tests' domain at the end (a timer thread aborted);
-    # a run that hangs all the same is stopped after an hour and counts as failed.
-    MONO_IOMAP=all timeout -k 60 3600 xvfb-run -a mono "$runner" "$t" -noshadow -noappdomain -parallel none 2>&1 | tee "$log"
+    xunit 3600 -parallel none | tee "$log"
     total=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
     if [ -z "$total" ]; then
         failed=$((failed + 1))
@@ -31,7 +35,7 @@ for t in tests/*/bin/Debug/*.Tests.dll tests/*/bin/Debug/*.Tests.exe; do
         # test is run once more on its own, and counts as failed only if it fails again.
         for m in $(sed -n 's/^ *\([A-Za-z0-9_.]*\) \[FAIL\]$/\1/p' "$log"); do
             echo "Running $m again"
-            if MONO_IOMAP=all timeout -k 60 600 xvfb-run -a mono "$runner" "$t" -noshadow -noappdomain -method "$m" 2>&1 | grep -q 'Errors: 0, Failed: 0'; then
+            if xunit 600 -method "$m" | grep -q 'Errors: 0, Failed: 0'; then
                 passed=$((passed + 1)); failed=$((failed - 1))
             fi
         done
