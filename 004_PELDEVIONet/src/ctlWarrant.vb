@@ -249,7 +249,7 @@ Public Class ctlWarrant
                                         End If
                                         ' Gearing is left at 0 when k is not positive.
                                         If k > 0 Then
-                                            el = hd * par / CDbl(value) / k
+                                            el = hd * CDbl(value) / par / k
                                         End If
                                     End If
                                     ' The four results are stored under fids 336, 337, 335 and
@@ -316,7 +316,7 @@ Public Class ctlWarrant
                                     e = (und - s + CDbl(value) * k) / und
                                 End If
                                 If k > 0 Then
-                                    eff = dta * CDbl(value) / und / k
+                                    eff = dta * und / CDbl(value) / k
                                 End If
                             End If
                             CDCr.putRecord(0, SEHKFeed, key, CShort("336"), imp)

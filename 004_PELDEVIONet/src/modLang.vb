@@ -291,7 +291,7 @@ Module modLang
     Public lrequirement() As String = {"Requirement#", "所需金額", "所需金额"}
     Public lReSell() As String = {"Re-sell", "再沽出", "再卖出"}
     Public lReturnID() As String = {"Return ID", "還貨編號", "还货编号"}
-    Public lrqty() As String = {"Remaining Qty", "未成交數量", "未成交数量"}
+    Public lrqty() As String = {"Reduced Qty", "已減數量", "已减数量"}
     Public lrunningWarn() As String = {"PELDEVIO.NET is already running.", "PELDEVIO.NET 已在執行中。", "PELDEVIO.NET 已在运行中。"}
     Public lsave() As String = {"Save ", "儲存", "保存"}
     Public lSaveAndClose() As String = {"Save and Close", "儲存並關閉", "保存并关闭"}

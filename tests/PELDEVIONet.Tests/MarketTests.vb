@@ -101,6 +101,8 @@ Public Class MarketTests
                    End Sub)
         Program.WaitFor(Function() w.c1fgWarrant.Rows.Count = 2 AndAlso Val(w.c1fgWarrant(1, 4)) = 0.155 AndAlso Val(w.c1fgUnderlying(1, 2)) = 512, "the warrants of 700")
         Assert.Equal({"13579", "560.00", "100", "09/28/2027", "TENCENT"}, Program.UI(Function() {CStr(w.c1fgWarrant(1, 0)), CStr(w.c1fgWarrant(1, 1)), CStr(w.c1fgWarrant(1, 2)), CStr(w.c1fgWarrant(1, 3)), CStr(w.c1fgUnderlying(1, 1))}))
+        ' The effective gearing (column 12): delta (column 14) × the underlying's price ÷ (the warrant's price × its ratio).
+        Program.WaitFor(Function() Val(w.c1fgWarrant(1, 14)) > 0 AndAlso Math.Abs(Val(w.c1fgWarrant(1, 12)) - Val(w.c1fgWarrant(1, 14)) * 512 / (0.155 * 100)) < 0.01, "the effective gearing")
 
         Program.UI(Sub() w.rbtnHHI.Checked = True)
         Program.WaitFor(Function() w.c1fgWarrant.Rows.Count = 2 AndAlso CStr(w.c1fgWarrant(1, 0)) = "17001", "the HHI calls")
