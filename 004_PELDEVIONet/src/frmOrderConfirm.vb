@@ -39,6 +39,10 @@ Public Class frmOrderConfirm
     Dim ConfirmFlag As String = "B"
     Dim isStoredOrder As Boolean = False
     Dim orderInputer As iOrderInputer
+    ''' <summary>
+    ''' The SBL order type Show2 was given ("S", "B" or "N"); "" for an order opened with Show or Show1.
+    ''' </summary>
+    Dim SBLOrderType As String = ""
 
     Public Sub setText(ByVal lang As Integer) Implements iSetText.setText
         Me.labStock.Text = modLang.lstock(lang)
@@ -67,6 +71,7 @@ Public Class frmOrderConfirm
     Public Shadows Sub Show(ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal netQ As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer)
 
         setContent(stkcode, prc, qty, side, type, netQ, isstoredOrder, orderInputer)
+        Me.SBLOrderType = ""
         MyBase.Show()
         ' MyBase.Show raises VisibleChanged, which tests Me.Price * Me.Qty. Me.Price is 0 for a
         ' market order, so that check cannot ask for the quantity; this visibility test afterwards
@@ -82,6 +87,7 @@ Public Class frmOrderConfirm
     Public Shadows Sub Show1(ByVal accode As String, ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal netQ As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer)
 
         setContent1(accode, stkcode, prc, qty, side, type, netQ, isstoredOrder, orderInputer)
+        Me.SBLOrderType = ""
         MyBase.Show()
         If txtQtyConfirm.Visible Then
             txtQtyConfirm.Focus()
@@ -125,6 +131,7 @@ Public Class frmOrderConfirm
             Me.cbDSI.Visible = False
             DSI = "B"
         End If
+        Me.SBLOrderType = SBLOrderType
         MyBase.Show()
         If txtQtyConfirm.Visible Then
             txtQtyConfirm.Focus()
@@ -423,7 +430,25 @@ Public Class frmOrderConfirm
                 key = cSOrd.Add(order).key
                 retVal = True
             Else
+                'Finally Check Order: an SBL order gets the check, and a failed submit the cancel,
+                'that frmSBLOrderSubmit makes when it sends without this window.
+                Dim sblQty As Long = IIf(SBLOrderType = "S", Qty, 0 - Qty)
+                Dim check As String = "Y"
+                If SBLOrderType = "S" OrElse SBLOrderType = "B" Then
+                    check = SATSws.CheckSBLOrder(Accode, Stkcode, Price, sblQty, userID, "PELDEVIO.NET")
+                ElseIf SBLOrderType = "N" Then
+                    check = SATSws.CheckSBLReSellOrder(Accode, Stkcode, Price, sblQty, userID, "PELDEVIO.NET")
+                End If
+                If check <> "Y" Then
+                    Msgbox(Me, lBookedQtyNotEnough(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    Exit Sub
+                End If
                 retVal = submitOrder(Accode, Stkcode, Price, Qty, side, Me.Type, AECode, Inputer, DSI, ShortSell, AllOrNothing, OddLot, ConfirmFlag, "N")
+                If Not retVal AndAlso SBLOrderType = "N" Then
+                    SATSws.CancelReSellOrder(0, Accode, Stkcode, Price, sblQty, userID, "PELDEVIO.NET")
+                ElseIf Not retVal AndAlso SBLOrderType <> "" Then
+                    SATSws.CancelSBLOrder(0, Accode, Stkcode, Price, sblQty, userID, "PELDEVIO.NET")
+                End If
             End If
             Me.Close()
             If Not IsNothing(orderInputer) Then orderInputer.OrderSubmitCallback(retVal, key)

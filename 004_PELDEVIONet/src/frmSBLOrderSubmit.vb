@@ -197,7 +197,7 @@ Public Class frmSBLOrderSubmit
             sellPrice = lastPrice
         End If
 
-        ' This path opens the confirmation screen and skips CheckSBLOrder here. The limit test
+        ' This path opens the confirmation screen, which makes the final check on Confirm. The limit test
         ' uses sellPrice after any last-price substitution. For example, 12.5 × 4,000 = 50,000 is
         ' compared with TradeLimit.
         If orderReconfirm OrElse (checkTradeLimit AndAlso TradeLimit < sellPrice * sellQty) Then

@@ -132,6 +132,25 @@ Public Class SBLTests
         Assert.Equal(lBookedQtyNotEnough(0), Program.Messages.Last())
     End Sub
 
+    ' With order reconfirmation on, the confirmation window makes the same final check: a short sell
+    ' over the booked quantity is refused there and not sent, one within it is sent.
+    <Fact>
+    Public Sub ConfirmationWindowChecksTheBookedQuantity()
+        If Program.InRunner() Then Return
+        Program.StartAs(0, "langCode=0", "orderReconfirm=True", "TradeLimit=1000000")
+        OpenBooking()
+        Book("5", "800")
+        For Each qty As String In {"1200", "800"}
+            SBLOrder("5|800|0|0", 1, "98.40", qty)
+            Program.WaitFor(Function() fOrdConfirm.Visible, "the confirmation window")
+            Program.UI(Sub() fOrdConfirm.btnConfirm.PerformClick())
+            If qty = "1200" Then Assert.Equal(lBookedQtyNotEnough(0), Program.Messages.Last())
+            Program.UI(Sub() fOrdConfirm.Close())
+        Next
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
+        Assert.StartsWith("5|" & lask(0) & "|98.40|800|800|", Program.Rows(fFull.CtlTrading1.c1fgSBLComplete)(0))
+    End Sub
+
     ' CheckSBLOrder keeps the short sell it allows until its order is in the book; when the order is
     ' refused (a price of 0), the window cancels the check, so the booking can still be sold.
     <Fact>
