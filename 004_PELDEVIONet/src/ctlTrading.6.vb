@@ -461,6 +461,15 @@ Partial Public Class ctlTrading
     End Sub
 
     ''' <summary>
+    ''' Adds a system message after the earlier ones in the Message tab, which the simple mode's
+    ''' message window shows below the message of the day.
+    ''' </summary>
+    Public Sub updateSysMessage(ByVal sysMsg As String)
+        fFull.txtAlertMsg.AppendText(sysMsg & vbCrLf)
+        fSimpleMessage.setText(langCode)
+    End Sub
+
+    ''' <summary>
     ''' This fills one next-day cash transfer row. The source and destination accounts and two
     ''' further values come from ord.msg.
     ''' </summary>

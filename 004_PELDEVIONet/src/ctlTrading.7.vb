@@ -438,6 +438,7 @@ Partial Public Class ctlTrading
             If data.Length < 25 Then
                 hasNewMessage = True
                 Me.BeginInvoke(New HaveNewMessageEventHandler(Sub() RaiseEvent HaveNewMessage()))
+                Me.BeginInvoke(New _updatePopMessage(AddressOf updateSysMessage), New Object() {value})
                 If popMessage Then Me.BeginInvoke(New _updatePopMessage(AddressOf updatePopMessage), New Object() {value})
             ElseIf Array.IndexOf(New String() {ORD_RECEIVE_OK, ORD_PENDING, ORD_INPUT_OK, ORD_MODIFY_OC, ORD_MODIFY_OK, _
                     ORD_MODIFY_RJ, ORD_CANCEL_OK, ORD_CANCEL_RJ, ORD_REJECT, ORD_DONE}, data(0)) <> -1 Then

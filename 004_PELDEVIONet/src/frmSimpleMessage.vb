@@ -8,12 +8,13 @@ Public Class frmSimpleMessage
     End Sub
 
     ''' <summary>
-    ''' Shows the message of the day (lmessage, read by frmMessage at login) in the given language;
-    ''' the multiline box breaks lines only on CR LF.
+    ''' Shows the message of the day (lmessage, read by frmMessage at login) in the given language,
+    ''' and below it the system messages of the full window's Message tab; the multiline box breaks
+    ''' lines only on CR LF.
     ''' </summary>
     Public Overloads Sub setText(ByVal langcode As Integer) Implements iSetText.setText
         Try
-            txtAlertMsg.Text = lmessage(langcode).Replace(Chr(10), vbCrLf)
+            txtAlertMsg.Text = lmessage(langcode).Replace(Chr(10), vbCrLf) & vbCrLf & fFull.txtAlertMsg.Text
         Catch ex As Exception
             writeError("frmSimpleMessage:setText - " & ex.Message, False)
         End Try

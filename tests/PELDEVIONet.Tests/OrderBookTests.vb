@@ -123,6 +123,17 @@ Public Class OrderBookTests
         Assert.Empty(Errors())
     End Sub
 
+    ' System messages pushed on the feed are kept in the Message tab, each once, after the earlier ones.
+    <Fact>
+    Public Sub SystemMessagesShowInTheMessageTab()
+        If Program.InRunner() Then Return
+        Program.StartAs(0, "langCode=0")
+        Program.WaitFor(Function() fFull.CtlTrading1.btnRefresh.Enabled, "the book")
+        Program.Feed("STKADV", "C1001", 1, "The market closes at noon today")
+        Program.Feed("STKADV", "C1001", 1, "Settlement is delayed")
+        Program.WaitFor(Function() fFull.txtAlertMsg.Text = "The market closes at noon today" & vbCrLf & "Settlement is delayed" & vbCrLf, "the two messages")
+    End Sub
+
     ' J17: a double-click on an outstanding order opens it; a new price with less quantity amends it
     ' (ModifyOrder), less quantity alone withdraws the difference (CancelOrder).
     <Fact>
