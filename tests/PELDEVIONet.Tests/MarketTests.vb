@@ -192,6 +192,16 @@ Public Class MarketTests
                           End Function)
     End Function
 
+    ' Opens the chart tab with no lunch break: the stand-in server stamps the ticks (fid 201) with its
+    ' own clock, and ctlGraph draws no tick of its lunch break (12:00:30-13:29:30), so that the
+    ' minute in progress is drawn at any hour the tests run.
+    Private Shared Sub OpenChart(ByVal g As ctlGraph)
+        Program.UI(Sub()
+                       g.marketLunchEnd = g.marketLunchStart
+                       fFull.tabMain.SelectedTab = fFull.tpChart
+                   End Sub)
+    End Sub
+
     ' J31: the chart tab opens the stock chart page and draws the index's minute candles of the day
     ' from the server's history, and the minute in progress, which follows the feed.
     <Fact>
@@ -199,7 +209,7 @@ Public Class MarketTests
         If Program.InRunner() Then Return
         LoginInEnglish()
         Dim g As ctlGraph = fFull.CtlGraph1
-        Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpChart)
+        OpenChart(g)
         Program.WaitFor(Function() g.AxTChart.Series(0).Count > 1 AndAlso g.AxTChart.Series(0).asCandle.CloseValues.Value(g.AxTChart.Series(0).Count - 1) = 25836.42, "the candles to the minute in progress")
         Assert.Equal("http://quotes.example/chart/msotest.asp?UserID=ae01&PassWD=pass01", Program.UI(Function() g.webGraph.Controls(0).Text))
         Assert.Equal(Math.Min(61, CInt(Now.TimeOfDay.TotalMinutes) + 1), Candles(g).Count)
@@ -220,7 +230,7 @@ Public Class MarketTests
             Program.Feed("HKFEFeed", "HSI_INDEX", 11, If(i = 3, "26000", If(i = 23, "25500", CStr(25800 + i))))
         Next
         Dim g As ctlGraph = fFull.CtlGraph1
-        Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpChart)
+        OpenChart(g)
         Program.WaitFor(Function() g.AxTChart.Series(0).Count > 1 AndAlso g.AxTChart.Series(0).asCandle.CloseValues.Value(g.AxTChart.Series(0).Count - 1) = 25825, "the candles with the ticks fed")
 
         Dim all As List(Of Object()) = Candles(g)
