@@ -149,7 +149,7 @@ namespace TeeChart {
                 try {
                     // The count is taken before any removal. Count 1 then means the entry being
                     // removed is the last subscriber.
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = ((this.m_aEventSinkHelpers == null) ? 0 : this.m_aEventSinkHelpers.Count);
                     int i = 0;
                     for (
                     ; (i < count); 
@@ -330,7 +330,7 @@ namespace TeeChart {
                 Monitor.Enter(this);
                 try {
                     // The pre-removal count decides whether this removal empties the list.
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = ((this.m_aEventSinkHelpers == null) ? 0 : this.m_aEventSinkHelpers.Count);
                     int i = 0;
                     for (
                     ; (i < count); 
@@ -505,7 +505,7 @@ namespace TeeChart {
                 Monitor.Enter(this);
                 try {
                     // A count of 1 here means this removal detaches the final sink.
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = ((this.m_aEventSinkHelpers == null) ? 0 : this.m_aEventSinkHelpers.Count);
                     int i = 0;
                     for (
                     ; (i < count); 
@@ -678,7 +678,7 @@ namespace TeeChart {
                 try {
                     // The count before removal determines whether the connection point is
                     // released.
-                    int count = this.m_aEventSinkHelpers.Count;
+                    int count = ((this.m_aEventSinkHelpers == null) ? 0 : this.m_aEventSinkHelpers.Count);
                     int i = 0;
                     for (
                     ; (i < count); 
