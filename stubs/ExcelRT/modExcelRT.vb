@@ -1,6 +1,6 @@
 ' Stand-in for the launcher of the Excel RealTime add-on (Launcher.exe in the folder that the registry
 ' value HKLM\SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\Excel RealTime.exe "Path" names),
-' which PELDEVIO.NET starts (J46) with "-o PELDEVIO <user>". It is not that program: a small window
+' which PELDEVIO.NET starts with "-o PELDEVIO <user>". It is not that program: a small window
 ' showing the command line it was given.
 Module modExcelRT
 

@@ -1,5 +1,5 @@
 ' Stand-in for OATS.exe, the stock-options trading program that PELDEVIO.NET starts from its own folder
-' (J45) with "user~:~token~:~language~:~stock code". It is not that program: a small window showing the
+' with "user~:~token~:~language~:~stock code". It is not that program: a small window showing the
 ' command line it was given.
 Module modOATS
 

@@ -1,5 +1,5 @@
 ' The IPO jobs: read and accept the IPO terms, apply for an IPO and see the application in the IPO tab,
-' amend or withdraw it (jobs J34-J36); the account and quantity rules of the application.
+' amend or withdraw it; the account and quantity rules of the application.
 Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
@@ -45,7 +45,6 @@ Public Class IPOTests
                    End Sub)
     End Sub
 
-    ' J34
     <Fact>
     Public Sub AcceptingTheTermsOpensTheIPOFormOncePerSession()
         If Program.InRunner() Then Return
@@ -65,7 +64,7 @@ Public Class IPOTests
         Assert.True(ipoHaveShown)
     End Sub
 
-    ' J35: the application of a dealer made before the start is loaded; the user applies for 500 on
+    ' The application of a dealer made before the start is loaded; the user applies for 500 on
     ' 95% margin, the one offered first, and sees it in the IPO tab.
     <Fact>
     Public Sub ApplyingShowsTheApplicationInTheIPOTab()
@@ -86,7 +85,7 @@ Public Class IPOTests
         Assert.Equal("Turnover: 19,393 (2)", Program.UI(Function() fFull.CtlTrading1.labIPOTurnover.Text))
     End Sub
 
-    ' J35 above 5,000,000: the application goes to the resubmit form, where the quantity and pay type
+    ' Above 5,000,000: the application goes to the resubmit form, where the quantity and pay type
     ' are entered again before it is sent.
     <Fact>
     Public Sub ALargeApplicationIsSentOnceItIsEnteredAgain()
@@ -117,7 +116,7 @@ Public Class IPOTests
         Assert.StartsWith("C1001|CHAN TAI MAN|6688|400,000|N|95%Margin|5,171,594.24|", Program.Rows(ipoTab)(0))
     End Sub
 
-    ' J36: a double-click on an application opens it; Amend changes its quantity and pay type, Withdraw
+    ' A double-click on an application opens it; Amend changes its quantity and pay type, Withdraw
     ' takes it out of the IPO tab.
     <Fact>
     Public Sub AmendingAndWithdrawingAnApplication()

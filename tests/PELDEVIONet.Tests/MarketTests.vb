@@ -1,7 +1,7 @@
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
-' The market-data screens (jobs J27-J32): teletext, watch lists, warrants, futures and the index bar,
+' The market-data screens: teletext, watch lists, warrants, futures and the index bar,
 ' the chart, news; and the rules they rest on. Prices are moved with the feed's control request.
 Public Class MarketTests
 
@@ -16,7 +16,7 @@ Public Class MarketTests
         Program.Login("ae01", "pass01")
     End Sub
 
-    ' J27: a code and Enter show the quote; a price click fills the ticket; own brokers are marked and
+    ' A code and Enter show the quote; a price click fills the ticket; own brokers are marked and
     ' their list is edited by right-click; a warrant shows its terms against its underlying.
     <Fact>
     Public Sub TeletextShowsTheQuoteAndFillsTheTicket()
@@ -55,7 +55,7 @@ Public Class MarketTests
         Assert.Empty(Program.ErrorLog().Where(Function(l) l.Contains("Teletext") OrElse l.Contains("Warrant")))
     End Sub
 
-    ' J28: a list set in its dialog and one read from DEFINE.CFG show live prices; a row click fills
+    ' A list set in its dialog and one read from DEFINE.CFG show live prices; a row click fills
     ' the ticket and the quote.
     <Fact>
     Public Sub WatchListsShowPricesAndFillTheTicket()
@@ -87,7 +87,7 @@ Public Class MarketTests
         Assert.Equal({"700", "511.50", "300", "700"}, Program.UI(Function() {fFull.CtlOrder1.txtStock.Text, fFull.CtlOrder1.txtPrice.Text, fFull.CtlOrder1.txtQty.Text, fFull.CtlTeletext1.getCode()}))
     End Sub
 
-    ' J29: the warrants of a stock, of the HHI index (asked for as HSCEI) and of HSI by one issuer; a
+    ' The warrants of a stock, of the HHI index (asked for as HSCEI) and of HSI by one issuer; a
     ' click shows the warrant's quote.
     <Fact>
     Public Sub WarrantSearchListsTheWarrantsOfAnUnderlying()
@@ -150,7 +150,7 @@ Public Class MarketTests
         Assert.Equal({1, 3}, Program.UI(Function() {w.cbbPage.Items.Count, codes().Length}))
     End Sub
 
-    ' J30: the index bar in the title; the default contracts' quotes, a month's quote and depth, the
+    ' The index bar in the title; the default contracts' quotes, a month's quote and depth, the
     ' contract in the title; moves on the feed show at once.
     <Fact>
     Public Sub FuturesAndTheIndexBarFollowTheFeed()
@@ -202,7 +202,7 @@ Public Class MarketTests
                    End Sub)
     End Sub
 
-    ' J31: the chart tab opens the stock chart page and draws the index's minute candles of the day
+    ' The chart tab opens the stock chart page and draws the index's minute candles of the day
     ' from the server's history, and the minute in progress, which follows the feed.
     <Fact>
     Public Sub ChartDrawsTheDaysCandlesAndFollowsTheFeed()
@@ -242,7 +242,7 @@ Public Class MarketTests
         Assert.Equal({26000.0, 25500.0}, {last3.Max(Function(c) CDbl(c(2))), last3.Min(Function(c) CDbl(c(3)))})
     End Sub
 
-    ' J32: the news tab and the quote's news and chart buttons open their pages (the browser
+    ' The news tab and the quote's news and chart buttons open their pages (the browser
     ' stand-ins show the address); the disclaimer tab holds the day's message and the disclaimer.
     <Fact>
     Public Sub NewsPagesAndTheDisclaimerTab()

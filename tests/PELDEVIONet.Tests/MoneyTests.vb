@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
-' Money (J37-J38): withdrawal and transfer requests through frmMoney, for today or a later day, stored
+' Money: withdrawal and transfer requests through frmMoney, for today or a later day, stored
 ' and sent later, amended and cancelled through frmMoneyCancel, and the Cash tab of the book (ctlTrading)
 ' following them, against the stand-in server's money book. ae01 (permission M) uses AE01's accounts;
 ' C1002 has 80,000 of settled cash and its bank account on file is 004-234567-838.
@@ -59,7 +59,7 @@ Public Class MoneyTests
         Program.WaitFor(Function() fMoneyCancel.Visible, "the amend form")
     End Sub
 
-    ' J37: a withdrawal to the bank on file and a next-day transfer to a futures account (from the day
+    ' A withdrawal to the bank on file and a next-day transfer to a futures account (from the day
     ' after the server's date) show in the Cash tab; of the stored requests (STOREDM.CFG, Store), one is
     ' removed, the other sent from the stored list and comes to the tab on the feed.
     <Fact>
@@ -91,7 +91,7 @@ Public Class MoneyTests
         Assert.StartsWith("C1002|WONG SIU MING|5,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lchequeClient(0) & "|C1002(HKD)||", Program.Rows(book.c1fgCashTrading)(0))
     End Sub
 
-    ' J38: a double-click on a request in the Cash tab opens it in frmMoneyCancel; Amend sends the new
+    ' A double-click on a request in the Cash tab opens it in frmMoneyCancel; Amend sends the new
     ' amount, Remove cancels it, for today and for the next day alike, and the tab follows.
     <Fact>
     Public Sub RequestsAreAmendedAndCancelled()

@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
-' The order book (J16-J22): the book of the full window (fFull.CtlTrading1) and of simple mode
+' The order book: the book of the full window (fFull.CtlTrading1) and of simple mode
 ' (fSimpleOrderBook), the amend and withdraw form (frmOrderCancel), the details (frmOrderDetails), the
 ' resubmission (frmOrderResubmit) and the notices, against the stand-in server's order book. ae01 (AE01,
 ' type 1) watches AE01's accounts; dl01, a dealer at another PC, also enters orders for them. The
@@ -52,7 +52,7 @@ Public Class OrderBookTests
         Return Program.ErrorLog().Where(Function(l) Not l.Contains(" - request --- ") AndAlso Not l.Contains("Unknown operation")).ToArray()
     End Function
 
-    ' J16: the book loads at the start, follows the orders entered later, and filters by account, by
+    ' The book loads at the start, follows the orders entered later, and filters by account, by
     ' the user's own orders and by the done ones; Refresh loads it again.
     <Fact>
     Public Sub TheBookLoadsFollowsAndFilters()
@@ -134,7 +134,7 @@ Public Class OrderBookTests
         Program.WaitFor(Function() fFull.txtAlertMsg.Text = "The market closes at noon today" & vbCrLf & "Settlement is delayed" & vbCrLf, "the two messages")
     End Sub
 
-    ' J17: a double-click on an outstanding order opens it; a new price with less quantity amends it
+    ' A double-click on an outstanding order opens it; a new price with less quantity amends it
     ' (ModifyOrder), less quantity alone withdraws the difference (CancelOrder).
     <Fact>
     Public Sub AmendAnOrder()
@@ -188,7 +188,7 @@ Public Class OrderBookTests
         Assert.True(Program.UI(Function() fOrdCancel.Visible))
     End Sub
 
-    ' J18: Withdraw in the amend window cancels what is left of an order; in simple mode the book's
+    ' Withdraw in the amend window cancels what is left of an order; in simple mode the book's
     ' right-click menu does.
     <Fact>
     Public Sub WithdrawAnOrder()
@@ -219,7 +219,7 @@ Public Class OrderBookTests
         Assert.Empty(Errors())
     End Sub
 
-    ' J19: orders ticked in column 0 (the count on the button) are all cancelled by Cancel; another
+    ' Orders ticked in column 0 (the count on the button) are all cancelled by Cancel; another
     ' user's order is cancelled after a Yes.
     <Fact>
     Public Sub CancelSeveralOrders()
@@ -260,7 +260,7 @@ Public Class OrderBookTests
         Assert.Equal(10, Program.UI(Function() Enumerable.Range(1, 11).Count(Function(r) CBool(book.c1fgLStkOutstanding(r, 0)))))
     End Sub
 
-    ' J20: Details lists the fills with their counterparties and the statistics, for all or for an
+    ' Details lists the fills with their counterparties and the statistics, for all or for an
     ' account, and for the order double-clicked in the book; Save writes the list into REPORT\ (CSV,
     ' UTF-16). Print: with no printer here, Mono refuses the page settings before the page-setup
     ' dialog, and the grids stay as they were.
@@ -304,7 +304,7 @@ Public Class OrderBookTests
         Assert.Empty(Errors())
     End Sub
 
-    ' J21: a purchase over C1002's buying power (80,000) is held (9999); double-clicked, it is
+    ' A purchase over C1002's buying power (80,000) is held (9999); double-clicked, it is
     ' confirmed as it is (ReInputOrderConfirm) and done. A price too far from the market is rejected;
     ' once the market has moved, the order resubmitted with its price and quantity typed again is done.
     <Fact>
@@ -336,7 +336,7 @@ Public Class OrderBookTests
         Assert.Empty(Errors())
     End Sub
 
-    ' J22: a fill of the user's order pops the fill notice, whose SMS goes to the mobile typed, and
+    ' A fill of the user's order pops the fill notice, whose SMS goes to the mobile typed, and
     ' plays the done sound; a text on the feed pops the system message.
     <Fact>
     Public Sub FillNoticeWithSMSAndTheDoneSound()

@@ -3,7 +3,7 @@ Imports System.Net
 Imports System.Reflection
 Imports Xunit
 
-' Order entry (J9-J15): the ticket of the full window (ctlOrder), its confirmation (frmOrderConfirm),
+' Order entry: the ticket of the full window (ctlOrder), its confirmation (frmOrderConfirm),
 ' the simple-mode ticket and slip, stored orders, the account and security searches, against the
 ' stand-in server's order book. ae01 trades AE01's accounts; C1001 holds 4,000 of 5 (lot 400, bid
 ' 98.40, ask 98.45) and 1,000 of 700 (lot 100, bid 511.50, ask 512.00).
@@ -37,7 +37,7 @@ Public Class OrderEntryTests
         Return Program.UI(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
     End Function
 
-    ' J9: a buy at the ask is done at once; a buy below it waits until the market's ask comes down to
+    ' A buy at the ask is done at once; a buy below it waits until the market's ask comes down to
     ' it (the feed's control request), then is done too, and the account reloads with the new holding;
     ' a stock traded in renminbi goes through InputOrderCNY.
     <Fact>
@@ -65,7 +65,7 @@ Public Class OrderEntryTests
         Program.WaitFor(Function() book.c1fgLStkComplete.Rows.Count = 4, "the done order in renminbi (InputOrderCNY)")
     End Sub
 
-    ' J10: a sale over the holding goes to the confirmation, which wants the quantity again (over the
+    ' A sale over the holding goes to the confirmation, which wants the quantity again (over the
     ' trade limit) and the DSI tick; the tick shows the DSI notice (its answer is logged), and Confirm
     ' sends the order with the form's fields, then clears the ticket.
     <Fact>
@@ -93,7 +93,7 @@ Public Class OrderEntryTests
         Program.WaitFor(Function() If(operatingAcct?.getPostion("5")?.Quantity, 0) = -2000, "the account's new holding")
     End Sub
 
-    ' J11: the simple window's ticket sends a sale over the holding to the slip, which wants the
+    ' The simple window's ticket sends a sale over the holding to the slip, which wants the
     ' quantity again (over the trade limit), refuses a wrong one and a sale without the DSI tick; the tick
     ' shows the DSI notice; then the slip sends the order and the ticket is cleared.
     <Fact>
@@ -135,7 +135,7 @@ Public Class OrderEntryTests
         Program.WaitFor(Function() fSimpleOrderBook.CtlTrading1.c1fgLStkComplete.Rows.Count = 2, "the done sale")
     End Sub
 
-    ' J12: "sell net" sells the account's net holding in whole lots: all 1,000 of C1001's 700.
+    ' "Sell net" sells the account's net holding in whole lots: all 1,000 of C1001's 700.
     <Fact>
     Public Sub SellNetSellsTheHolding()
         If Program.InRunner() Then Return
@@ -146,7 +146,7 @@ Public Class OrderEntryTests
         Assert.Contains("|700|" & lask(0) & "|512.00|1000|0|0|C1001|", Program.Rows(fFull.CtlTrading1.c1fgLStkOutstanding)(0))
     End Sub
 
-    ' J13: with Store ticked a sale is kept, not sent; the order book's Store copies the outstanding
+    ' With Store ticked a sale is kept, not sent; the order book's Store copies the outstanding
     ' orders as type I; the stored orders show in their tab and STORED.CFG keeps them at exit.
     <Fact>
     Public Sub OrdersAreStoredAndKept()
@@ -171,7 +171,7 @@ Public Class OrderEntryTests
         Assert.Equal({"C1001~:~5~:~98~:~800~:~B~:~I~:~F", "C1002~:~939~:~7.1~:~2000~:~A~:~E~:~F"}, stored.OrderBy(Function(l) l).ToArray())
     End Sub
 
-    ' J14: the account search lists the user's accounts and, apart, those that may borrow stock;
+    ' The account search lists the user's accounts and, apart, those that may borrow stock;
     ' choosing one by name loads it into the ticket with its details and holdings, whose margin value
     ' counts towards its equity.
     <Fact>
@@ -192,7 +192,7 @@ Public Class OrderEntryTests
         Assert.Equal({150000.0, 388920.0, 500.0}, {operatingAcct.Balance, operatingAcct.Equity, CDbl(operatingAcct.getPostion("388").Quantity)})
     End Sub
 
-    ' J15: the security search finds a stock by the start of its name; choosing it shows its quote and
+    ' The security search finds a stock by the start of its name; choosing it shows its quote and
     ' puts it on the ticket with its last price.
     <Fact>
     Public Sub SecuritySearchPutsTheStockOnTheTicket()

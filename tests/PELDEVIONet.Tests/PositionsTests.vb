@@ -3,8 +3,8 @@ Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
-' Positions, the grey-market transfers, and the programs and portals the client opens (jobs J33, J39,
-' J44-J47); and the rules they rest on.
+' Positions, the grey-market transfers, and the programs and portals the client opens;
+' and the rules they rest on.
 Public Class PositionsTests
 
     ' Presses and releases a mouse button over a cell of a grid.
@@ -29,7 +29,7 @@ Public Class PositionsTests
         Return Program.UI(Function() cols.Select(Function(c) CStr(grid(r, c))).ToArray())
     End Function
 
-    ' J33: an account and Enter show its balance, equity and positions at live prices, with the cost
+    ' An account and Enter show its balance, equity and positions at live prices, with the cost
     ' price, remark and highlight kept in POSITIONS.CFG; including the outstanding orders changes the
     ' figures; a position click fills the ticket with the net quantity; a remark and a highlight set
     ' are saved at exit.
@@ -73,7 +73,7 @@ Public Class PositionsTests
         Assert.Equal({"C1001~:~5~:~90~:~True~:~", "C1001~:~700~:~420.5~:~True~:~core"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "POSITIONS.CFG")).Skip(1).OrderBy(Function(l) l).ToArray())
     End Sub
 
-    ' J33 in simple mode: the positions window shows the account and its holdings with their kept
+    ' In simple mode: the positions window shows the account and its holdings with their kept
     ' remarks; a position click fills the simple ticket to sell the net quantity; the transfer button
     ' opens the grey-market transfer of the account; a remark is saved.
     <Fact>
@@ -136,7 +136,7 @@ Public Class PositionsTests
         Return Program.Messages.Skip(shown).FirstOrDefault()
     End Function
 
-    ' J39: stock and then money go from the account to its grey-market account; the positions and the
+    ' Stock and then money go from the account to its grey-market account; the positions and the
     ' balance show what is left.
     <Fact>
     Public Sub StockAndMoneyGoToTheGreyMarketAccount()
@@ -192,7 +192,7 @@ Public Class PositionsTests
         Assert.Equal(3600, SATSws.GetNetQuantity("C1001", 5))
     End Sub
 
-    ' J45: the quote panel's stock-options button starts OATS.exe beside the program with the user, a
+    ' The quote panel's stock-options button starts OATS.exe beside the program with the user, a
     ' token, the language and the quoted stock.
     <Fact>
     Public Sub StockOptionsButtonStartsOATS()
@@ -205,7 +205,7 @@ Public Class PositionsTests
         Assert.Equal({Application.StartupPath & "\OATS.exe ae01~:~" & SATSws.GetEncryptStr("ae01") & "~:~1~:~700"}, Program.Started())
     End Sub
 
-    ' J44: the quote panel's grey-market button (an AE's) starts a second PELDEVIO.NET.exe with the user
+    ' The quote panel's grey-market button (an AE's) starts a second PELDEVIO.NET.exe with the user
     ' and a token, which logs in to the extended session by itself.
     <Fact>
     Public Sub GreyMarketButtonStartsTheExtendedSessionWindow()
@@ -226,7 +226,7 @@ Public Class PositionsTests
         Return Program.UI(Function() Application.OpenForms.OfType(Of frmAdvertisement)().Select(Function(f) f.ieBrowser.Controls(0).Text).FirstOrDefault())
     End Function
 
-    ' J46: without Excel RealTime installed its button shows the advert; once it is registered, the
+    ' Without Excel RealTime installed its button shows the advert; once it is registered, the
     ' button starts its launcher with the user.
     <Fact>
     Public Sub ExcelRealTimeButtonStartsTheRegisteredLauncher()
@@ -256,7 +256,7 @@ Public Class PositionsTests
         Return Program.UI(Function() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Text.StartsWith("http")).Select(Function(f) f.Text & " " & f.Width & "x" & f.Height).ToArray())
     End Function
 
-    ' J47: the quote panel's foreign-stock and unit-trust buttons open their portals with the user's
+    ' The quote panel's foreign-stock and unit-trust buttons open their portals with the user's
     ' ID and token or password, in the chosen language.
     <Fact>
     Public Sub PortalButtonsOpenThePagesWithTheUser()
@@ -271,7 +271,7 @@ Public Class PositionsTests
         Assert.Equal(SATSws.GetEncryptStr("ae01"), encryptPassword)
     End Sub
 
-    ' J44-J47 in simple mode: the bar starts the grey-market window, OATS.exe (for no stock) and Excel
+    ' In simple mode: the bar starts the grey-market window, OATS.exe (for no stock) and Excel
     ' RealTime, opens the portals with the user and shows the margin-ratio and research-notes windows.
     <Fact>
     Public Sub SimpleBarStartsTheProgramsAndOpensThePortals()

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports C1.Win.C1FlexGrid
 Imports Xunit
 
-' Securities borrowing and short selling (J40-J43): the booking window (frmSBLBooking), its SBL order
+' Securities borrowing and short selling: the booking window (frmSBLBooking), its SBL order
 ' window (frmSBLOrderSubmit) and the return window (frmSBLReturn), against the stand-in server's SBL
 ' book. ae01 has permission N; C1001 may borrow stock and holds 4,000 of 5 (lot 400, bid 98.40, ask
 ' 98.45); the lenders offer 200,000 of 5 and 20,000 of 700.
@@ -59,7 +59,7 @@ Public Class SBLTests
                    End Sub)
     End Sub
 
-    ' J40: the window shows the stock lenders offer, the account's collateral, its combined positions
+    ' The window shows the stock lenders offer, the account's collateral, its combined positions
     ' (none yet) and the promotion text.
     <Fact>
     Public Sub BookingWindowShowsLendableStockAndCollateral()
@@ -72,7 +72,7 @@ Public Class SBLTests
         Assert.Empty(Program.Rows(fSBLBooking.c1fgCombinePosition))
     End Sub
 
-    ' J41: a booking is kept and delivered, shows on the cancel tab, in the combined positions and the
+    ' A booking is kept and delivered, shows on the cancel tab, in the combined positions and the
     ' order book's SBL positions, and takes from what the lenders offer and the collateral; cancelling
     ' part of it gives that back. More than is booked is not sent.
     <Fact>
@@ -112,7 +112,7 @@ Public Class SBLTests
         Assert.Empty(Program.Rows(fSBLBooking.c1fgPositionAvil))
     End Sub
 
-    ' J42: booked stock is sold short from the combined positions, bought back, then resold; each order
+    ' Booked stock is sold short from the combined positions, bought back, then resold; each order
     ' is checked against the SBL book, then sent, done at the market and listed in the SBL order book.
     <Fact>
     Public Sub ShortSellBuyBackAndResell()
@@ -165,7 +165,7 @@ Public Class SBLTests
         Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
     End Sub
 
-    ' J43: a done SBL order's row opens the return of the borrowed stock; the return is kept
+    ' A done SBL order's row opens the return of the borrowed stock; the return is kept
     ' outstanding and listed with the SBL book.
     <Fact>
     Public Sub ReturnBorrowedStock()

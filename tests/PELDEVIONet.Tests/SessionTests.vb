@@ -3,7 +3,7 @@ Imports System.Reflection.Emit
 Imports Xunit
 
 ' The session jobs: log in, the extended session, the disclaimer and message, change password, the
-' choices at login, the heartbeat, the program's own update and exit (jobs J1-J8).
+' choices at login, the heartbeat, the program's own update and exit.
 Public Class SessionTests
 
     ' Another client of the server at the program's address (another user's PC, or the back office).
@@ -74,7 +74,7 @@ Public Class SessionTests
         Assert.True(Program.UI(Function() fFull.Visible))
     End Sub
 
-    ' The grey-market window J44 starts: PELDEVIO.NET.exe user~:~token logs in to the extended session
+    ' The grey-market window starts: PELDEVIO.NET.exe user~:~token logs in to the extended session
     ' by itself, while the user stays logged in to the normal one.
     <Fact>
     Public Sub CommandLineLogsInToTheExtendedSession()

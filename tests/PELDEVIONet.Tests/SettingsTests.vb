@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' Settings (J48: ctlSetting in frmFull and frmSimpleSetting) and the simple-mode windows (frmSimple's
+' Settings (ctlSetting in frmFull and frmSimpleSetting) and the simple-mode windows (frmSimple's
 ' button bar), kept in CONFIG\SETTING.CFG, ACCOUNT.CFG, LAYOUT.CFG and C1FGLAYOUT.CFG by modFiles.
 Public Class SettingsTests
 

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' Stored orders, stop-limit orders and price alerts (J23-J26): the Stored order, Stop limit and Order
+' Stored orders, stop-limit orders and price alerts: the Stored order, Stop limit and Order
 ' alert tabs of the full window (ctlStoredOrder, frmStoredOrderAmend, ctlStopLimit, ctlOrderAlert) and
 ' the simple window's store (frmSimpleStore), against the stand-in server's order book and feed. ae01
 ' trades AE01's accounts; C1001 holds 4,000 of 5 (lot 400, last 98.45, bid 98.40, ask 98.45).
@@ -41,7 +41,7 @@ Public Class StoredOrderTests
                    End Sub)
     End Sub
 
-    ' J23: a stored buy, selected in the Stored order tab and submitted, goes to the confirmation; its
+    ' A stored buy, selected in the Stored order tab and submitted, goes to the confirmation; its
     ' Confirm sends it to the order book and the row goes.
     <Fact>
     Public Sub StoredOrderIsSubmittedThroughTheConfirmation()
@@ -61,7 +61,7 @@ Public Class StoredOrderTests
         Assert.Equal(0, cSOrd.Count)
     End Sub
 
-    ' J23 in the simple window: the store (frmSimpleStore) sends the stored order to the order slip,
+    ' In the simple window: the store (frmSimpleStore) sends the stored order to the order slip,
     ' whose Confirm sends it; the row goes.
     <Fact>
     Public Sub SimpleStoreSubmitsThroughTheSlip()
@@ -102,7 +102,7 @@ Public Class StoredOrderTests
         Assert.Equal(0, cSOrd.Count)
     End Sub
 
-    ' J24: Amend turns the first stored buy into a sale of more than the holding, which wants the DSI
+    ' Amend turns the first stored buy into a sale of more than the holding, which wants the DSI
     ' tick and its notice; Withdraw drops the second, Remove the
     ' third; at exit STORED.CFG keeps the amended order and the fourth.
     <Fact>
@@ -137,7 +137,7 @@ Public Class StoredOrderTests
         Assert.Equal({"C1001~:~5~:~98.4~:~8000~:~A~:~E~:~T", "C1001~:~388~:~402.4~:~100~:~A~:~E~:~F"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "STORED.CFG")).OrderBy(Function(l) l.Substring(10)).ToArray())
     End Sub
 
-    ' J25: the rule kept in SLIMIT.CFG is removed; a new one (buy 400 of 5 at 99.00 when the last
+    ' The rule kept in SLIMIT.CFG is removed; a new one (buy 400 of 5 at 99.00 when the last
     ' price reaches 99) is added and its quantity edited in the grid to 800; when the feed's last
     ' price reaches 99 the rule goes and the order is sent.
     <Fact>
@@ -177,7 +177,7 @@ Public Class StoredOrderTests
         Return Program.UI(Function() Application.OpenForms.OfType(Of frmOrderAlert)().Where(Function(f) f.Visible).Select(Function(f) f.labStock.Text & " " & f.labComparator.Text & " " & f.labTargetPrice.Text & " at " & f.labBasePrice.Text).ToArray())
     End Function
 
-    ' J26: the alert kept in OALERT.CFG is removed; a new one (bid of 5 at 98.50 or more) is added and
+    ' The alert kept in OALERT.CFG is removed; a new one (bid of 5 at 98.50 or more) is added and
     ' its price edited in the grid to 98.60; the feed's bid reaching it pops the alert up and turns the
     ' rule off.
     <Fact>
