@@ -85,7 +85,7 @@ Public Class clsHistory
         Dim r As Dictionary(Of String, String) = modData.Table("futures").Find(Function(f) f("code") = key)
         If r Is Nothing Then r = modData.Table("indexes").Find(Function(i) i("futurekey") = key)
         If r Is Nothing Then Return ticks
-        Dim o As Double = CDbl(Val(r("open"))), h As Double = CDbl(Val(r("high"))), l As Double = CDbl(Val(r("low")))
+        Dim o As Double = Val(r("open")), h As Double = Val(r("high")), l As Double = Val(r("low"))
         Dim decimals As Integer = If(last.Contains("."), last.Length - last.IndexOf(".") - 1, 0)
         For i As Integer = 0 To 239
             Dim p As Double = o + (Val(last) - o) * i / 240 + (h - l) / 3 * Math.Sin(2 * Math.PI * i / 80)

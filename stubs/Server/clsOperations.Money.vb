@@ -14,13 +14,9 @@ Partial Public Class clsOperations
     ' Type X moves the amount between the account's cash and its grey-market cash: there when asked in the
     ' normal session, back when asked in the extended one (its .asmx path under /cyrirelats/), while the
     ' grey market is open (PFeeder STATUS fid 1: "T" unless a control request set another) and no more than
-    ' the cash there is: "T", or "F" refused. The other types are requests for today (moneyRequest).
+    ' the cash there is: "T", or "F" refused. The other types are requests for today (takeRequest).
     Public Function InputWithdrawMoney(ByVal accode As String, ByVal amount As Double, ByVal withdrawtype As String, ByVal aecode As String, ByVal inputer As String, ByVal msgtext As String) As String
-        Dim reply As String = "F"
-        If withdrawtype <> "X" Then
-            moneyRequest(accode, amount, withdrawtype, aecode, inputer, msgtext, reply)
-            Return reply
-        End If
+        If withdrawtype <> "X" Then Return takeRequest(accode, amount, withdrawtype, msgtext, Nothing)
         Dim a As Dictionary(Of String, String) = account(accode)
         If a Is Nothing OrElse greyStatus() <> "T" OrElse amount <= 0 Then Return "F"
         Dim toGrey As Boolean = Not ctx.Request.Url.AbsolutePath.StartsWith("/cyrirelats/", StringComparison.OrdinalIgnoreCase)
@@ -34,10 +30,6 @@ Partial Public Class clsOperations
         End SyncLock
         Return "T"
     End Function
-
-    Private Sub moneyRequest(ByVal accode As String, ByVal amount As Double, ByVal withdrawtype As String, ByVal aecode As String, ByVal inputer As String, ByVal msgtext As String, ByRef reply As String)
-        reply = takeRequest(accode, amount, withdrawtype, msgtext, Nothing)
-    End Sub
 
     ' The same for the day ExecuteDay (M/D/YYYY), which must be after today.
     Public Function InputNextDayWithdrawMoney(ByVal accode As String, ByVal amount As Double, ByVal withdrawtype As String, ByVal aecode As String, ByVal inputer As String, ByVal msgtext As String, ByVal ExecuteDay As String) As String
