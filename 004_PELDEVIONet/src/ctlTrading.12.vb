@@ -73,9 +73,9 @@ Partial Public Class ctlTrading
             If _grd.RowSel < _grd.Rows.Fixed OrElse _
                 _grd.RowSel >= _grd.Rows.Count Then Return
 
-            Dim _accode As String = CStr(_grd.Item(_grd.RowSel, 6))
-            Dim _stkcode As String = CStr(_grd.Item(_grd.RowSel, 0))
-            Dim _quantity As Long = CLng(_grd.Item(_grd.RowSel, 4))
+            Dim _accode As String = CStr(_grd.Item(_grd.RowSel, SBL_DON_COL_ACCODE))
+            Dim _stkcode As String = CStr(_grd.Item(_grd.RowSel, SBL_DON_COL_STOCK))
+            Dim _quantity As Long = CLng(_grd.Item(_grd.RowSel, SBL_DON_COL_FQTY))
 
 
             ' Rows here carry no bpmove column value, so zero is passed.

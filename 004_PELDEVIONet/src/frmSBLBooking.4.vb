@@ -162,7 +162,7 @@ Partial Public Class frmSBLBooking
             c1fgPositionAvil.Redraw = False
             c1fgPositionAvil.Rows.Count = c1fgPositionAvil.Rows.Fixed
             cbbCancelStock.Items.Clear()
-            updateLoadingText(labI, 1)
+            updateLoadingText(labI, SBL_LOADING_CANCEL)
             If SBLAcct IsNot Nothing Then
                 temp = SATSws.GetSBLPositionsNew(userID)
                 reply = temp.Replace("~:~", Chr(4)).Split(Chr(4))
@@ -176,9 +176,9 @@ Partial Public Class frmSBLBooking
                         ' looks the one up by the other.
                         cbbCancelStock.Items.Add(CStr(ss.sctycode))
                         r = c1fgPositionAvil.Rows.Add()
-                        r.Item(0) = CStr(ss.sctycode)
-                        r.Item(1) = Format(ss.qty, "#,##0")
-                        r.Item(2) = Format(ss.price, "#,##0.00#")
+                        r.Item(SBL_RETURN_COL_CODE) = CStr(ss.sctycode)
+                        r.Item(SBL_RETURN_COL_QTY) = Format(ss.qty, "#,##0")
+                        r.Item(SBL_RETURN_COL_PRICE) = Format(ss.price, "#,##0.00#")
                     End If
                 Next
             End If
@@ -492,7 +492,7 @@ Partial Public Class frmSBLBooking
             If Not isValidBooking(cbbCancelStock.Text, txtCancelQuantityNum) Then Exit Sub
             Dim bookedQty As Long = 0
             For i As Integer = c1fgPositionAvil.Rows.Fixed To c1fgPositionAvil.Rows.Count - 1
-                If CStr(c1fgPositionAvil(i, 0)) = cbbCancelStock.Text Then bookedQty = CLng(c1fgPositionAvil(i, 1))
+                If CStr(c1fgPositionAvil(i, SBL_RETURN_COL_CODE)) = cbbCancelStock.Text Then bookedQty = CLng(c1fgPositionAvil(i, SBL_RETURN_COL_QTY))
             Next
             If CLng(txtCancelQuantityNum.Text) > bookedQty Then
                 Msgbox(Me, lBookedQtyNotEnough(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
@@ -524,7 +524,7 @@ Partial Public Class frmSBLBooking
             Return False
         End If
         If Not IsNumeric(txtQty.Text) OrElse CLng(txtQty.Text) <= 0 OrElse _
-            CLng(txtQty.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, stock, "15")) <> 0 Then
+            CLng(txtQty.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, stock, FID_LOT_SIZE)) <> 0 Then
             Msgbox(Me, linvalidQuantity(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtQty.Focus()
             Return False
@@ -537,7 +537,7 @@ Partial Public Class frmSBLBooking
     ''' account is fetched again, which refreshes the four tabs through setSBLAccountCallback.
     ''' </summary>
     Private Sub RefreshBooking()
-        If displayType = 1 Then
+        If displayType = DisplayEnum.Simple Then
             fSimpleOrderBook.CtlTrading1.RefreshSBLOrder()
         Else
             fFull.CtlTrading1.RefreshSBLOrder()
