@@ -177,9 +177,9 @@ Public Class MarketTests
         Program.WaitFor(Function() Val(fu.c1fgDepth(2, 0)) = 33 AndAlso fFull.Text.EndsWith("HSIF7:25860"), "the depth of HSIF7")
         Assert.Equal({25860, 25770, 25859, 25860, 16, 10}, Program.UI(Function() {Val(fu.c1fgDetails(1, 0)), Val(fu.c1fgDetails(1, 1)), Val(fu.c1fgDepth(1, 4)), Val(fu.c1fgDepth(1, 5)), Val(fu.c1fgDepth(2, 4)), Val(fu.c1fgDepth(2, 5))}))
 
-        Program.Feed("HKFEFeed", "HSIF7", 11, "25880")
+        Program.Feed("HKFEFeed", "HSIF7", FID_HKFE_Last, "25880")
         Program.WaitFor(Function() Val(fu.c1fgDetails(1, 0)) = 25880 AndAlso Val(fu.c1fgList(3, 1)) = 25880 AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new price of HSIF7")
-        Program.Feed("HKFEFeed", "HSI_INDEX", 11, "25612.5")
+        Program.Feed("HKFEFeed", "HSI_INDEX", FID_HKFE_Last, "25612.5")
         Program.WaitFor(Function() fFull.Text.Contains("HSI:25,613(-100)     HHI:9,205(+44)     Turnover:128,456M") AndAlso fFull.Text.EndsWith("HSIF7:25880"), "the new HSI with the turnover")
     End Sub
 
@@ -215,7 +215,7 @@ Public Class MarketTests
         Assert.Equal(Math.Min(61, CInt(Now.TimeOfDay.TotalMinutes) + 1), Candles(g).Count)
         Assert.Equal("HSI_INDEX", Program.UI(Function() g.AxTChart.Header.Text(0)))
 
-        Program.Feed("HKFEFeed", "HSI_INDEX", 11, "25990")
+        Program.Feed("HKFEFeed", "HSI_INDEX", FID_HKFE_Last, "25990")
         Program.WaitFor(Function() g.AxTChart.Series(0).asCandle.CloseValues.Value(g.AxTChart.Series(0).Count - 1) = 25990, "the new index in the last candle")
         Assert.Equal(25990, CDbl(Candles(g).Last()(2)))
     End Sub
@@ -227,7 +227,7 @@ Public Class MarketTests
         If Program.InRunner() Then Return
         LoginInEnglish()
         For i As Integer = 1 To 25
-            Program.Feed("HKFEFeed", "HSI_INDEX", 11, If(i = 3, "26000", If(i = 23, "25500", CStr(25800 + i))))
+            Program.Feed("HKFEFeed", "HSI_INDEX", FID_HKFE_Last, If(i = 3, "26000", If(i = 23, "25500", CStr(25800 + i))))
         Next
         Dim g As ctlGraph = fFull.CtlGraph1
         OpenChart(g)

@@ -167,8 +167,7 @@ Public Class OrderEntryTests
 
         Program.UI(Sub() fFull.Close())
         Program.WaitForEnd()
-        Dim stored() As String = File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "STORED.CFG"))
-        Assert.Equal({"C1001~:~5~:~98~:~800~:~B~:~I~:~F", "C1002~:~939~:~7.1~:~2000~:~A~:~E~:~F"}, stored.OrderBy(Function(l) l).ToArray())
+        Assert.Equal({"C1001~:~5~:~98~:~800~:~B~:~I~:~F", "C1002~:~939~:~7.1~:~2000~:~A~:~E~:~F"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "STORED.CFG")).OrderBy(Function(l) l).ToArray())
     End Sub
 
     ' The account search lists the user's accounts and, apart, those that may borrow stock;

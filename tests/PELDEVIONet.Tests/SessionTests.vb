@@ -36,7 +36,7 @@ Public Class SessionTests
         Assert.Equal({26, 8, 4, 2}, {tradableStock.Count, futuresMonth.Count, cIPO.Count, warrantIssuer.Count})
         Assert.Equal("滙豐控股", ChineseStockList(1).sctyN)
         Assert.Equal("PEAK SECURITIES", cBkr.getBroker("2842").EngName)
-        Assert.Equal("25712.18", cDCr.getRecord(Nothing, "HKFEFeed", "HSI_INDEX", 3))
+        Assert.Equal("25712.18", cDCr.getRecord(Nothing, "HKFEFeed", "HSI_INDEX", FID_HKFE_PrevClose))
         Assert.Equal(0.01, cSpd.getUpSpread(5))
         Program.WaitFor(Function() Not fFull.CtlOrder1.labS.Visible AndAlso Not fFull.CtlOrder1.labO.Visible AndAlso Not fFull.CtlOrder1.labF.Visible, "the feed lights")
     End Sub
@@ -168,8 +168,7 @@ Public Class SessionTests
         Program.WaitFor(Function() fLogin.Visible, "the login window")
         Program.UI(Sub()
                        fLogin.cbbBroker.SelectedItem = "6825"
-                       Dim m As Reflection.MethodInfo = GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                       m.Invoke(fLogin.cbbBroker, {EventArgs.Empty})
+                       GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fLogin.cbbBroker, {EventArgs.Empty})
                        fLogin.rbEnglish.Checked = True
                    End Sub)
         Assert.Equal(lconfirm(0), Program.UI(Function() fLogin.btnConfirm.Text))
@@ -200,8 +199,7 @@ Public Class SessionTests
         office.LogOut("ae01")
         Program.UI(Sub()
                        fFull.CtlOrder1.labW.BackColor = COLOR_WARNING_RED
-                       Dim m As Reflection.MethodInfo = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                       m.Invoke(fFull.CtlOrder1.labW, {EventArgs.Empty})
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fFull.CtlOrder1.labW, {EventArgs.Empty})
                    End Sub)
         Assert.Equal(COLOR_SAFETY_GREEN, Program.UI(Function() fFull.CtlOrder1.labW.BackColor))
         Assert.Equal("X", office.CheckLogin("ae01", "pass01", "PC"))
