@@ -1,5 +1,5 @@
 ' Stand-in for the Internet Explorer web browser ActiveX control (AxSHDocVw.AxWebBrowser) that
-' 004's forms embed. A plain control, not an AxHost: it takes what the designers set and shows the
+' PELDEVIO.NET's forms embed. A plain control, not an AxHost: it takes what the designers set and shows the
 ' address it was last sent to. No address is ever fetched.
 Namespace Global.AxSHDocVw
     Public Class AxWebBrowser

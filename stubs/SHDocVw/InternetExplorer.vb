@@ -1,5 +1,5 @@
 ' Stand-in for the Internet Explorer COM server (SHDocVw.InternetExplorer, ProgId
-' "InternetExplorer.Application") that 004 opens with CreateObject: a small window of the size set,
+' "InternetExplorer.Application") that PELDEVIO.NET opens with CreateObject: a small window of the size set,
 ' showing the address it was sent to. No address is ever fetched.
 Public Interface InternetExplorer
     Sub Navigate2(ByVal URL As Object)

@@ -1,5 +1,5 @@
 /* Stand-in for SLCClientAPI.dll, the native market-data and order-feed client library (Windows only)
-   that 004's clsSSClient declares. Only the functions the program calls are here: ConnectService,
+   that PELDEVIO.NET's clsSSClient declares. Only the functions the program calls are here: ConnectService,
    DisconnectService, SetStatus, SetFieldUpdateCallbackHandler, GetState, MonitorField, UnMonitorField,
    UnmonitorRecord and SetDebugMode. It speaks a plain line protocol to the feed of the stand-in server
    (stubs/Server/clsFeed.vb) at the address GetWDSIP gives ("http://host:port"): lines of tab-separated

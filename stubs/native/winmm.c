@@ -1,4 +1,4 @@
-/* Stand-in for winmm.dll PlaySound (a sound device), which 004's clsSound calls with an in-memory WAV
+/* Stand-in for winmm.dll PlaySound (a sound device), which PELDEVIO.NET's clsSound calls with an in-memory WAV
    image (SND_MEMORY) on fills, alerts and stop-limits. There is no sound device here: it notes the
    sound on standard error instead of playing it, and like PlaySound it returns 0 when the image is
    not a WAV (the program creates empty .wav files when none are there). Built by build.sh into

@@ -48,7 +48,7 @@ Public Class LauncherTests
         Assert.Empty(Directory.GetFiles(Directory.GetCurrentDirectory(), "*.update"))
     End Sub
 
-    ' A program of the test's own in PELDEVIO.NET.exe's place (the real one is 004's): it writes its
+    ' A program of the test's own in PELDEVIO.NET.exe's place (the real one is the trading client): it writes its
     ' file version to started.txt in the folder it is started in.
     Private Shared Sub MakeProgram(ByVal dir As String, ByVal version As String)
         Dim ab As AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("PELDEVIO.NET"), AssemblyBuilderAccess.Save, dir)
