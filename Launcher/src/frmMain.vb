@@ -51,7 +51,13 @@ Public Class frmMain
                 threads(i).Start()
             Next
 
-            Dim x As Integer = WaitHandle.WaitAny(waitHandles, 20000, True)
+            Dim x As Integer = WaitHandle.WaitTimeout
+            Dim waitStart As DateTime = DateTime.Now
+            For n As Integer = 0 To waitHandles.Length - 1
+                Dim remaining As Integer = Math.Max(0, 20000 - CInt((DateTime.Now - waitStart).TotalMilliseconds))
+                x = WaitHandle.WaitAny(waitHandles, remaining, True)
+                If x = WaitHandle.WaitTimeout OrElse clsGuidanceConnector.addressIsSet Then Exit For
+            Next
             Thread.Sleep(500)
             If x = WaitHandle.WaitTimeout Then
                 If clsGuidanceConnector.addressIsSet = False Then
@@ -59,8 +65,10 @@ Public Class frmMain
                     clsGuidanceConnector.successGuidanceAddress = guidanceAddressArray(0)
                 End If
             Else
-                clsGuidanceConnector.addressIsSet = True
-                clsGuidanceConnector.successGuidanceAddress = guidanceAddressArray(0)
+                If clsGuidanceConnector.addressIsSet = False Then
+                    clsGuidanceConnector.addressIsSet = True
+                    clsGuidanceConnector.successGuidanceAddress = guidanceAddressArray(0)
+                End If
             End If
         Catch ex As Exception
             clsGuidanceConnector.addressIsSet = True
@@ -68,11 +76,13 @@ Public Class frmMain
         End Try
 
         Dim tryTime As Integer = 0
+        Dim wb As WebClient = Nothing
+        Dim sr As StreamReader = Nothing
         Try
             pbTask.PerformStep()
-            Dim wb As New WebClient()
+            wb = New WebClient()
             Dim sin As Stream = wb.OpenRead(clsGuidanceConnector.successGuidanceAddress)
-            Dim sr As New StreamReader(sin)
+            sr = New StreamReader(sin)
             Dim readLine As String = sr.ReadLine().Replace(DELIMITER, Chr(4))
             Dim Info() As String = readLine.Split(Chr(4))
             For i As Integer = 0 To Info.Length - 1 Step 2
@@ -90,15 +100,22 @@ Public Class frmMain
         Catch ex As Exception
             SOAPAddress(brokerID) = testingWS
             Return False
+        Finally
+            If Not IsNothing(sr) Then sr.Close() : sr = Nothing
+            If Not IsNothing(wb) Then wb.Dispose() : wb = Nothing
         End Try
 
         Return True
     End Function
 
     Public Function iniWebService() As Boolean
+        Dim consoleKey As RegistryKey = Nothing
+        Dim oldLoadConIme As Object = 1
         Try
             pbTask.PerformStep()
-            Registry.CurrentUser.OpenSubKey("Console", True).SetValue("LoadConIme", 0)
+            consoleKey = Registry.CurrentUser.OpenSubKey("Console", True)
+            oldLoadConIme = consoleKey.GetValue("LoadConIme", 1)
+            consoleKey.SetValue("LoadConIme", 0)
 
             SATSws = New Launcher.WebServ.StockRM
             If isTesting = True Then
@@ -111,7 +128,10 @@ Public Class frmMain
         Catch ex As Exception
             Return False
         Finally
-            Registry.CurrentUser.OpenSubKey("Console", True).SetValue("LoadConIme", 1)
+            If Not IsNothing(consoleKey) Then
+                consoleKey.SetValue("LoadConIme", oldLoadConIme)
+                consoleKey.Close()
+            End If
         End Try
     End Function
 
@@ -188,19 +208,25 @@ Public Class frmMain
                     downloadFiles = False
                 End If
                 bytesize = 1024
-                Dim fs As FileStream = New FileStream(filesName(i) & ".update", FileMode.Create, FileAccess.Write, FileShare.None)
-                bw = New BinaryWriter(fs)
-                br = New BinaryReader(hws.GetResponseStream())
-                bytes = br.Read(outbuf, 0, bytesize)
-                Do While bytes > 0
-                    bw.Write(outbuf, 0, bytes)
-                    bw.Flush()
+                Try
+                    Dim fs As FileStream = New FileStream(filesName(i) & ".update", FileMode.Create, FileAccess.Write, FileShare.None)
+                    bw = New BinaryWriter(fs)
+                    br = New BinaryReader(hws.GetResponseStream())
                     bytes = br.Read(outbuf, 0, bytesize)
-                Loop
+                    Do While bytes > 0
+                        bw.Write(outbuf, 0, bytes)
+                        bw.Flush()
+                        bytes = br.Read(outbuf, 0, bytesize)
+                    Loop
 
-                bw.Flush() : bw.Close() : bw = Nothing
-                br.Close() : br = Nothing
-                hws.Close() : hws = Nothing
+                    bw.Flush() : bw.Close() : bw = Nothing
+                    br.Close() : br = Nothing
+                    hws.Close() : hws = Nothing
+                Finally
+                    If Not IsNothing(bw) Then bw.Close() : bw = Nothing
+                    If Not IsNothing(br) Then br.Close() : br = Nothing
+                    If Not IsNothing(hws) Then hws.Close() : hws = Nothing
+                End Try
                 Dim fi As New FileInfo(filesName(i) & ".update")
                 If fi.Length <> filesSize(i) AndAlso fi.Length <> filesSizeFromServer(i) Then
                     downloadFiles = False
@@ -225,6 +251,7 @@ Public Class frmMain
                 Next
             End If
         Catch ex As Exception
+            downloadFiles = False
             MessageBox.Show(ex.ToString)
         Finally
 
@@ -241,11 +268,12 @@ Public Class frmMain
                     start.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden
                     start.UseShellExecute = False
                     Dim batchProcess As Process = Process.Start(start)
+                    batchProcess.BeginOutputReadLine()
                     batchProcess.WaitForExit(100000)
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.ToString)
         End Try
     End Sub
 
@@ -299,7 +327,7 @@ Public Class frmMain
             launchProcess.Start()
             Thread.Sleep(200)
             SetForegroundWindow(launchProcess.MainWindowHandle.ToInt32)
-            Me.Close()
+            Me.Invoke(New MethodInvoker(AddressOf Me.Close))
         End Try
     End Sub
 
@@ -310,10 +338,14 @@ Public Class frmMain
     End Sub
 
     Private Delegate Sub _increasingOpacity()
+    Private Delegate Sub _setOpacity(ByVal value As Double)
+    Private Sub setOpacity(ByVal value As Double)
+        Me.Opacity = value
+    End Sub
     Private Sub increasingOpacity()
-        Me.Opacity = 0
+        Me.Invoke(New _setOpacity(AddressOf setOpacity), 0.0)
         For i As Integer = 0 To 9
-            Me.Opacity += 0.1
+            Me.Invoke(New _setOpacity(AddressOf setOpacity), Me.Opacity + 0.1)
             Thread.Sleep(100)
         Next
     End Sub
@@ -352,10 +384,12 @@ Public Class clsGuidanceConnector
             sr = New StreamReader(sin)
             Dim readLine As String = sr.ReadLine()
 
-            If addressIsSet = False Then
-                addressIsSet = True
-                successGuidanceAddress = address
-            End If
+            SyncLock GetType(clsGuidanceConnector)
+                If addressIsSet = False Then
+                    successGuidanceAddress = address
+                    addressIsSet = True
+                End If
+            End SyncLock
 
             wh.Set()
             sr.Close() : sr = Nothing

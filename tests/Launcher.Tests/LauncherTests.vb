@@ -48,6 +48,18 @@ Public Class LauncherTests
         Assert.Empty(Directory.GetFiles(Directory.GetCurrentDirectory(), "*.update"))
     End Sub
 
+    ' The first guidance host refuses at once and the second answers: its page is read.
+    <Fact>
+    Public Sub FirstGuidanceHostDownTakesTheSecond()
+        Using server As New StandIn()
+            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & server.Port, True)
+            Dim f As New Launcher.frmMain()
+            f.guidanceAddressArray = New String() {"http://127.0.0.1:" & StandIn.FreePort() & "/ats/satsip.asp", "http://guide.brokerage.example/ats/satsip.asp"}
+            Assert.True(f.initGuidanceParameter())
+            Assert.Equal("http://127.0.0.1:" & server.Port & "/PELDEVIO/stockRM.asmx", f.SOAPAddress(f.brokerID))
+        End Using
+    End Sub
+
     ' A program of the test's own in PELDEVIO.NET.exe's place (the real one is the trading client): it writes its
     ' file version to started.txt in the folder it is started in.
     Private Shared Sub MakeProgram(ByVal dir As String, ByVal version As String)
