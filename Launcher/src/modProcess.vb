@@ -6,12 +6,16 @@ Module modProcess
         Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities")
 
         If IsNothing(key) = True Then
-            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities")
+            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities").Close()
+        Else
+            key.Close()
         End If
 
         key = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\FATS.NET")
         If IsNothing(key) = True Then
-            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\FATS.NET")
+            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\FATS.NET").Close()
+        Else
+            key.Close()
         End If
     End Sub
 
@@ -21,6 +25,7 @@ Module modProcess
         Dim regKey As RegistryKey
         regKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\FATS.NET", True)
         regKey.SetValue(key, id)
+        regKey.Close()
     End Sub
 
     Public Function getProcessIDFromRegistry(ByVal key As String) As Integer
@@ -29,6 +34,7 @@ Module modProcess
 
         regKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\FATS.NET", False)
         id = CInt(regKey.GetValue(key))
+        regKey.Close()
 
         Return id
     End Function
