@@ -257,6 +257,7 @@ Public Class clsAccounts
         Else
             accounts = New Hashtable(10)
             acctKeys = New ArrayList(10)
+            aeList = New ArrayList(10)
         End If
     End Sub
     Public Overloads Function getAccount(ByVal accode As String) As clsSimpleAccount
