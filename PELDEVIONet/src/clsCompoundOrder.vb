@@ -21,7 +21,9 @@ Public Class clsCompoundOrder
         askBroker = ""
 
 		lastInputNumber = Math.max(lastInputNumber, inNum)
+		Dim baseDnQty = dnQty, baseRedQty = redQty, baseRejQty = rejQty
 		Add(data)
+		dnQty = baseDnQty : redQty = baseRedQty : rejQty = baseRejQty
 	End Sub
 	Public Sub New(ByVal value As String)
 		MyBase.New(value)
@@ -30,7 +32,9 @@ Public Class clsCompoundOrder
         askBroker = ""
 		
 		lastInputNumber = Math.max(lastInputNumber, inNum)
+		Dim baseDnQty = dnQty, baseRedQty = redQty, baseRejQty = rejQty
 		Add(value)
+		dnQty = baseDnQty : redQty = baseRedQty : rejQty = baseRejQty
 	End Sub
 	
 	Public Sub Add(ByVal subOrd As clsSimpleOrder)
