@@ -91,6 +91,7 @@ Public Class clsDataCenter
             iReq.updateCallback(feeder, "STATUS", 1, "Connection Active")
         Else
             iReq.updateCallback(feeder, "STATUS", 3, "Connection Failure")
+            Return fids
         End If
 
         If Not buffer.ContainsKey(feeder) Then
