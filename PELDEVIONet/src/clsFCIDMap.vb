@@ -6,6 +6,7 @@ Public Class clsFCIDMap
     Private c2fmap As New Hashtable
 
     Public Sub add(ByVal feeder As String, ByVal conID As Integer)
+        If f2cmap.ContainsKey(feeder) Then c2fmap.Remove(f2cmap(feeder))
         f2cmap(feeder) = conID
         c2fmap(conID) = feeder
     End Sub
@@ -40,12 +41,12 @@ Public Class clsFCIDMap
     Public Sub remove(ByVal feeder As String)
         ' The partner key is read before its entry is removed, so the order of these two lines
         ' matters.
-        c2fmap.Remove(f2cmap(feeder))
+        If f2cmap.ContainsKey(feeder) Then c2fmap.Remove(f2cmap(feeder))
         f2cmap.Remove(feeder)
     End Sub
 
     Public Sub remove(ByVal conID As Integer)
-        f2cmap.Remove(c2fmap(conID))
+        If c2fmap.ContainsKey(conID) Then f2cmap.Remove(c2fmap(conID))
         c2fmap.Remove(conID)
     End Sub
 
