@@ -31,10 +31,12 @@ Public Class clsGuidanceConnector
             sr = New StreamReader(s)
             ' Reading one line counts as success. Its content is not used.
             Dim line As String = sr.ReadLine
-            If Not addressIsSet Then
-                addressIsSet = True
-                successGuidanceAddress = address
-            End If
+            SyncLock GetType(clsGuidanceConnector)
+                If Not addressIsSet Then
+                    successGuidanceAddress = address
+                    addressIsSet = True
+                End If
+            End SyncLock
             ' wh is set on both success and failure, so a waiter is never left blocked.
             wh.Set()
             sr.close()
