@@ -135,7 +135,7 @@ Public Class clsIPOEntry
 
     Public Function GetAmount(ByVal inQty As Long) As Double
         ' Rounds up to the cent. For example, 100 × 1.111 × 1.01 = 112.211, which becomes 112.22.
-        Return Math.Ceiling(inQty * price * charges * IPOHandlingFee) / IPOHandlingFee
+        Return CDbl(Math.Ceiling(CDec(inQty) * CDec(price) * CDec(charges) * CDec(IPOHandlingFee)) / CDec(IPOHandlingFee))
     End Function
 
     ''' <summary>
