@@ -315,6 +315,7 @@ Public Class clsCompoundShortSell
         Try
             ' ALL calc. here for adding SubShortSell to CompoundShortSell 
             Dim beforeQty As Double = Me.qty * Me.price
+            Dim prevQty As Integer = Me.qty
 
             ''' remove checking for "E", because once a record has E, then no more record with E
             ''' in this situation, at lastQty, no need to add Inputed SS.qty
@@ -336,7 +337,7 @@ Public Class clsCompoundShortSell
 
             ' Gives a weighted average: 100 at 10.0 plus 50 at 13.0 gives (1000 + 650) / 150 =
             ' 11.0. Dividing a Double by a zero qty gives Infinity or NaN, not an exception.
-            price = (beforeQty + subSS.qty * subSS.price) / qty
+            If qty <> prevQty Then price = (beforeQty + subSS.qty * subSS.price) / qty
         Catch ex As Exception
             writeError("clsCompoundShortSell Add - " & ex.Message, False)
         Finally
