@@ -50,8 +50,8 @@ Public Class clsSSClient
     Private Declare Function MonitorRecord Lib "SLCClientAPI.dll" (ByVal SvcId As Integer, ByVal StrSvc As String, ByVal StrKey As String, ByVal numFid As Integer, ByRef FirstFid As Integer) As Integer
     Private Declare Function UnmonitorRecord Lib "SLCClientAPI.dll" (ByVal SvcId As Integer, ByVal StrSvc As String, ByVal StrKey As String, ByVal numFid As Integer, ByRef FirstFid As Integer) As Integer
 
-    Private Declare Function ResumeUpdate Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal service As String, ByVal key As String)
-    Private Declare Function PauseUpdate Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal service As String, ByVal key As String)
+    Private Declare Function ResumeUpdate Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal service As String, ByVal key As String) As Integer
+    Private Declare Function PauseUpdate Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal service As String, ByVal key As String) As Integer
 
     Private Declare Function GetResentRequestTime Lib "SLCClientAPI.dll" (ByVal conID As Integer) As Integer
     Private Declare Sub SetResentRequestTime Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal retryTime As Integer)
@@ -59,7 +59,7 @@ Public Class clsSSClient
     Private Declare Sub SetMoMerge Lib "SLCClientAPI.dll" (ByVal conID As Integer)
     Private Declare Function NoMergeRecord Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal service As String, ByVal key As String, ByVal numFields As Integer, ByVal FirstFid As Integer) As Integer
     Private Declare Sub SetDebugMode Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal debugMode As Boolean)
-    Private Declare Function IsServiceRunning Lib "SLCClientAPI.dll" (ByVal conID As Object) As Boolean
+    Private Declare Function IsServiceRunning Lib "SLCClientAPI.dll" (ByVal conID As Integer) As Boolean
 
     'Insert 
     Public Delegate Sub InsertCallback(ByVal conId As Integer, ByVal key As String, ByVal fid As Short, ByVal resp As Short, ByVal seq As Long, ByVal txt As String)
@@ -69,6 +69,7 @@ Public Class clsSSClient
     Private Declare Function InsertFieldValue Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal service As String, ByVal key As String, ByVal fieldid As Short, ByVal value As String, ByVal offset As Integer, ByVal seq As Long, ByVal InsertHandler As InsertCallback, ByVal time As Long) As Integer
     Private Declare Sub SetExternalLogFunction Lib "SLCClientAPI.dll" (ByVal conID As Integer, ByVal LogHandler As LogCallback)
     Public Delegate Sub LogCallback(ByVal msg As String)
+    Dim m_LogCallBacks As New System.Collections.Generic.Dictionary(Of Integer, LogCallback)
 
     Public Delegate Sub FieldListCallBack(ByVal conID As Integer, ByVal svcName As String, ByVal key As String, ByVal listOfValues As String, ByVal separator As String, ByVal state As Integer)
     ' //This function connects program to S3
@@ -209,6 +210,7 @@ Public Class clsSSClient
         Return res
     End Function
     Public Sub SLS2_SetExternalLogFunction(ByVal conID As Integer, ByVal LogHandler As LogCallback)
+        m_LogCallBacks(conID) = LogHandler
         SetExternalLogFunction(conID, LogHandler)
     End Sub
 
