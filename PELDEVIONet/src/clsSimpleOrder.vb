@@ -85,6 +85,7 @@ Public Class clsSimpleOrder
                         ampm = listData(i)
                     End If
                 Next
+                If timeData <> "" Then
                 ary = Split(timeData, ":")
                 newHour = ary(0)
                 If ampm = "PM" OrElse ampm = "下午" Then
@@ -92,9 +93,13 @@ Public Class clsSimpleOrder
                         newHour = newHour + 12
                         timeData = CStr(newHour) + timeData.Substring(timeData.IndexOf(":"))
                     End If
+                ElseIf (ampm = "AM" OrElse ampm = "上午") AndAlso newHour = 12 Then
+                    newHour = 0
+                    timeData = "0" + timeData.Substring(timeData.IndexOf(":"))
                 End If
                 If newHour < 10 Then
                     timeData = "0" + timeData
+                End If
                 End If
                 If timeData = "" Then timeData = data(10)
             Catch ex As Exception
