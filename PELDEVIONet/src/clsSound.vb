@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Loads seven alert WAV files from the startup folder into memory once and plays them from there.
@@ -17,6 +18,7 @@ Public Class clsSound
     Public Const SOUND_DING As String = "\ding.wav"
     Public Const BLOCK_SIZE As Integer = 4096
     Public wavDone(), wavPDone(), wavMChange(), wavApprove(), wavAlert(), wavSLimit(), wavDing() As Byte
+    Private pinHandles(6) As GCHandle
 
     ''' <summary>
     ''' Byte() lets the in-memory WAV image be passed as the name when SND_MEMORY is set.
@@ -29,9 +31,9 @@ Public Class clsSound
         ' copied at its exact size.
         ReDim wavDone(0)
         ' OpenOrCreate creates a missing file empty, which leaves the buffer at one zero byte
-        ' instead of throwing. The stream opens with read/write access, so a read-only file or
-        ' folder makes the constructor throw.
-        Dim fStream As New FileStream(Application.StartupPath + SOUND_COMPLETE_DONE, FileMode.OpenOrCreate)
+        ' instead of throwing. The stream opens with read access only, so existing files load
+        ' from a read-only folder.
+        Dim fStream As New FileStream(Application.StartupPath + SOUND_COMPLETE_DONE, FileMode.OpenOrCreate, FileAccess.Read)
         Dim binReader As New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Dim i As Integer
@@ -47,7 +49,7 @@ Public Class clsSound
 
         ' The same steps repeat for each remaining sound.
         ReDim wavPDone(0)
-        fStream = New FileStream(Application.StartupPath + SOUND_PARTIAL_DONE, FileMode.OpenOrCreate)
+        fStream = New FileStream(Application.StartupPath + SOUND_PARTIAL_DONE, FileMode.OpenOrCreate, FileAccess.Read)
         binReader = New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Do While tmpBuf.Length > 0
@@ -60,7 +62,7 @@ Public Class clsSound
         fStream.Close()
 
         ReDim wavMChange(0)
-        fStream = New FileStream(Application.StartupPath + SOUND_MARKET_CHANGE, FileMode.OpenOrCreate)
+        fStream = New FileStream(Application.StartupPath + SOUND_MARKET_CHANGE, FileMode.OpenOrCreate, FileAccess.Read)
         binReader = New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Do While tmpBuf.Length > 0
@@ -73,7 +75,7 @@ Public Class clsSound
         fStream.Close()
 
         ReDim wavApprove(0)
-        fStream = New FileStream(Application.StartupPath + SOUND_APPROVE, FileMode.OpenOrCreate)
+        fStream = New FileStream(Application.StartupPath + SOUND_APPROVE, FileMode.OpenOrCreate, FileAccess.Read)
         binReader = New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Do While tmpBuf.Length > 0
@@ -86,7 +88,7 @@ Public Class clsSound
         fStream.Close()
 
         ReDim wavAlert(0)
-        fStream = New FileStream(Application.StartupPath + SOUND_ALERT, FileMode.OpenOrCreate)
+        fStream = New FileStream(Application.StartupPath + SOUND_ALERT, FileMode.OpenOrCreate, FileAccess.Read)
         binReader = New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Do While tmpBuf.Length > 0
@@ -99,7 +101,7 @@ Public Class clsSound
         fStream.Close()
 
         ReDim wavSLimit(0)
-        fStream = New FileStream(Application.StartupPath + SOUND_STOP_LIMIT, FileMode.OpenOrCreate)
+        fStream = New FileStream(Application.StartupPath + SOUND_STOP_LIMIT, FileMode.OpenOrCreate, FileAccess.Read)
         binReader = New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Do While tmpBuf.Length > 0
@@ -112,7 +114,7 @@ Public Class clsSound
         fStream.Close()
 
         ReDim wavDing(0)
-        fStream = New FileStream(Application.StartupPath + SOUND_DING, FileMode.OpenOrCreate)
+        fStream = New FileStream(Application.StartupPath + SOUND_DING, FileMode.OpenOrCreate, FileAccess.Read)
         binReader = New BinaryReader(fStream)
         tmpBuf = binReader.ReadBytes(BLOCK_SIZE)
         Do While tmpBuf.Length > 0
@@ -123,6 +125,14 @@ Public Class clsSound
         Loop
         binReader.Close()
         fStream.Close()
+
+        pinHandles(0) = GCHandle.Alloc(wavDone, GCHandleType.Pinned)
+        pinHandles(1) = GCHandle.Alloc(wavPDone, GCHandleType.Pinned)
+        pinHandles(2) = GCHandle.Alloc(wavMChange, GCHandleType.Pinned)
+        pinHandles(3) = GCHandle.Alloc(wavApprove, GCHandleType.Pinned)
+        pinHandles(4) = GCHandle.Alloc(wavAlert, GCHandleType.Pinned)
+        pinHandles(5) = GCHandle.Alloc(wavSLimit, GCHandleType.Pinned)
+        pinHandles(6) = GCHandle.Alloc(wavDing, GCHandleType.Pinned)
     End Sub
 
     ''' <summary>
@@ -140,8 +150,9 @@ Public Class clsSound
         ' Any error from the call is ignored, so a failed sound never reaches the caller.
         On Error Resume Next
         ' SND_ASYNC returns before playback ends while the data is still read from this array,
-        ' which the field keeps referenced. SND_NODEFAULT keeps silence instead of the default
-        ' sound when the data cannot be played, e.g. the one-byte buffer of an empty file.
+        ' which the field keeps referenced and the handle keeps pinned. SND_NODEFAULT keeps silence
+        ' instead of the default sound when the data cannot be played, e.g. the one-byte buffer of
+        ' an empty file.
         PlaySound(wavDone, Nothing, SND_ASYNC Or SND_NODEFAULT Or SND_MEMORY)
     End Sub
 
