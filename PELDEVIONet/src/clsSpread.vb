@@ -45,6 +45,6 @@ Public Class clsSpread
                 Return CDbl(up(up.GetKey(i)))
             End If
         Next i
-        Return up(up.GetKey(0))
+        Return up(up.GetKey(up.Count - 1))
     End Function
 End Class
