@@ -102,22 +102,15 @@ Public Class ctlFutures
                     Dim ctr() As String = Split(defaultContracts, "~:~")
                     ViewingList.AddRange(ctr)
                 End If
-                c1fgList(1, 0) = ViewingList.Item(0)
-                c1fgList(2, 0) = ViewingList.Item(1)
-                c1fgList(3, 0) = ViewingList.Item(2)
-                c1fgList(4, 0) = ViewingList.Item(3)
-                c1fgList(5, 0) = ViewingList.Item(4)
-                c1fgList(6, 0) = ViewingList.Item(5)
-                c1fgList(7, 0) = ViewingList.Item(6)
+                For i As Integer = 0 To Math.Min(ViewingList.Count, 7) - 1
+                    c1fgList(i + 1, 0) = ViewingList.Item(i)
+                Next
 
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(0), FuturesListFids)
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(1), FuturesListFids)
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(2), FuturesListFids)
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(3), FuturesListFids)
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(4), FuturesListFids)
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(5), FuturesListFids)
-                cDCr.request(Me, "HKFEFeed", ViewingList.Item(6), FuturesListFids)
+                For i As Integer = 0 To Math.Min(ViewingList.Count, 7) - 1
+                    cDCr.request(Me, "HKFEFeed", ViewingList.Item(i), FuturesListFids)
+                Next
             Catch ex As Exception
+                writeError("ctlFutures_Load - " & ex.Message, False)
             End Try
         Else
             Try
