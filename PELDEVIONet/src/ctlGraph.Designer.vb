@@ -9,6 +9,7 @@ Partial Class ctlGraph
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
     Friend WithEvents tabMain As System.Windows.Forms.TabControl
 
