@@ -59,10 +59,12 @@ Public Class ctlGraph
 
     Private Sub tabMain_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabMain.DrawItem
         Try
-            modGlobal.DrawTab(e.Graphics, _
-                                New Pen(modConst.COLOR_NORMAL), _
-                                New Pen(modConst.COLOR_NORMAL_DARK), _
-                                sender)
+            Using penNormal As New Pen(modConst.COLOR_NORMAL), penDark As New Pen(modConst.COLOR_NORMAL_DARK)
+                modGlobal.DrawTab(e.Graphics, _
+                                    penNormal, _
+                                    penDark, _
+                                    sender)
+            End Using
         Catch exp As Exception
 
 
@@ -131,6 +133,7 @@ Public Class ctlGraph
                 Dim chartData As Candle
                 Dim chartDataNotRealTime As Candle
                 Try
+                    If chartDataCurrentMinute Is Nothing Then Exit Sub
                     chartData = chartDataCurrentMinute.Item(key)
                     If Not IsNothing(chartData) Then
                         With chartData
@@ -274,6 +277,7 @@ Public Class ctlGraph
             chartFinishedInitialized = True
 
         Catch exp As Exception
+            writeError("ctlGraph:chartInit - " & vbCrLf & exp.ToString, False)
         End Try
 
     End Sub
@@ -543,13 +547,7 @@ Public Class ctlGraph
 
                                 With tempCurrentMinuteCandle
                                     price = tempArray(ii)
-                                    If .open <= 0 Then .open = price
-                                    If ((.high = 0) OrElse (.high < price)) Then .high = price
-                                    If ((.low = 0) OrElse (.low > price)) Then .low = price
-
-                                    .close = price
                                     .timeDate = tempArray(ii + 2)
-                                    .totalVolume += CLng(tempArray(ii + 1))
 
                                     If .lastFlushedTimeDate.Equals(DateTime.MinValue) Then
                                         .lastFlushedTimeDate = New Date(.timeDate.Year, .timeDate.Month, .timeDate.Day, .timeDate.Hour, .timeDate.Minute, 0)
@@ -575,6 +573,12 @@ Public Class ctlGraph
                                         'new minute started, reset the object
                                         tempCurrentMinuteCandle.resetCandle()
                                     End If
+                                    If .open <= 0 Then .open = price
+                                    If ((.high = 0) OrElse (.high < price)) Then .high = price
+                                    If ((.low = 0) OrElse (.low > price)) Then .low = price
+
+                                    .close = price
+                                    .totalVolume += CLng(tempArray(ii + 1))
                                 End With 'chartDataCurrentMinute(contract)
                             Catch exp As Exception
                             End Try
@@ -586,7 +590,7 @@ Public Class ctlGraph
             Loop While (lasttickerDatatime > 0)
 
         Catch exp As Exception
-
+            writeError("ctlGraph:recoverChartMinutesData - " & contract & vbCrLf & exp.ToString, False)
 
         End Try
     End Sub
@@ -617,7 +621,7 @@ Public Class ctlGraph
                 '--- x- is for serie index on the left axis
                 tempPointIndex = .Series(0).MouseValues.X - 1
                 If tempPointIndex >= 0 And _
-                    tempPointIndex <= .Series(0).Count Then
+                    tempPointIndex < .Series(0).Count Then
                     tempPoint = .Series(0).PointLabel(tempPointIndex)
 
                     xpos = "Op = " & Format(.Series(0).asCandle.OpenValues.Value(tempPointIndex), "#0") & _
