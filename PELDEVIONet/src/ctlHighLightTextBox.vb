@@ -74,6 +74,12 @@ Public Class ctlHighLightTextBox
         Me.tmrCheckMouseDown.SynchronizingObject = Me
     End Sub
 
+    Private Sub DisposeMouseDownTimer(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If Me.tmrCheckMouseDown IsNot Nothing Then
+            Me.tmrCheckMouseDown.Dispose()
+        End If
+    End Sub
+
 
     ''' <summary>
     ''' Runs once, 200 ms after focus. Storing the selection here makes a later click clear it
