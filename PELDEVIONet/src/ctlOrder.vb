@@ -983,6 +983,7 @@ Public Class ctlOrder
             cbbAccount.Text = operatingAcct.ACCode
             labAcctName.Text = operatingAcct.DisplayName
             actionLock = False
+            initiateByMe = False
             ' A buy or sell click that stopped only because the account was still downloading is
             ' replayed here, once the account has arrived.
             If btnBuyClicked Then
@@ -1019,7 +1020,8 @@ Public Class ctlOrder
 
     End Sub
 
-    Public Sub setOperatingAccountCallbackEnd(ByVal iresult As System.IAsyncResult)
+    Public Sub setOperatingAccountCallbackEnd(
+ByVal iresult As System.IAsyncResult)
         Try
             CType(iresult.AsyncState, _setOperatingAccountCallback).EndInvoke(iresult)
         Catch ex As Exception
