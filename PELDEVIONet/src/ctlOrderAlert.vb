@@ -43,7 +43,7 @@ Public Class ctlOrderAlert
     ''' </summary>
     Public Sub processAlert(ByVal feeder As String, ByVal key As String, ByVal fid As Short, ByVal value As String)
         Try
-
+            If value = "" OrElse CDbl(value) = 0 Then Return
             Dim tpe As clsAnOrderAlert._CompareType
             If fid = "32" Then
                 tpe = clsAnOrderAlert._CompareType.Bid
@@ -157,6 +157,7 @@ Public Class ctlOrderAlert
             End If
         Catch ex As Exception
             Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return False
         End Try
 
         Try 'check price
@@ -333,12 +334,14 @@ Public Class ctlOrderAlert
         Me.labType.Text = lcompareType(langcode)
 
         ' Items must stay in the order Bid, Ask, Last because btnAdd stores the index. Clearing
-        ' the list drops the selection until one is chosen again.
+        ' the list drops the selection, so it is restored after the items are added again.
+        Dim typeIdx As Integer = Me.cbbType.SelectedIndex
         actionLock = True
         Me.cbbType.Items.Clear()
         Me.cbbType.Items.Add(lbid(langcode))
         Me.cbbType.Items.Add(lask(langcode))
         Me.cbbType.Items.Add(lnominal(langcode))
+        Me.cbbType.SelectedIndex = Math.Max(typeIdx, 0)
         actionLock = False
     End Sub
     Private Sub SetRowData(ByVal row As C1.Win.C1FlexGrid.Row, ByVal aOrd As clsAnOrderAlert)
@@ -358,8 +361,8 @@ Public Class ctlOrderAlert
         ElseIf aOrd.type = clsAnOrderAlert._CompareType.Last Then
             row(ORD_COL_TYPE) = "L"
         End If
-        ' Every row added here starts as Active, whatever the value of aOrd.active.
-        row(ORD_COL_ACTIVE) = True
+        ' Each row added here shows the value of aOrd.active.
+        row(ORD_COL_ACTIVE) = aOrd.active
     End Sub
 
     Private Sub ctlOrderAlert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -485,14 +488,19 @@ Public Class ctlOrderAlert
 
 
     ''' <summary>
-    ''' FinishEditing(True) cancels the edit and keeps the old cell value. Empty account text makes
-    ''' Substring throw, and that is only logged.
+    ''' FinishEditing(True) cancels the edit and keeps the old cell value. Empty account text is
+    ''' cancelled like an unknown account.
     ''' </summary>
     Private Sub c1fgMain_ValidateEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.ValidateEditEventArgs) Handles c1fgMain.ValidateEdit
         Try
             Dim fg As C1.Win.C1FlexGrid.C1FlexGrid = sender
             If e.Col = ORD_COL_ACCODE Then
                 Dim accode As String = fg.Editor.Text.ToUpper
+                If accode.Length = 0 Then
+                    Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                    fg.FinishEditing(True)
+                    Return
+                End If
                 ' ==== Account checking 
                 Dim ACType As String = accode.Substring(0, 1)
                 If ACType = "1" Then
@@ -579,9 +587,8 @@ Public Class ctlOrderAlert
                 End If
             End If
             ' Cached bid, ask and last are rechecked right away, so an edit or re-activation that
-            ' already meets its target fires without waiting for a tick. These calls skip
-            ' updateCallback's filter for empty and zero values. They check all alerts on the
-            ' stock.
+            ' already meets its target fires without waiting for a tick. They check all alerts on
+            ' the stock.
             processAlert(SEHKFeed, aOrd.stock, CShort("32"), cDCr.getRecord(Nothing, SEHKFeed, aOrd.stock, CShort("32")))
             processAlert(SEHKFeed, aOrd.stock, CShort("33"), cDCr.getRecord(Nothing, SEHKFeed, aOrd.stock, CShort("33")))
             processAlert(SEHKFeed, aOrd.stock, CShort("5"), cDCr.getRecord(Nothing, SEHKFeed, aOrd.stock, CShort("5")))
