@@ -300,7 +300,7 @@ Public Class ctlPositions
                     ' Shows the first five characters of the change with the percent sign put
                     ' back, so the text must have at least five characters. The colour follows the
                     ' sign of the full value.
-                    c1fgPositions.SetData(row, POS_COL_CHANGE, value.Replace("%", "").Substring(0, 5) & "%")
+                    c1fgPositions.SetData(row, POS_COL_CHANGE, Strings.Left(value.Replace("%", ""), 5) & "%")
                     Dim change As Double = CDbl(value.Replace("%", "")) / 100
 
                     If change < 0 Then
@@ -573,8 +573,8 @@ Public Class ctlPositions
 
 
                 ' Quantity and margin rate come from the account. Margin and market value are
-                ' recomputed only once a margin value is already present. No currency rate is
-                ' applied here, unlike the fid 5 path.
+                ' recomputed only once a margin value is already present. The currency rate is
+                ' applied as in the fid 5 path.
                 Dim row As Integer = c1fgPositions.FindRow(s.Code, c1fgPositions.Rows.Fixed, 0, False, True, True)
                 If row <> -1 Then
                     Try
@@ -584,10 +584,10 @@ Public Class ctlPositions
                         If Not IsNothing(c1fgPositions.GetData(row, POS_COL_MARGIN_V)) Then
                             c1fgPositions.SetData(row, POS_COL_MARGIN_V, Format(c1fgPositions.GetData(row, POS_COL_NOMINAL) * _
                             c1fgPositions.GetData(row, POS_COL_QTY) * _
-                            c1fgPositions.GetData(row, POS_COL_MARGIN_R), "#,##0.00#"))
+                            c1fgPositions.GetData(row, POS_COL_MARGIN_R) * c1fgPositions.GetData(row, POS_COL_CURRENCY_RATE), "#,##0.00#"))
 
                             c1fgPositions.SetData(row, POS_COL_MARKET_V, Format(c1fgPositions.GetData(row, POS_COL_NOMINAL) * _
-                            c1fgPositions.GetData(row, POS_COL_QTY), "#,##0.00#"))
+                            c1fgPositions.GetData(row, POS_COL_QTY) * c1fgPositions.GetData(row, POS_COL_CURRENCY_RATE), "#,##0.00#"))
                         End If
                     Catch ex As Exception
                         writeError("POS_COL_QTY" & ex.Message, False)
@@ -612,7 +612,7 @@ Public Class ctlPositions
 
                                 Dim price As Double = CDbl(c1fgPositions.GetData(row, POS_COL_PRICE))
                                 Dim nominal As Double = CDbl(c1fgPositions.GetData(row, POS_COL_NOMINAL))
-                                If price <> 0 Then
+                                If price <> 0 AndAlso nominal > 0 Then
                                     price = nominal - price
                                     c1fgPositions.SetData(row, POS_COL_PROFIT, Format(price * _
                                         c1fgPositions.GetData(row, POS_COL_QTY), "#,##0.00#"))
@@ -804,7 +804,7 @@ Public Class ctlPositions
                 Dim nQuantity As Long = 0
                 ' Net quantity is looked up only for numeric stock codes; others report 0.
                 If IsNumeric(sFid) Then
-                    nQuantity = SATSws.GetNetQuantity(cbbACcode.Text, CInt(sFid))
+                    nQuantity = SATSws.GetNetQuantity(acCode, CInt(sFid))
                 End If
                 RaiseEvent PositionClicked(sFid, c1fgPositions.GetData(row, POS_COL_NOMINAL), CInt(nQuantity))
             End If

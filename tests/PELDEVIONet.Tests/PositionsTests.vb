@@ -68,6 +68,13 @@ Public Class PositionsTests
                        pos.c1fgPositions.FinishEditing(False)
                    End Sub)
         Assert.Equal({"90", "36000", "True"}, Row(pos.c1fgPositions, 1, 11, 12, 14))
+
+        ' A stock in renminbi keeps its market value in dollars when the account is shown again.
+        Assert.Matches("^\d+$", SATSws.InputOrderCNY("C1001", "80700", "B", "I", 100, 470.2, "AE01", "ae01", "F", "N", "N", "N", "B", 0, 0, "PELDEVIO.NET"))
+        Program.WaitFor(Function() pos.c1fgPositions.Rows.Count = 4 AndAlso CStr(pos.c1fgPositions(3, 13)) = "51016.7", "the position in renminbi at its price")
+        Program.UI(Sub() pos.cbIncludeOutstanding.Checked = True)
+        Program.WaitFor(Function() CStr(pos.c1fgACInfo(6, 1)) <> "0.00", "the cash flow with the outstanding purchase")
+        Assert.Equal({"80700", "100", "51016.7"}, Row(pos.c1fgPositions, 3, 0, 2, 13))
         Program.UI(Sub() fFull.Close())
         Program.WaitForEnd()
         Assert.Equal({"C1001~:~5~:~90~:~True~:~", "C1001~:~700~:~420.5~:~True~:~core"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "POSITIONS.CFG")).Skip(1).OrderBy(Function(l) l).ToArray())
