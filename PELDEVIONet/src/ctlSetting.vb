@@ -326,6 +326,8 @@ Public Class ctlSetting
         txtAlertAmount.Text = Format(TradeLimit, "#,##0.00#")
         txtSpreadLimit.Text = Format(SpreadLimit, "#,##0")
         cbReConfirmMaxLot.Checked = orderReconfirmMaxLot
+        cbDefaultOrderLot.Checked = enableDefaultOrderLot
+        txtDefaultOrderLot.Text = CStr(CInt(defaultOrderLot))
         With c1fgAcctList
             .Redraw = False
             ' Drops all edited rows, keeping only the header, before refilling from cAlias. Rows
