@@ -55,7 +55,9 @@ Public Class ctlStopLimit
             ElseIf fid = "5" Then  'last
                 CompType = clsAStopLimit._CompareType.Last
             End If
+            If value = "" OrElse CDbl(value) = 0 Then Exit Sub
             muxStop.WaitOne()
+            Try
             Dim dataStopLimit As clsAStopLimit
             Dim enStopLimit As IEnumerator = cSLimit.Values.GetEnumerator()
             While enStopLimit.MoveNext()
@@ -71,6 +73,7 @@ Public Class ctlStopLimit
                             ' The row and the rule are removed before the order is checked. A
                             ' later tick at the same price cannot fire this rule again, and a rule
                             ' that fails the checks below is dropped, not kept.
+                            cDCr.release(Me, SEHKFeed, dataStopLimit.stock, AlertFids, True)
                             .Rows.Remove(r)
                             cSLimit.Remove(dataStopLimit.key)
                             Try
@@ -136,7 +139,9 @@ Public Class ctlStopLimit
                     End With
                 End If
             End While
-            muxStop.ReleaseMutex()
+            Finally
+                muxStop.ReleaseMutex()
+            End Try
         Catch ex As Exception
             writeError("ctlStopLimit:processAlert - " & ex.Message, False)
         End Try
@@ -223,6 +228,7 @@ Public Class ctlStopLimit
             End If
         Catch ex As Exception
             Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            Return False
         End Try
 
 
@@ -497,6 +503,8 @@ Public Class ctlStopLimit
         labInSide.Text = lside(langcode)
         labInType.Text = ltype(langcode)
 
+        Dim typeIdx As Integer = cbbType.SelectedIndex
+        Dim sideIdx As Integer = cbbInSide.SelectedIndex
         actionLock = True
         cbbType.Items.Clear()
         cbbType.Items.Add(lbid(langcode))
@@ -506,6 +514,8 @@ Public Class ctlStopLimit
         cbbInSide.Items.Clear()
         cbbInSide.Items.Add(lbid(langcode))
         cbbInSide.Items.Add(lask(langcode))
+        cbbType.SelectedIndex = Math.Max(typeIdx, 0)
+        cbbInSide.SelectedIndex = Math.Max(sideIdx, 0)
         actionLock = False
     End Sub
 
@@ -721,9 +731,13 @@ Public Class ctlStopLimit
             If e.Col = 1 Then
                 'ACCode
                 Dim iAcct As String = c1fg.Editor.Text.ToUpper()
+                If iAcct.Length = 0 Then
+                    Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    c1fg.FinishEditing(True)
+                    Exit Sub
+                End If
                 ' A leading digit is replaced by a letter: 1 to A, 2 to C, 4 to M, 7 to P, so
-                ' "1234" becomes "A234". Empty text makes Substring throw, and the outer Catch
-                ' logs it without cancelling the edit.
+                ' "1234" becomes "A234".
                 Dim iChar As String = iAcct.Substring(0, 1)
                 If iChar = "1" Then
                     iAcct = "A" & iAcct.Substring(1)

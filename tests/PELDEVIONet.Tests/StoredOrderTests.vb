@@ -147,6 +147,11 @@ Public Class StoredOrderTests
         Dim t As ctlStopLimit = fFull.CtlStopLimit1
         Program.UI(Sub() fFull.tabMain.SelectedTab = fFull.tpStopLimit)
         Assert.Equal({"0|C1001||700|B|<=|500||700|500|100|B|E"}, Program.Rows(t.c1fgMain))
+        ' With no bid (0) for 700, editing the kept rule leaves it in place and sends nothing.
+        Program.Feed("SEHKFeed", "700", 32, "0")
+        Program.WaitFor(Function() CStr(cDCr.getRecord(Nothing, SEHKFeed, "700", 32)) = "0", "the bid of 0")
+        Edit(t.c1fgMain, 1, 10, "200")
+        Assert.Equal(1, Program.UI(Function() cSLimit.Count))
         Program.UI(Sub()
                        t.c1fgMain.RowSel = 1
                        t.btnRemove.PerformClick()
