@@ -216,7 +216,7 @@ Public Class ctlStoredOrder : Inherits System.Windows.Forms.UserControl
 
                 Try
                     ' For ask orders, compare the quantity with the net quantity held. If it
-                    ' throws, all flags stay False and submission goes on.
+                    ' throws, the error is logged and the order is not submitted.
                     If ord.side = "A" Then
                         oSpread = SATSws.GetNetQuantity(ord.accode, CInt(ord.stock))
 
@@ -236,6 +236,8 @@ Public Class ctlStoredOrder : Inherits System.Windows.Forms.UserControl
                         End If
                     End If
                 Catch ex
+                    writeError("ctlStoredOrder:btnSubmit_Click - " & ex.Message, False)
+                    Return
                 End Try
 
                 ' Any flag, or orderReconfirm, routes through a confirm form, and the row is then
