@@ -349,7 +349,7 @@ Public Class ctlTeletext
                                             Dim v As String = value.Replace("%", "")
                                             If CDbl(v.Substring(0, 5)) = 0 AndAlso v.Length > 5 Then
                                                 v = value.Replace("%", "").Substring(0, 6)
-                                            ElseIf v.Length > 5 And CDbl(v.Substring(5, 1)) <> 0 Then
+                                            ElseIf v.Length > 5 AndAlso CDbl(v.Substring(5, 1)) <> 0 Then
                                                 v = value.Replace("%", "").Substring(0, 6)
                                             Else
                                                 v = value.Replace("%", "").Substring(0, 5)
@@ -748,7 +748,7 @@ Public Class ctlTeletext
     Private Sub ctlTeletext_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
         If TeletextCode = "" Then Exit Sub
         If Me.Width = 656 Then
-            cDCr.request(Me, SEHKFeed, TeletextCode, SEHKFeed_Broker_Fids)
+            addRequestedFid(cDCr.request(Me, SEHKFeed, TeletextCode, SEHKFeed_Broker_Fids))
         Else
             cDCr.release(Me, SEHKFeed, TeletextCode, SEHKFeed_Broker_Fids, True)
         End If
@@ -885,9 +885,9 @@ Public Class ctlTeletext
 
             For idx As Integer = 0 To cyrirelBrokers.Length - 1
                 If cyrirelBrokers(idx) <> "" Then
-                    c1fgHLBrokerList.Clear(C1.Win.C1FlexGrid.ClearFlags.Content, idx, 0)
                     c1fgHLBrokerList.Rows.Insert(c1fgHLBrokerList.Rows.Count)
-                    c1fgHLBrokerList.Item(idx, 0) = cyrirelBrokers(idx)
+                    c1fgHLBrokerList.Clear(C1.Win.C1FlexGrid.ClearFlags.Content, c1fgHLBrokerList.Rows.Count - 1, 0)
+                    c1fgHLBrokerList.Item(c1fgHLBrokerList.Rows.Count - 1, 0) = cyrirelBrokers(idx)
                 End If
             Next
 
@@ -898,7 +898,7 @@ Public Class ctlTeletext
 
     Private Sub btnConfirm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConfirm.Click
         If c1fgHLBrokerList.Rows.Count <> cyrirelBrokers.Length Then
-            ReDim cyrirelBrokers(c1fgHLBrokerList.Rows.Count)
+            ReDim cyrirelBrokers(c1fgHLBrokerList.Rows.Count - 1)
         End If
         For i As Integer = 0 To c1fgHLBrokerList.Rows.Count - 1
             Try
@@ -1028,9 +1028,10 @@ Public Class ctlTeletext
     End Sub
 
     Public Sub ShowCharts(Optional ByVal absolute As Boolean = False)
-        If TeletextCode = "" Then TeletextCode = "5"
+        Dim chartCode As String = TeletextCode
+        If chartCode = "" Then chartCode = "5"
         Dim ie As SHDocVw.InternetExplorer = CType(CreateObject("InternetExplorer.Application"), SHDocVw.InternetExplorer)
-        ie.Navigate2("http://www.quotes.example/FlashChart/stock.html?code=" & TeletextCode & "&color=white")
+        ie.Navigate2("http://www.quotes.example/FlashChart/stock.html?code=" & chartCode & "&color=white")
         ie.Resizable = True
         ie.Width = 800
         ie.Height = 600
@@ -1060,6 +1061,7 @@ Public Class ctlTeletext
                 Catch ex As Exception
                     bLaunchCompleted = False
                 End Try
+                Keyreg.Close()
 
             End If
 

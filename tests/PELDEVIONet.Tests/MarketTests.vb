@@ -31,6 +31,10 @@ Public Class MarketTests
         Assert.Equal({"98.45", "+0.55", "400"}, Program.UI(Function() {tele.c1fgTeleStatic(ctlTeletext.NOMINAL_ROW, 1), tele.c1fgTeleStatic(ctlTeletext.CHANGE_ROW, 1), tele.c1fgTeleStatic(ctlTeletext.LOT_ROW, 1)}))
         Assert.Equal({"182400", "(12)", "4088"}, Program.UI(Function() {tele.c1fgTeleBest(0, 0), tele.c1fgTeleBest(0, 1), tele.c1fgTeleBroker(1, 5)}))
 
+        ' A change sent with two decimals is shown as it comes.
+        Program.Feed("SEHKFeed", "5", 8, "+1.25")
+        Program.WaitFor(Function() CStr(tele.c1fgTeleStatic(ctlTeletext.CHANGE_ROW, 1)) = "+1.25", "the change +1.25")
+
         Program.UI(Sub() Program.Raise(tele.labTeleBestB, "OnClick", EventArgs.Empty))
         Assert.Equal({"5", "98.40", "400"}, Program.UI(Function() {fFull.CtlOrder1.txtStock.Text, fFull.CtlOrder1.txtPrice.Text, fFull.CtlOrder1.txtQty.Text}))
 
