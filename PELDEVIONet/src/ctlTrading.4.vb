@@ -124,16 +124,24 @@ Partial Public Class ctlTrading
     ''' </summary>
     Private Sub recoverOrdersCallback(ByVal result As IAsyncResult)
         Try
-            labLoading.ForeColor = Color.Green
-            labLoading.Text = lloaded(langCode)
+            CType(result.AsyncState, _recoverOrders).EndInvoke(result)
+            Me.Invoke(New MethodInvoker(AddressOf showLoadedText))
             ' Keeps the "loaded" text visible for one second before it is cleared.
             Threading.Thread.Sleep(1000)
-            labLoading.Text = ""
-            CType(result.AsyncState, _recoverOrders).EndInvoke(result)
+            Me.Invoke(New MethodInvoker(AddressOf clearLoadingText))
         Catch ex As Exception
 
         End Try
 
+    End Sub
+
+    Private Sub showLoadedText()
+        labLoading.ForeColor = Color.Green
+        labLoading.Text = lloaded(langCode)
+    End Sub
+
+    Private Sub clearLoadingText()
+        labLoading.Text = ""
     End Sub
 
     ''' <summary>
@@ -301,11 +309,10 @@ Partial Public Class ctlTrading
 
     Private Sub recoverCashCallback(ByVal iResult As IAsyncResult)
         Try
-            labLoading.ForeColor = Color.Green
-            labLoading.Text = lloaded(langCode)
-            Threading.Thread.Sleep(1000)
-            labLoading.Text = ""
             CType(iResult.AsyncState, _recoverCash).EndInvoke(iResult)
+            Me.Invoke(New MethodInvoker(AddressOf showLoadedText))
+            Threading.Thread.Sleep(1000)
+            Me.Invoke(New MethodInvoker(AddressOf clearLoadingText))
         Catch ex As Exception
 
         End Try
@@ -360,11 +367,10 @@ Partial Public Class ctlTrading
 
     Private Sub recoverSBLCallback(ByVal iResult As IAsyncResult)
         Try
-            labLoading.ForeColor = Color.Green
-            labLoading.Text = lloaded(langCode)
-            Threading.Thread.Sleep(1000)
-            labLoading.Text = ""
             CType(iResult.AsyncState, _recoverSBL).EndInvoke(iResult)
+            Me.Invoke(New MethodInvoker(AddressOf showLoadedText))
+            Threading.Thread.Sleep(1000)
+            Me.Invoke(New MethodInvoker(AddressOf clearLoadingText))
         Catch ex As Exception
 
         End Try
