@@ -298,11 +298,11 @@ Partial Public Class ctlTrading
             ' before next-day, so a cancelled next-day order shows as cancelled.
             Dim cs As clsSimpleOrder = cNextDayMoneyOrd(CInt(Me.c1fgCashNextDayTrading.Item(i, 15)))
             If cMoneyOrd.isNextDayCancelOrder(cs) Then
-                Me.c1fgCashNextDayTrading.Item(i, 5) = lcancel(langCode)
+                Me.c1fgCashNextDayTrading.Item(i, 6) = lcancel(langCode)
             ElseIf cMoneyOrd.isNextDayOrder(cs) Then
-                Me.c1fgCashNextDayTrading.Item(i, 5) = lNextDay(langCode)
+                Me.c1fgCashNextDayTrading.Item(i, 6) = lNextDay(langCode)
             Else
-                Me.c1fgCashNextDayTrading.Item(i, 5) = cs.ordProg
+                Me.c1fgCashNextDayTrading.Item(i, 6) = cs.ordProg
             End If
         Next
         'complete
