@@ -101,10 +101,10 @@ Partial Public Class ctlTrading
                 'Delete this row in complete grid
                 i = c1fgLStkComplete.FindRow(ord.ordNum, , 16)
                 If i <> -1 Then
-                    ' The number of rows removed comes from suborders.Count. It has to match how
-                    ' many rows this order occupies in the complete grid, or neighbouring orders'
-                    ' rows are removed too.
-                    c1fgLStkComplete.Rows.RemoveRange(i, ord.suborders.Count)
+                    ' An order occupies one row in the complete grid, or a parent row and one row
+                    ' a suborder when it has more than one suborder.
+
+                    c1fgLStkComplete.Rows.RemoveRange(i, IIf(ord.suborders.Count > 1, ord.suborders.Count + 1, 1))
                     ordCnt = ordCnt - 1
                     ' This reverses the turnover added when the order completed, using this
                     ' update's dnQty and dnPrc. It cancels cleanly only when those equal the
@@ -135,7 +135,7 @@ Partial Public Class ctlTrading
 
                     i = c1fgSBLComplete.FindRow(ord.ordNum, , 16)
                     If i <> -1 Then
-                        c1fgSBLComplete.Rows.RemoveRange(i, ord.suborders.Count)
+                        c1fgSBLComplete.Rows.RemoveRange(i, IIf(ord.suborders.Count > 1, ord.suborders.Count + 1, 1))
                     End If
                 End If
 
@@ -162,7 +162,7 @@ Partial Public Class ctlTrading
                 'Delete this row in complete grid
                 i = c1fgLStkComplete.FindRow(ord.ordNum, , 16)
                 If i <> -1 Then
-                    c1fgLStkComplete.Rows.RemoveRange(i, ord.suborders.Count)
+                    c1fgLStkComplete.Rows.RemoveRange(i, IIf(ord.suborders.Count > 1, ord.suborders.Count + 1, 1))
                     ordCnt = ordCnt - 1
                     turnover = turnover - (ord.dnQty * ord.dnPrc)
                     labTurnover.Text = "Turnover: " & Format(turnover, "#,##0") & " (" & ordCnt & ")"
@@ -184,7 +184,7 @@ Partial Public Class ctlTrading
 
                     'Delete this row in complete grid
                     i = c1fgSBLComplete.FindRow(ord.ordNum, , 16)
-                    If i <> -1 Then c1fgSBLComplete.Rows.RemoveRange(i, ord.suborders.Count)
+                    If i <> -1 Then c1fgSBLComplete.Rows.RemoveRange(i, IIf(ord.suborders.Count > 1, ord.suborders.Count + 1, 1))
                 End If
             Catch ex As Exception
                 writeError("Error in updating Outstanding order. - " & ex.Message & "[" & ord.ToString & "]", False)
