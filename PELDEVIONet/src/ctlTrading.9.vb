@@ -44,7 +44,7 @@ Partial Public Class ctlTrading
                 End If
                 ' On the sell side the short sell style replaces the level style. Buy orders never
                 ' get a short sell style.
-                If ord.inputMsgRef = "Y" Then
+                If ord.Side <> "B" AndAlso ord.inputMsgRef = "Y" Then
                     e.Style = c1fgSBLComplete.Styles.Item("RejectedShortSell")
                 End If
             ElseIf rw(5) > 0 AndAlso rw(4) = 0 Then
@@ -53,7 +53,7 @@ Partial Public Class ctlTrading
                 Else
                     e.Style = c1fgSBLComplete.Styles.Item("ReducedSub")
                 End If
-                If ord.inputMsgRef = "Y" Then
+                If ord.Side <> "B" AndAlso ord.inputMsgRef = "Y" Then
                     e.Style = c1fgSBLComplete.Styles.Item("ReducedShortSell")
                 End If
             ElseIf rw(4) = rw(3) Then
@@ -93,6 +93,7 @@ Partial Public Class ctlTrading
             End If
 
         Catch ex As Exception
+            writeError("c1fgSBLComplete_OwnerDrawCell - " & ex.Message, False)
         End Try
     End Sub
 
@@ -392,7 +393,6 @@ Partial Public Class ctlTrading
                 ' next marked row.
                 If cOrd.isCompleteOrder(ord) Then
                     Msgbox(Me, lorderWasCompleted(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-                    Me.Hide()
                 ElseIf ord.inputer = userID OrElse _
                     Msgbox(Me, lotherInputer(langCode) & ord.inputer, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
 
