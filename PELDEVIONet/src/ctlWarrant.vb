@@ -673,8 +673,6 @@ Public Class ctlWarrant
 
         If actionLock Then Exit Sub
         Me.c1fgWarrant.Rows.Count = Me.c1fgWarrant.Rows.Fixed
-        ' With no page selected the grid keeps only its header.
-        If Not IsNumeric(Me.cbbPage.Text) Then Exit Sub
 
         If displayWarrant.Count > 0 Then
             For i = 0 To displayWarrant.Count - 1
@@ -682,6 +680,9 @@ Public Class ctlWarrant
             Next
             displayWarrant.Clear()
         End If
+
+        ' With no page selected the grid keeps only its header.
+        If Not IsNumeric(Me.cbbPage.Text) Then Exit Sub
 
         ' Page 3 starts at index 20 and ends before 30 or at the end of the list, whichever comes
         ' first.
