@@ -122,7 +122,7 @@ Public Class frmAccounts
 
         Dim sblOffset As Integer = CInt(((fFull.Width - fFull.ClientSize.Width) / 2))
         Dim sblToolHeight As Integer = fFull.Height - fFull.ClientSize.Height - (2 * sblOffset)
-        Me.Left = fFull.Left + sblOffset + lOffset
+        Me.Left = fFull.tabMain.Left + fFull.Left + sblOffset + lOffset
         Me.Top = fFull.tabMain.Top + fFull.Top + sblToolHeight + lOffset
 
     End Sub
