@@ -179,6 +179,10 @@ Public Class frmGreyMarketTransfer
                 End If
                 ' Only "T" counts as success. The account and AE code come from the loaded labels,
                 ' not the typed combo text.
+                If String.Compare(labACCodeD.Text, cbbInAccount.Text, True) <> 0 Then
+                    Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                    Exit Try
+                End If
                 Dim ret As String = SATSws.InputWithdrawMoney(labACCodeD.Text, CDbl(txtMoney.Text), "X", labAECodeD.Text, userID, "-")
                 If ret <> "T" Then
                     Msgbox(Me, ltranMoneyFail(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
