@@ -364,6 +364,10 @@ Public Class frmIPO
                 Msgbox(Me, modLang.laccountNotAvailable(modLang.langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 Return (False)
             End If
+            If String.Compare(Me.labACCodeD.Text, Me.cbbInAccount.Text, True) <> 0 Then
+                Msgbox(Me, modLang.laccountNotAvailable(modLang.langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                Return (False)
+            End If
             ' 1. Check Operating Account [PD]
             If Me.cbbInAccount.Text.Substring(0, 2) = "PD" Then
                 Msgbox(Me, modLang.lpdAccountIpoWarning(modLang.langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
@@ -386,7 +390,7 @@ Public Class frmIPO
             End Try
 
             Try
-                If (Me.txtInQuantityNum.Text.IndexOf(".") > 0) And (ipo.status = "U") Then
+                If (Me.txtInQuantityNum.Text.IndexOf(".") >= 0) And (ipo.status = "U") Then
                     Msgbox(Me, modLang.linvalidIpoQUantity(modLang.langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                     Return (False)
                 End If
@@ -775,7 +779,13 @@ Continue_:
     ''' labI is ByRef, so each call advances the caller's counter, and Mod 4 cycles through four
     ''' loading texts.
     ''' </summary>
+    Private Delegate Sub _updateLoadingText(ByRef labI As Integer)
     Private Sub updateLoadingText(ByRef labI As Integer)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New _updateLoadingText(AddressOf updateLoadingText), New Object() {labI})
+            labI += 1
+            Exit Sub
+        End If
         Me.labLoading.ForeColor = Color.Red
         Select Case labI Mod 4
             Case 0
@@ -793,12 +803,13 @@ Continue_:
     ''' <summary>
     ''' Runs on a pool thread started by Show. It reads the offering list from the trading service,
     ''' rebuilds cIPO under clsIPO.muxUpdateIPO and hands the screen refresh to the UI thread. The
-    ''' Finally always releases the mutex and posts PostUpdateIPOCallback, so the lists are rebuilt
+    ''' Finally releases the mutex when it was taken and always posts PostUpdateIPOCallback, so the lists are rebuilt
     ''' even after a failure.
     ''' </summary>
     Public Sub UpdateIPO()
         Dim s As String = ""
         Dim labI As Integer = 0
+        Dim locked As Boolean = False
         Try
             updateLoadingText(labI)
             s = SATSws.GetIPOInfo
@@ -806,6 +817,7 @@ Continue_:
             ' The service call above runs before the wait, so the mutex is held only while cIPO is
             ' replaced and filled.
             clsIPO.muxUpdateIPO.WaitOne()
+            locked = True
 
             Dim temp As String(), i As Integer, temp2 As String()
             ' cIPO is replaced before the length check. A reply with fewer than 13 fields leaves
@@ -858,7 +870,7 @@ Continue_:
         Catch e As Exception
             writeError("GetIPOInfo failed : [" & s & Chr(93), False)
         Finally
-            clsIPO.muxUpdateIPO.ReleaseMutex()
+            If locked Then clsIPO.muxUpdateIPO.ReleaseMutex()
             Dim d1 As New _PostUpdateIPOCallback(AddressOf Me.PostUpdateIPOCallback)
             ' EndInvoke on the form's BeginInvoke blocks this worker until the UI thread has
             ' finished the refresh.
@@ -874,19 +886,28 @@ Continue_:
     ''' </summary>
     Public Sub UpdateIPOCallback(ByVal iResult As IAsyncResult)
         Try
-            Me.labLoading.ForeColor = Color.Green
-            Me.labLoading.Text = modLang.lloaded(modLang.langCode)
+            Dim d As New _setLoadingLabel(AddressOf setLoadingLabel)
+            Me.Invoke(d, New Object() {Color.Green, modLang.lloaded(modLang.langCode)})
             System.Threading.Thread.Sleep(1000)
-            Me.labLoading.Text = ""
-            Dim c2 As frmIPO._UpdateIPO = CType(iResult.AsyncState, frmIPO._UpdateIPO)
-            c2.EndInvoke(iResult)
+            Me.Invoke(d, New Object() {Color.Green, ""})
         Catch e As Exception
+        Finally
+            Try
+                Dim c2 As frmIPO._UpdateIPO = CType(iResult.AsyncState, frmIPO._UpdateIPO)
+                c2.EndInvoke(iResult)
+            Catch
+            End Try
         End Try
 
     End Sub
+    Private Delegate Sub _setLoadingLabel(ByVal c As Color, ByVal t As String)
+    Private Sub setLoadingLabel(ByVal c As Color, ByVal t As String)
+        Me.labLoading.ForeColor = c
+        Me.labLoading.Text = t
+    End Sub
     ''' <summary>
     ''' Runs on the UI thread. Inputs are disabled while the lists are refilled and enabled again at
-    ''' the end.
+    ''' the end; Submit keeps the state the loaded offering gives it.
     ''' </summary>
     Public Sub PostUpdateIPOCallback()
         cbbInAccount.Enabled = False
@@ -923,7 +944,7 @@ Continue_:
         cbbInStock.Enabled = True
         txtInQuantity.Enabled = True
         btnInACSearch.Enabled = True
-        btnInSubmit.Enabled = True
+        If cbbInStock.Items.Count = 0 Then btnInSubmit.Enabled = True
         c1fgIPO.Enabled = True
     End Sub
     ''' <summary>
