@@ -176,7 +176,7 @@ Public Class frmIPOChange
                         validly = False
                     End Try
                     Try
-                        If txtQuantity.Text.IndexOf(".") > 0 Then
+                        If txtQuantity.Text.IndexOf(".") >= 0 Then
                             Msgbox(Me, linvalidIpoQUantity(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                             validly = False
                         End If
@@ -283,5 +283,12 @@ Public Class frmIPOChange
                 ) Handles rbtn50.CheckedChanged
 
         If rbtn50.Checked Then OrderType = "5"
+    End Sub
+
+    Private Sub rbtn100_CheckedChanged( _
+                ByVal sender As Object, ByVal e As System.EventArgs _
+                ) Handles rbtn100.CheckedChanged
+
+        If rbtn100.Checked Then OrderType = "U"
     End Sub
 End Class
