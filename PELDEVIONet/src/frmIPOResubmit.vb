@@ -357,4 +357,8 @@ Public Class frmIPOResubmit
 	Private Sub rbtn50_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles rbtn50.CheckedChanged
 		If rbtn50.Checked Then SelectedOrderType = "5"
 	End Sub
+
+	Private Sub rbtn100_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles rbtn100.CheckedChanged
+		If rbtn100.Checked Then SelectedOrderType = "U"
+	End Sub
 End Class
