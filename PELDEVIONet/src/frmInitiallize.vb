@@ -17,13 +17,17 @@ Public Class frmInitiallize
     End Sub
 
     Private Delegate Sub _increasingOpacity()
+    Private Delegate Sub _setOpacity(ByVal value As Double)
+    Private Sub setOpacity(ByVal value As Double)
+        Opacity = value
+    End Sub
     ''' <summary>
     ''' Ten steps of 0.1 every 100 ms fade the form from 0 to 1 in about one second.
     ''' </summary>
     Private Sub increasingOpacity()
-        Opacity = 0
+        Invoke(New _setOpacity(AddressOf setOpacity), 0.0)
         For i As Integer = 0 To 9
-            Opacity = Opacity + 0.1
+            Invoke(New _setOpacity(AddressOf setOpacity), Opacity + 0.1)
             Threading.Thread.Sleep(100)
         Next
     End Sub
@@ -45,7 +49,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetSpreadTable failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             If userType <> 0 Then
@@ -61,7 +65,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetAcct failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             strTemp = SATSws.GetSctyInfo2()
@@ -114,7 +118,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetStockName failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             If periodType <> 1 Then
@@ -125,7 +129,7 @@ Public Class frmInitiallize
             writeError("GetfuturesMonth failed : [" & strTemp & "]", False)
         End Try
 
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             strTemp = SATSws.GetPermission(userID)
@@ -164,7 +168,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetPermission failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             If periodType <> 1 Then
@@ -213,7 +217,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetIPOInfo failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             'getting hsi hhi closing
@@ -227,7 +231,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetIndexClosing failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             If periodType <> 1 Then
@@ -237,7 +241,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetBrokerName failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             If periodType <> 1 Then
@@ -252,7 +256,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetWarrantIssuer failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Try
             If periodType <> 1 Then
@@ -279,7 +283,7 @@ Public Class frmInitiallize
         Catch ex As Exception
             writeError("GetWDSIP failed : [" & strTemp & "]", False)
         End Try
-        pbTask.PerformStep()
+        Invoke(New MethodInvoker(AddressOf pbTask.PerformStep))
 
         Dim fDele As _ShowMainForm
         fDele = New _ShowMainForm(AddressOf ShowMainForm)
