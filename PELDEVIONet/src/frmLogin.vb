@@ -46,6 +46,8 @@ Public Class frmLogin
             cbbBroker.Text = brokerID
         Else
             cbbBroker.SelectedIndex = 0
+            brokerID = CStr(cbbBroker.SelectedItem)
+            If Not isTesting AndAlso periodType <> 1 Then SATSws.Url = CStr(SOAPAddress(brokerID))
         End If
 
         Me.Focus()
@@ -73,7 +75,7 @@ Public Class frmLogin
             SEHKFeed = "PFeeder"
             cbbBroker.Enabled = False
             txtUserID.Text = args(0)
-            txtPassword.Text = args(1)
+            If args.Length > 1 Then txtPassword.Text = args(1)
 
         End If
         tmrAutoLogin.Enabled = True
@@ -210,6 +212,7 @@ Public Class frmLogin
             resetMe()
         Catch ex As Exception
             writeError("frmLogin:btnConfirm_Click - " & ex.Message, False)
+            SetEnable(True)
         End Try
     End Sub
 
@@ -579,6 +582,7 @@ Public Class frmLogin
             resetMe()
         Catch ex As Exception
             writeError("frmLoginAuto:btnConfirm_Click - " & ex.Message, False)
+            SetEnable(True)
         End Try
     End Sub
 
