@@ -48,12 +48,12 @@ Public Class frmMessageNotification
 
         ' The first notification is centred, e.g. a 300 px form on a 1920 px area starts at x 810.
         If layX = 0 Then
-            layX = (System.Windows.Forms.Screen.FromControl(Me).WorkingArea.Width - Me.Width) / 2
-            StartlayX = (System.Windows.Forms.Screen.FromControl(Me).WorkingArea.Width - Me.Width) / 2
+            layX = scr.WorkingArea.Left + (scr.WorkingArea.Width - Me.Width) / 2
+            StartlayX = scr.WorkingArea.Left + (scr.WorkingArea.Width - Me.Width) / 2
         End If
         If layY = 0 Then
-            layY = (scr.WorkingArea.Height - Me.Height) / 2
-            StartlayY = (scr.WorkingArea.Height - Me.Height) / 2
+            layY = scr.WorkingArea.Top + (scr.WorkingArea.Height - Me.Height) / 2
+            StartlayY = scr.WorkingArea.Top + (scr.WorkingArea.Height - Me.Height) / 2
         End If
 
         ' A jump of more than one step since the last call comes from OnLocationChanged, i.e. a
@@ -71,7 +71,7 @@ Public Class frmMessageNotification
         layY = layY + LayoutY
 
         ' Past the right or bottom edge of the working area, wrap back to the cascade start.
-        If layX + Me.Width <= System.Windows.Forms.Screen.FromControl(Me).WorkingArea.Width AndAlso layY + Me.Height <= scr.WorkingArea.Height Then GoTo 2
+        If layX + Me.Width <= scr.WorkingArea.Right AndAlso layY + Me.Height <= scr.WorkingArea.Bottom Then GoTo 2
 
 1:
         layX = StartlayX
@@ -84,6 +84,7 @@ Public Class frmMessageNotification
     End Sub
 
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
+        MyBase.OnLocationChanged(e)
         layX = Me.Left
         layY = Me.Top
     End Sub
