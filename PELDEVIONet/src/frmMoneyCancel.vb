@@ -199,7 +199,7 @@ Public Class frmMoneyCancel
                 txtInAmount.Text = "0"
             Else
                 If txtInAmount.Text <> "" AndAlso IsNumeric(txtInAmount.Text) _
-                AndAlso CDbl(txtInAmount.Text) <> 0 Then
+                AndAlso CDbl(txtInAmount.Text) > 0 Then
                 Else
                     Msgbox(Me, linvalidWithdarwAmount(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                     labInAmount.ForeColor = Color.Red
@@ -222,17 +222,15 @@ Public Class frmMoneyCancel
                 ' Check BankCode
                 If txtToBankCode.Text = "" Then
                     Msgbox(Me, linvalidBankCode(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-                    labInAmount.ForeColor = Color.Red
-                    txtInAmount.Text = ""
-                    txtInAmount.Select()
+                    rbtnBankOther.ForeColor = Color.Red
+                    txtToBankCode.Select()
                     Return False
                 End If
                 ' Check BankAccount
                 If txtToBankAccount.Text = "" Then
                     Msgbox(Me, linvalidBankAccount(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-                    labInAmount.ForeColor = Color.Red
-                    txtInAmount.Text = ""
-                    txtInAmount.Select()
+                    rbtnBankOther.ForeColor = Color.Red
+                    txtToBankAccount.Select()
                     Return False
                 End If
             End If
@@ -619,6 +617,7 @@ SkipChecking:
 
     Public Overloads Sub Show(ByVal ordNo As String)
         Try
+            orderContent = Nothing
             ' An order number starting with "N" is a next-day order, and the rest is its index in
             ' cNextDayMoneyOrd, so "N12" loads entry 12. Any other number is parsed as an index
             ' into cMoneyOrd, and a non-numeric one throws into the outer catch.
@@ -640,6 +639,12 @@ SkipChecking:
                 rbtnFromLoan.Enabled = False
             Else
                 orderContent = cMoneyOrd(CType(ordNo, Integer))
+                cbNextDay.Checked = False
+                rbtnFromFutures.Enabled = Not rbtnToFutures.Checked
+                rbtnFromStockOption.Enabled = Not rbtnToStockOption.Checked
+                rbtnFromForeignStock.Enabled = Not rbtnToForeignStock.Checked
+                rbtnFromForeignFutures.Enabled = Not rbtnToForeignFutures.Checked
+                rbtnFromLoan.Enabled = Not rbtnToLoan.Checked
             End If
             With orderContent
                 Me.cbbInACCode.Text = .acCode
@@ -834,9 +839,9 @@ SkipChecking:
         Catch ex As Exception
             writeError("frmMoneyCancel:Show - " & ex.Message, False)
         Finally
-            ' This runs even when loading failed, so the dialog always appears and the failure
-            ' only reaches the error log.
-            MyBase.Show()
+            ' This runs even when loading failed; the dialog appears only when an order was
+            ' found, and the failure only reaches the error log.
+            If Not IsNothing(orderContent) Then MyBase.Show()
         End Try
     End Sub
 

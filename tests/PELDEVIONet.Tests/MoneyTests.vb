@@ -104,7 +104,11 @@ Public Class MoneyTests
         Click(fMoney.btnInSubmit)
         Program.WaitFor(Function() book.c1fgCashTrading.Rows.Count = 2 AndAlso book.c1fgCashNextDayTrading.Rows.Count = 2, "the requests")
 
+        ' A next-day request opened and closed unchanged leaves the next request opened as today's.
+        DoubleClick(book.c1fgCashNextDayTrading, 15, 2)
+        Program.UI(Sub() fMoneyCancel.Close())
         DoubleClick(book.c1fgCashTrading, 14, 1)
+        Assert.False(Program.UI(Function() fMoneyCancel.cbNextDay.Checked))
         Assert.Equal("C1002|30,000.00|True|True|True|004-234567-838", Program.UI(Function() String.Join("|", fMoneyCancel.cbbInACCode.Text, fMoneyCancel.txtInAmount.Text, _
             fMoneyCancel.rbtnFromStock.Checked, fMoneyCancel.rbtnToBank.Checked, fMoneyCancel.rbtnBankDefault.Checked, fMoneyCancel.labToBankAccount.Text)))
         Program.UI(Sub() fMoneyCancel.txtInAmount.Text = "25000")
