@@ -26,6 +26,7 @@ Partial Public Class frmOrderAlert
         Try
             labStkName.Text = cDCr.getRecord(Nothing, SEHKFeed, aOrd.stock, "320")
         Catch ex As Exception
+            labStkName.Text = ""
         End Try
         labType.Text = lnominal(modlang.langCode)
         labBasePrice.Text = basePrice
@@ -78,10 +79,10 @@ Partial Public Class frmOrderAlert
         ' Zero means not yet placed, so a window moved exactly to the left or top edge is centred
         ' again next time. Example: working area 1920 wide, form 400 wide, gives 760.
         If layX = 0 Then
-            layX = CInt((Screen.FromControl(Me).WorkingArea.Width - Me.Width) / 2)
+            layX = scr.WorkingArea.Left + CInt((scr.WorkingArea.Width - Me.Width) / 2)
         End If
         If layY = 0 Then
-            layY = CInt((scr.WorkingArea.Height - Me.Height) / 2)
+            layY = scr.WorkingArea.Top + CInt((scr.WorkingArea.Height - Me.Height) / 2)
         End If
         Me.SetBounds(layX, layY, Me.Width, Me.Height)
         MyBase.Show()
@@ -91,6 +92,7 @@ Partial Public Class frmOrderAlert
     ''' user last left one.
     ''' </summary>
     Protected Overrides Sub OnLocationChanged(ByVal e As EventArgs)
+        MyBase.OnLocationChanged(e)
         layX = Me.Left
         layY = Me.Top
     End Sub
