@@ -21,11 +21,11 @@ Public Class frmOrderCancel
     Public Sub Show(ByVal orderno As String)
         init(orderno)
 
-        MyBase.Show()
+        If Not IsNothing(ord) Then MyBase.Show()
     End Sub
 
     Private Sub init(ByVal orderno As String)
-        ' Any failure leaves the fields as filled so far, and the form is still shown.
+        ' Any failure is logged, and the form is hidden instead of shown.
         Try
             ord = cOrd(orderno)
             ' Field "15" is the one isValidAmend writes the lot size back to.
@@ -81,18 +81,20 @@ Public Class frmOrderCancel
                 btnQtyDn.Enabled = False
                 btnQtyUp.Enabled = False
             Else
-                txtPrc.Enabled = True
+                txtPrc.Enabled = (ord.ordPrc <> 0)
                 txtQty.Enabled = True
                 btnAmend.Enabled = True
-                btnPrcDn.Enabled = True
-                btnPrcUp.Enabled = True
+                btnPrcDn.Enabled = (ord.ordPrc <> 0)
+                btnPrcUp.Enabled = (ord.ordPrc <> 0)
                 btnQtyDn.Enabled = True
                 btnQtyUp.Enabled = True
             End If
 
             txtPrc.Select()
         Catch ex As Exception
-
+            writeError("init - " & ex.Message, False)
+            ord = Nothing
+            Me.Hide()
         End Try
     End Sub
 
