@@ -70,6 +70,8 @@ Public Class frmOrderConfirm
     ''' </summary>
     Public Shadows Sub Show(ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal netQ As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer)
 
+        DSI = "F"
+        Me.cbDSI.Enabled = True
         setContent(stkcode, prc, qty, side, type, netQ, isstoredOrder, orderInputer)
         Me.SBLOrderType = ""
         MyBase.Show()
@@ -86,6 +88,8 @@ Public Class frmOrderConfirm
 
     Public Shadows Sub Show1(ByVal accode As String, ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal netQ As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer)
 
+        DSI = "F"
+        Me.cbDSI.Enabled = True
         setContent1(accode, stkcode, prc, qty, side, type, netQ, isstoredOrder, orderInputer)
         Me.SBLOrderType = ""
         MyBase.Show()
@@ -102,6 +106,8 @@ Public Class frmOrderConfirm
     ''' whatever the previous order left.
     ''' </summary>
     Public Shadows Sub Show2(ByVal accode As String, ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal netQ As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer, ByVal SBLOrderType As String)
+        DSI = "F"
+        Me.cbDSI.Enabled = True
         If SBLOrderType = "S" Then
             setContent2(accode, stkcode, prc, qty, side, type, netQ, isstoredOrder, orderInputer)
             ' Runs after setContent2 so that this text replaces the holding that setContent2
@@ -175,6 +181,7 @@ Public Class frmOrderConfirm
             AECode = ""
         End Try
 
+        Me.btnConfirm.Enabled = True
         Try
             Me.side = side
             Me.labDAcct.Text = accode
@@ -245,13 +252,16 @@ Public Class frmOrderConfirm
             End If
             setMyLocation()
         Catch ex As Exception
+            Me.btnConfirm.Enabled = False
+            writeError("frmOrderConfirm: setContent1 - " & ex.Message & vbNewLine, False)
         End Try
     End Sub
     Private Sub setContent(ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal onHand As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer)
 
+        Me.btnConfirm.Enabled = True
         Try
             ' Requires modGlobal.operatingAcct. If it is Nothing this throws at once, the Catch
-            ' swallows it, and the form keeps the previous order's values.
+            ' logs it and disables confirmation, and the form keeps the previous order's values.
             Me.labAcctName.Text = modGlobal.operatingAcct.DisplayName
             Me.side = side
             Me.labDAcct.Text = modGlobal.operatingAcct.ACCode
@@ -316,17 +326,20 @@ Public Class frmOrderConfirm
             End If
             setMyLocation()
         Catch ex As Exception
+            Me.btnConfirm.Enabled = False
+            writeError("frmOrderConfirm: setContent - " & ex.Message & vbNewLine, False)
         End Try
     End Sub
 
 
     Private Sub setContent2(ByVal accode As String, ByVal stkcode As String, ByVal prc As String, ByVal qty As String, ByVal side As String, ByVal type As String, ByVal onHand As String, ByVal isstoredOrder As Boolean, ByVal orderInputer As iOrderInputer)
 
+        Me.btnConfirm.Enabled = True
         Try
             Dim sa As clsSimpleAccount = modGlobal.cAct.getAccount(accode)
             ' Falls back to the operating account when cAct lacks the code. If neither matches, sa
-            ' stays Nothing and the next line throws into the empty Catch.
-            If IsNothing(sa) And operatingAcct.ACCode = accode Then
+            ' stays Nothing and the next line throws into the Catch, which disables confirmation.
+            If IsNothing(sa) AndAlso operatingAcct.ACCode = accode Then
                 sa = modGlobal.operatingAcct
             End If
             Me.labAcctName.Text = sa.DisplayName
@@ -392,7 +405,8 @@ Public Class frmOrderConfirm
             setMyLocation()
 
         Catch ex As Exception
-
+            Me.btnConfirm.Enabled = False
+            writeError("frmOrderConfirm: setContent2 - " & ex.Message & vbNewLine, False)
         End Try
     End Sub
 
@@ -499,8 +513,9 @@ Public Class frmOrderConfirm
 
     Private Sub cbDSI_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbDSI.CheckedChanged
         If Me.cbDSI.Checked Then
+            Dim aggForm As frmAgreement = Nothing
             Try
-                Dim aggForm As New frmAgreement
+                aggForm = New frmAgreement
                 aggForm.setText(modLang.langCode)
                 Dim result As DialogResult = aggForm.ShowDialog(Me)
                 ' Yes and Cancel are logged. Any other result resets the option the same way
@@ -525,13 +540,14 @@ Public Class frmOrderConfirm
                     Me.cbShortSell.Checked = False
                     Me.cbShortSell.Enabled = True
                 End If
-                aggForm.Dispose()
             Catch ex As Exception
                 DSI = "F"
                 Me.cbDSI.Checked = False
                 Me.cbShortSell.Checked = False
                 Me.cbShortSell.Enabled = True
                 writeError("frmOrderConfirm: cbDSI_CheckedChanged - " & ex.Message & vbNewLine, False)
+            Finally
+                If aggForm IsNot Nothing Then aggForm.Dispose()
             End Try
         Else
             DSI = "F"

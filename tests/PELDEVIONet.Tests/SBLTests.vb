@@ -149,6 +149,27 @@ Public Class SBLTests
         Next
         Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 1, "the short sell done")
         Assert.StartsWith("5|" & lask(0) & "|98.40|800|800|", Program.Rows(fFull.CtlTrading1.c1fgSBLComplete)(0))
+        ' After a buy-back through the window, a plain buy from the ticket is a normal order.
+        SBLOrder("5|800|-800|0", 2, "98.45", "800")
+        Program.WaitFor(Function() fOrdConfirm.Visible, "the buy-back's confirmation window")
+        Program.UI(Sub() fOrdConfirm.btnConfirm.PerformClick())
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length = 2, "the buy-back done")
+        Dim t As ctlOrder = fFull.CtlOrder1
+        Program.UI(Sub() t.cbbAccount.Focus())
+        Program.UI(Sub() t.cbbAccount.Text = "C1001")
+        Program.UI(Sub() t.txtStock.Focus())
+        Program.UI(Sub() t.txtStock.Text = "5")
+        Program.UI(Sub() t.txtPrice.Focus())
+        Program.WaitFor(Function() operatingAcct?.ACCode = "C1001" AndAlso t.txtPrice.Text <> "", "the ticket's account and last price")
+        Program.UI(Sub()
+                       t.txtPrice.Text = "98.45"
+                       t.txtQty.Text = "400"
+                       t.btnBuy.PerformClick()
+                   End Sub)
+        Program.WaitFor(Function() fOrdConfirm.Visible, "the buy's confirmation window")
+        Program.UI(Sub() fOrdConfirm.btnConfirm.PerformClick())
+        Program.WaitFor(Function() Program.Rows(fFull.CtlTrading1.c1fgLStkComplete).Length = 3, "the buy done")
+        Assert.Equal(2, Program.Rows(fFull.CtlTrading1.c1fgSBLComplete).Length)
     End Sub
 
     ' CheckSBLOrder keeps the short sell it allows until its order is in the book; when the order is
