@@ -257,8 +257,9 @@ Public Class frmOrderResubmit
         Dim err As String
 
         If cbDSI.Checked Then
+            Dim agreem As frmAgreement = Nothing
             Try
-                Dim agreem As New frmAgreement
+                agreem = New frmAgreement
                 agreem.setText(langCode)
                 Dim dlgresult As DialogResult = agreem.ShowDialog(Me)
 
@@ -288,8 +289,6 @@ Public Class frmOrderResubmit
                 End If
 
 
-                agreem.Dispose()
-
             Catch ex As Exception
                 dsi = "F"
                 cbDSI.Checked = False
@@ -298,6 +297,8 @@ Public Class frmOrderResubmit
 
                 writeError("frmOrderResubmit: cbDSI_CheckedChanged - " & ex.Message & vbNewLine & err, False)
 
+            Finally
+                If agreem IsNot Nothing Then agreem.Dispose()
             End Try
 
         Else
