@@ -135,9 +135,9 @@ Partial Public Class frmSBLBooking
         ' From this column on, the indices come from named constants rather than literals.
         c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_BUYBACK) = lBuyBackPrice(langcode)
         c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_OUTSTANDING_SELL) = lask(langcode) + " " + lOutstandingPrice(langcode)
-        c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_DONE_SELL) = lask(langcode) + " " + lOutstandingPrice(langcode)
+        c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_DONE_SELL) = lask(langcode) + " " + lprice(langcode)
         c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_OUTSTANDING_BUY) = lbid(langcode) + " " + lOutstandingPrice(langcode)
-        c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_DONE_BUY) = lbid(langcode) + " " + lOutstandingPrice(langcode)
+        c1fgCombinePosition(0, SBL_COMBINE_COL_PRICE_DONE_BUY) = lbid(langcode) + " " + lprice(langcode)
     End Sub
 #End Region
 
@@ -401,6 +401,12 @@ Partial Public Class frmSBLBooking
             labReturnPriceD.Text = ""
             labReturnQuantityD.Text = ""
             labReturnAmountD.Text = ""
+            labReturnDrawbackD.Text = ""
+
+            labSBLReturnStockD.Text = ""
+            labSBLReturnStockNameD.Text = ""
+            labSBLReturnLotD.Text = ""
+            labSBLReturnPriceD.Text = ""
 
             labSBLStockD.Text = ""
             labSBLStockNameD.Text = ""
