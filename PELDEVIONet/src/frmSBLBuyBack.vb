@@ -91,7 +91,7 @@ Public Class frmSBLBuyBack
 
     ' Button Events
     Private Sub btnConfirm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfirm.Click
-        If Not IsNumeric(txtPrice.Text) Then
+        If Not IsNumeric(txtPrice.Text) OrElse CDbl(txtPrice.Text) <= 0 Then
             Msgbox(Me, lpriceMustBeNumber(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             txtPrice.Clear()
             txtPrice.Focus()
@@ -103,7 +103,7 @@ Public Class frmSBLBuyBack
         ' OrElse stops CLng from running on non-numeric text. The quantity must divide evenly by
         ' the lot size looked up for the code in labStockD. With a lot of 500, 1500 passes and
         ' 1200 fails, because 1200 Mod 500 = 200.
-        If Not IsNumeric(txtQuantity.Text) OrElse (CLng(txtQuantity.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, labStockD.Text, "15"))) <> 0 Then
+        If Not IsNumeric(txtQuantity.Text) OrElse CLng(txtQuantity.Text) <= 0 OrElse (CLng(txtQuantity.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, labStockD.Text, "15"))) <> 0 Then
             Msgbox(Me, linvalidQuantity(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             txtQuantity.Clear()
             txtQuantity.Focus()
@@ -177,9 +177,10 @@ Public Class frmSBLBuyBack
     Private Sub cbDSI_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbDSI.CheckedChanged
         Dim stMsg As String
         If cbDSI.Checked Then
+            Dim fAgreement As frmAgreement = Nothing
             Try
                 Dim Result As DialogResult
-                Dim fAgreement As New frmAgreement
+                fAgreement = New frmAgreement
                 fAgreement.setText(langCode)
                 Result = fAgreement.ShowDialog(Me)
                 ' Only Yes accepts the agreement. Cancel is logged as a refusal, and any other
@@ -201,13 +202,14 @@ Public Class frmSBLBuyBack
                     cbShortSell.Checked = False
                     cbShortSell.Enabled = True
                 End If
-                fAgreement.Dispose()
             Catch exp As Exception
                 dsi = "F"
                 cbDSI.Checked = False
                 cbShortSell.Checked = False
                 cbShortSell.Enabled = True
                 writeError("frmSBLOrderSubmit: cbDSI_CheckedChanged - " & exp.Message & vbCrLf & stMsg, False)
+            Finally
+                If fAgreement IsNot Nothing Then fAgreement.Dispose()
             End Try
         Else
             dsi = "F"
