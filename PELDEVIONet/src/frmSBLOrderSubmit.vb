@@ -162,7 +162,7 @@ Public Class frmSBLOrderSubmit
         ' The quantity must divide evenly by the value the stock record returns for this code.
         ' With 500 there, 1,500 passes and 1,200 fails. OrElse keeps CLng from running on
         ' non-numeric text.
-        If Not IsNumeric(txtQuantity.Text) OrElse CLng(txtQuantity.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, labStockD.Text, "15")) <> 0 Then
+        If Not IsNumeric(txtQuantity.Text) OrElse CLng(txtQuantity.Text) <= 0 OrElse CLng(txtQuantity.Text) Mod CLng(cDCr.getRecord(Nothing, SEHKFeed, labStockD.Text, "15")) <> 0 Then
             Msgbox(Me, linvalidQuantity(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             txtQuantity.Clear()
             txtQuantity.Focus()
@@ -211,7 +211,7 @@ Public Class frmSBLOrderSubmit
                 End If
                 If IsNothing(SBLAcct) OrElse SBLAcct.ACCode <> Me.acCode Then
                     Dim asyncDelegate As New _setOperatingAccount(AddressOf setOperatingAccount)
-                    asyncDelegate.BeginInvoke(Me.acCode, OperatingAccountType.SBLAccount, Nothing, Nothing)
+                    asyncDelegate.BeginInvoke(Me.acCode, OperatingAccountType.SBLAccount, AddressOf setSBLAcctCallback, asyncDelegate)
                 End If
                 If orderType = "S" Then
                     fOrdConfirm.Show2(Me.acCode, labStockD.Text, txtPrice.Text, txtQuantity.Text, _
