@@ -191,7 +191,7 @@ Public Class frmSBLReturn
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim ErrCode As String = ""
         ' Unlike Confirm and Modify, no quantity check runs before cancelling.
-        If SATSws.InputShortSellReturn(mAccode, mSctyCode, CLng(txtQuantity.Text), "C", ReturnID, userID) Then
+        If SATSws.InputShortSellReturn(mAccode, mSctyCode, If(IsNumeric(txtQuantity.Text), CLng(txtQuantity.Text), mQty), "C", ReturnID, userID) Then
             Msgbox(Me, lShortSellReturnSuccess(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             If displayType = 1 Then
                 fSimpleOrderBook.CtlTrading1.RefreshSBLOrder()
