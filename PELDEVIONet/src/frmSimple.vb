@@ -383,7 +383,7 @@ Public Class frmSimple
     End Function
 
     Protected Overloads Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
-        Return HotKeyPressed(keyData)
+        Return HotKeyPressed(keyData) OrElse MyBase.ProcessDialogKey(keyData)
     End Function
 
     Private Sub btnSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetting.Click
@@ -439,6 +439,7 @@ Public Class frmSimple
                     Catch ex As Exception
                         bStartSuccess = False
                     End Try
+                    regInfo.Close()
                 End If
 
                 If Not bStartSuccess Then
