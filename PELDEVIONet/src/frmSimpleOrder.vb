@@ -39,6 +39,7 @@ Public Class frmSimpleOrder
         ' This call is required by Me.Designer.vb.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
+        tmrChangeAccount.SynchronizingObject = Me
         tmrChangeAccount.AutoReset = False
         tmrChangeAccount.Interval = 200
 
@@ -622,7 +623,13 @@ Public Class frmSimpleOrder
                     Msgbox(Me, lDSINotChecked(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     Exit Sub
                 End If
-            Catch
+            Catch ex As Exception
+                ' Without the holding, a sell cannot be checked against it and is not sent.
+                If side = "A" Then
+                    writeError("ProcessOrder net quantity - " & ex.Message, False)
+                    Msgbox(Me, lmiscError(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    Exit Sub
+                End If
             End Try
 
             ' The slip is used when reconfirmation is on or any flag is raised. Me is passed, and
@@ -641,7 +648,9 @@ Public Class frmSimpleOrder
                 End If
             End If
         Catch ex As Exception
-            writeError("ProcessOrder" & ex.Message & "[" & cbbO1Account.Text & txtO1Stock.Text & txtO1Price.Text & txtO1Quantity.Text & txtO1Side.Text & cbbO1Type.Text & operatingAcct.AECode & userID & "]", False)
+            Dim aeCode As String = ""
+            If Not IsNothing(operatingAcct) Then aeCode = operatingAcct.AECode
+            writeError("ProcessOrder" & ex.Message & "[" & cbbO1Account.Text & txtO1Stock.Text & txtO1Price.Text & txtO1Quantity.Text & txtO1Side.Text & cbbO1Type.Text & aeCode & userID & "]", False)
         End Try
 
 
@@ -674,7 +683,11 @@ Public Class frmSimpleOrder
         Else
             lotSize = cDCr.getRecord(Nothing, SEHKFeed, code, "15")
         End If
-        priceLimitHigh = CDbl(cDCr.getRecord(Nothing, SEHKFeed, code, "5"))
+        If CStr(cDCr.getRecord(Nothing, SEHKFeed, code, "5")) = "" Then
+            priceLimitHigh = 0
+        Else
+            priceLimitHigh = CDbl(cDCr.getRecord(Nothing, SEHKFeed, code, "5"))
+        End If
 
         ' If the cached price or lot size is 0, both come from GetLastPrice (price first, lot size
         ' second). The lot size is written back to the cache for later lookups.
@@ -729,6 +742,7 @@ Public Class frmSimpleOrder
             ' CInt rejects fractions-free overflow past 2,147,483,647 and non-numbers, and those
             ' fail as "must be integer".
             qty = CInt(txtO1Quantity.Text)
+            If CDbl(txtO1Quantity.Text) <> qty Then Throw New InvalidCastException()
 
             ' Example with lot 500: 300 is too small, 1,200 is an odd lot, and 1,500 passes.
             If qty < lotSize Then
@@ -1025,6 +1039,7 @@ Public Class frmSimpleOrder
     End Sub
 
     Protected Overrides Sub OnLayout(ByVal levent As System.Windows.Forms.LayoutEventArgs)
+        MyBase.OnLayout(levent)
         Try
             ' Minimised or normal state is copied to the slip and order book. Maximised is not.
             If Me.WindowState <> FormWindowState.Maximized Then
