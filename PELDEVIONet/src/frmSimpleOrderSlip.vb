@@ -83,7 +83,7 @@ Public Class frmSimpleOrderSlip
         txtConfirmQty.Visible = qtyExcessLimit
 
         labConfirmQty.Visible = qtyExcessLimit
-        labStore.Visible = False
+        labStore.Visible = isstoredOrder
         btnConfirm.Show()
         btnCancel.Show()
 
@@ -297,7 +297,7 @@ Public Class frmSimpleOrderSlip
 
         ' On the ask side, selling more than is on hand needs either DSI or short sell ticked
         ' before the order can go on.
-        If side = "A" AndAlso CLng(labQuantityD.Text) > CLng(labOnHandD.Text) AndAlso Not cbDSI.Checked And Not cbShortSell.Checked Then
+        If side = "A" AndAlso CLng(labQuantityD.Text) > CLng(IIf(IsNumeric(labOnHandD.Text), labOnHandD.Text, "0")) AndAlso Not cbDSI.Checked And Not cbShortSell.Checked Then
             Msgbox(Me, lDSINotChecked(langCode), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             btnConfirm.Focus()
             Exit Sub
@@ -425,11 +425,12 @@ Public Class frmSimpleOrderSlip
 
         Dim optName As String
         Dim optRes As DialogResult
+        Dim fAgreement As frmAgreement = Nothing
         If cbDSI.Checked Then
             Try
 
 
-                Dim fAgreement As frmAgreement = New frmAgreement
+                fAgreement = New frmAgreement
                 fAgreement.setText(langCode)
                 optRes = fAgreement.ShowDialog(Me)
 
@@ -454,10 +455,11 @@ Public Class frmSimpleOrderSlip
                 cbShortSell.Checked = False
                 cbShortSell.Enabled = True
 
+                If Not IsNothing(fAgreement) Then fAgreement.Dispose()
                 writeError("frmMessage_Load - " & ex.Message & vbCrLf & optName, False)
             End Try
             cbShortSell.Checked = False
-            cbShortSell.Enabled = False
+            cbShortSell.Enabled = Not cbDSI.Checked
 
 
 
