@@ -241,13 +241,13 @@ Public Class frmStopLimit
                 scr = useScreen
             End If
         End If
-        ' Centres the window on first use. For example, a working area 1920 wide and a window 392
-        ' wide gives layX = 764.
+        ' Centres the window on first use. For example, a working area starting at X = 0, 1920 wide,
+        ' and a window 392 wide gives layX = 764.
         If layX = 0 Then
-            layX = (Windows.Forms.Screen.FromControl(Me).WorkingArea.Width - Me.Width) / 2
+            layX = scr.WorkingArea.X + (scr.WorkingArea.Width - Me.Width) / 2
         End If
         If layY = 0 Then
-            layY = (scr.WorkingArea.Height - Me.Height) / 2
+            layY = scr.WorkingArea.Y + (scr.WorkingArea.Height - Me.Height) / 2
         End If
         Me.SetBounds(layX, layY, Me.Width, Me.Height)
         MyBase.Show()
@@ -258,6 +258,7 @@ Public Class frmStopLimit
     ''' follows the user.
     ''' </summary>
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
+        MyBase.OnLocationChanged(e)
         layX = Me.Left
         layY = Me.Top
     End Sub
