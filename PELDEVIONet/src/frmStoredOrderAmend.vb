@@ -36,7 +36,7 @@ Public Class frmStoredOrderAmend
             Dim vol As Int64 = storedord.quantity
             ' "/" divides as Double and the result is rounded when stored in an Integer, e.g.
             ' 2,500 over a 1,000 lot gives 2.5, stored as 2.
-            lot = vol / lotSize
+            If lotSize <> 0 Then lot = vol / lotSize
 
             txtQty.Text = Format(vol, "#,##0")
             txtAcct.Text = storedord.accode
@@ -58,6 +58,7 @@ Public Class frmStoredOrderAmend
                 storedord.DSI = "F"
             ElseIf storedord.side = "A" Then
                 rbtnAsk.Checked = True
+                acctPosition = Nothing
                 Try
                     ' AndAlso binds tighter than OrElse, so this reads as (stock-type account with
                     ' details found) OrElse (plain account known locally).
@@ -311,11 +312,11 @@ Public Class frmStoredOrderAmend
                     End If
                 End If
             End If
-            ' The stored order is changed only after validation. For a buy, DSI keeps its stored
-            ' value, which init already set to "F".
+            ' The stored order is changed only after validation. For a buy, DSI is set to "F".
             If isValidAmend() Then
                 If rbtnBid.Checked Then
                     storedord.side = "B"
+                    storedord.DSI = "F"
                 Else
                     storedord.side = "A"
                     If cbDSI.Checked Then
@@ -405,8 +406,9 @@ Public Class frmStoredOrderAmend
     Private Sub cbDSI_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDSI.CheckedChanged
         Dim errDetail As String
         If cbDSI.Checked Then
+            Dim frmAgr As frmAgreement = Nothing
             Try
-                Dim frmAgr As New frmAgreement
+                frmAgr = New frmAgreement
                 frmAgr.setText(langCode)
                 Dim dgr As DialogResult = frmAgr.ShowDialog(Me)
                 If dgr = Windows.Forms.DialogResult.Yes Then
@@ -431,10 +433,11 @@ Public Class frmStoredOrderAmend
                     ' entry.
                     cbDSI.Checked = False
                 End If
-                frmAgr.Dispose()
             Catch ex As Exception
                 cbDSI.Checked = False
                 writeError("frmMessage_Load - " & ex.Message & vbCrLf & errDetail, False)
+            Finally
+                If frmAgr IsNot Nothing Then frmAgr.Dispose()
             End Try
         End If
     End Sub
