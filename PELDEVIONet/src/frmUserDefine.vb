@@ -124,6 +124,9 @@ Public Class frmUserDefine
             If (e.Col = 0) Then
                 If (Not isValidCode(c1fgList.Item(e.Row, e.Col))) Then
                     c1fgList.Item(e.Row, e.Col) = stkCodeBak
+                Else
+                    list.Remove(stkCodeBak)
+                    list.Add(CStr(c1fgList.Item(e.Row, e.Col)))
                 End If
             End If
         Catch ex As Exception
