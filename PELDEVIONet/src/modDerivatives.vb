@@ -163,12 +163,12 @@ Module modDerivatives
                 NuT = (Cost + iVolatility * iVolatility / 2#) * t
                 d1 = (LnNSK + NuT) / Slope
 
-                ' Call delta lies in 0..1 and put delta in -1..0, equal to N(d1) − 1. Delta is 0
-                ' when an input fails the guard or the date is past.
+                ' Call delta lies in 0..1 and put delta in -1..0, equal to the carry factor times
+                ' (N(d1) − 1). Delta is 0 when an input fails the guard or the date is past.
                 If (type.Equals("C")) Then
-                    Return CND(d1)
+                    Return Math.Exp((Cost - Rate) * t) * CND(d1)
                 Else
-                    Return -CND(-d1)
+                    Return -Math.Exp((Cost - Rate) * t) * CND(-d1)
                 End If
             Else
                 Return 0
