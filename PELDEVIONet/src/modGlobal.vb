@@ -221,6 +221,7 @@ Module modGlobal
             End If
             g.DrawRectangle(pBorder, tab.GetTabRect(i)) 'border
         Next
+        pTxtDark.Dispose() : pTxtLight.Dispose() : pBorder.Dispose()
     End Sub
     Public Sub setOperatingAccount(ByVal accode As String, ByRef acctType As OperatingAccountType)
         If acctType = OperatingAccountType.OrderAccount Then
@@ -833,10 +834,14 @@ Module modGlobal
         End Try
     End Sub
     Public Function iniWebService() As Boolean
+        Dim oldLoadConIme As Object = 1
         Try
-            Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Console", True).SetValue("LoadConIme", 0)
+            Using consoleKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Console", True)
+                oldLoadConIme = consoleKey.GetValue("LoadConIme", 1)
+                consoleKey.SetValue("LoadConIme", 0)
+            End Using
 
-            SATSws = New rm.StockRM
+            Dim ws As New rm.StockRM
             ' Without "Expect: 100-continue": Mono's request can miss the answer that follows the
             ' 100 Continue and wait for ever.
             System.Net.ServicePointManager.Expect100Continue = False
@@ -846,22 +851,25 @@ Module modGlobal
             End If
             aCookie = New System.Net.CookieContainer
 
-            SATSws.CookieContainer = aCookie
+            ws.CookieContainer = aCookie
             If isTesting Then
-                SATSws.Url = testingWS
+                ws.Url = testingWS
             Else
                 If periodType = WSperiod.Extend Then
-                    SATSws.Url = extendWS
+                    ws.Url = extendWS
                 Else
-                    SATSws.Url = SOAPAddress(brokerID)
+                    ws.Url = SOAPAddress(brokerID)
                 End If
             End If
+            SATSws = ws
             iniWebService = True
         Catch ex As Exception
             iniWebService = False
             modFiles.writeError(CStr(iniWebService) & ex.ToString, False)
         Finally
-            Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Console", True).SetValue("LoadConIme", 1)
+            Using consoleKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Console", True)
+                consoleKey.SetValue("LoadConIme", oldLoadConIme)
+            End Using
         End Try
     End Function
     Public Sub initGuidanceParameter()
@@ -886,7 +894,12 @@ Module modGlobal
             For idx = 0 To guidanceAddressArray.Length - 1
                 th(idx).Start()
             Next
-            Dim waitfirst As Int32 = Threading.WaitHandle.WaitAny(wh, 20000, True)
+            Dim waitfirst As Int32 = &H102
+            Dim waitStart As DateTime = DateTime.Now
+            For n As Integer = 0 To wh.Length - 1
+                waitfirst = Threading.WaitHandle.WaitAny(wh, Math.Max(0, 20000 - CInt((DateTime.Now - waitStart).TotalMilliseconds)), True)
+                If waitfirst = &H102 OrElse clsGuidanceConnector.addressIsSet Then Exit For
+            Next
             System.Threading.Thread.Sleep(500)
             If waitfirst = &H102 Then 'WAIT_TIMEOUT = 258
                 clsGuidanceConnector.addressIsSet = True
@@ -905,15 +918,18 @@ Module modGlobal
 
         Dim fail_address_first As Boolean = False
         For count As Int32 = 0 To 0
+            Dim wc As System.Net.WebClient = Nothing
+            Dim rdr As System.IO.StreamReader = Nothing
             Try
-                Dim wc As New System.Net.WebClient
+                wc = New System.Net.WebClient
                 Dim buff As System.IO.Stream = wc.OpenRead(clsGuidanceConnector.successGuidanceAddress)
-                Dim rdr As System.IO.StreamReader = New System.IO.StreamReader(buff)
+                rdr = New System.IO.StreamReader(buff)
                 Dim sread As String = rdr.ReadLine
                 sread = sread.Replace("~:~", Chr(4))
                 Dim ssplit() As String = sread.Split(Chr(4))
                 If ssplit.Length < 2 Then
-                    modFiles.writeError("initGuidanceParameter() cannot split line" & vbCrLf & sread & vbCrLf & ssplit(0) & vbCrLf & ssplit(1), False)
+                    SOAPAddress(brokerID) = testingWS
+                    modFiles.writeError("initGuidanceParameter() cannot split line" & vbCrLf & sread & vbCrLf & String.Join(vbCrLf, ssplit), False)
                 Else
                     Dim ix As Int32
                     For ix = 0 To ssplit.Length - 1 Step 2
@@ -933,6 +949,9 @@ Module modGlobal
             Catch ex As Exception
                 SOAPAddress(brokerID) = testingWS
                 modFiles.writeError("initGuidanceParameter() " & ex.ToString, False)
+            Finally
+                If Not IsNothing(rdr) Then rdr.Close()
+                If Not IsNothing(wc) Then wc.Dispose()
             End Try
         Next
     End Sub
@@ -1081,10 +1100,13 @@ Module modGlobal
             Try
                 pLauncher = System.Diagnostics.Process.GetProcesses()
                 For Each pCurrent In pLauncher
-                    If pCurrent.MainModule.ModuleName.ToUpper = "LAUNCHER.EXE" Then
-                        pCurrent.WaitForExit()
-                        Exit For
-                    End If
+                    Try
+                        If pCurrent.MainModule.ModuleName.ToUpper = "LAUNCHER.EXE" Then
+                            pCurrent.WaitForExit()
+                            Exit For
+                        End If
+                    Catch ex As Exception
+                    End Try
                 Next
             Catch ex As Exception
             Finally

@@ -11,6 +11,8 @@ Public Class StartTests
         For Each name As String In {"DEFINE.CFG", "STORED.CFG", "STOREDM.CFG", "OALERT.CFG", "SLIMIT.CFG", "ACCOUNT.CFG", "LAYOUT.CFG", "C1FGLAYOUT.CFG", "POSITIONS.CFG"}
             Program.Config(name)
         Next
+        ' The first guidance host refuses at once, so the second one's page is read.
+        guidanceAddressArray(0) = "http://127.0.0.1:" & StandIn.FreePort() & "/ats/satsip.asp"
         Program.Start()
         Program.WaitFor(Function() fLogin.Visible, "the login window")
 
