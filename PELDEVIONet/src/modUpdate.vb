@@ -55,11 +55,11 @@ Module modUpdate
         Dim st As FileInfo
         Dim k As Integer
         Dim totalLength As Integer
-        Dim writer As BinaryWriter
+        Dim writer As BinaryWriter = Nothing
         Dim value As Integer
         Dim request As HttpWebRequest
-        Dim response As HttpWebResponse
-        Dim reader As BinaryReader
+        Dim response As HttpWebResponse = Nothing
+        Dim reader As BinaryReader = Nothing
 
 
         Try
@@ -127,7 +127,11 @@ Module modUpdate
 
         Catch ex As Exception
             writeError(ex.ToString, False)
+            downloadFiles = False
         Finally
+            If writer IsNot Nothing Then writer.Close()
+            If reader IsNot Nothing Then reader.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
 
     End Function
@@ -148,10 +152,12 @@ Module modUpdate
                     myStartInfo.UseShellExecute = False
 
                     newProcess = Process.Start(myStartInfo)
+                    newProcess.BeginOutputReadLine()
                     newProcess.WaitForExit(100000)
                 End If
             Next
         Catch ex As Exception
+            writeError(ex.ToString, False)
         End Try
     End Sub
 #End Region
