@@ -356,14 +356,18 @@ Partial Public Class ctlTrading
     End Sub
     Private Sub tabSBLComplete_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabSBLComplete.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.DarkSeaGreen), New Pen(Color.SeaGreen), CType(sender, TabControl))
+            Using pLight As New Pen(Color.DarkSeaGreen), pDark As New Pen(Color.SeaGreen)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub tabSBLPosition_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabSBLPosition.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.DarkSeaGreen), New Pen(Color.SeaGreen), CType(sender, TabControl))
+            Using pLight As New Pen(Color.DarkSeaGreen), pDark As New Pen(Color.SeaGreen)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
             DrawImage(e.Graphics, CType(sender, TabControl))
 
         Catch ex As Exception
