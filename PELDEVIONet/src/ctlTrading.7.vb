@@ -481,9 +481,13 @@ Partial Public Class ctlTrading
     Private Sub tabStockTrading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabLStkTrading.DrawItem
         Try
             If periodType = 1 Then
-                DrawTab(e.Graphics, New Pen(COLOR_EXTEND), New Pen(COLOR_EXTEND_DARK), CType(sender, TabControl))
+                Using pLight As New Pen(COLOR_EXTEND), pDark As New Pen(COLOR_EXTEND_DARK)
+                    DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+                End Using
             Else
-                DrawTab(e.Graphics, New Pen(COLOR_NORMAL), New Pen(COLOR_NORMAL_DARK), CType(sender, TabControl))
+                Using pLight As New Pen(COLOR_NORMAL), pDark As New Pen(COLOR_NORMAL_DARK)
+                    DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+                End Using
             End If
             DrawImage(e.Graphics, CType(sender, TabControl))
         Catch ex As Exception
@@ -494,9 +498,13 @@ Partial Public Class ctlTrading
     Private Sub tabLStkComplete_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabLStkComplete.DrawItem
         Try
             If periodType = 1 Then
-                DrawTab(e.Graphics, New Pen(COLOR_EXTEND), New Pen(COLOR_EXTEND_DARK), CType(sender, TabControl))
+                Using pLight As New Pen(COLOR_EXTEND), pDark As New Pen(COLOR_EXTEND_DARK)
+                    DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+                End Using
             Else
-                DrawTab(e.Graphics, New Pen(COLOR_NORMAL), New Pen(COLOR_NORMAL_DARK), CType(sender, TabControl))
+                Using pLight As New Pen(COLOR_NORMAL), pDark As New Pen(COLOR_NORMAL_DARK)
+                    DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+                End Using
             End If
         Catch ex As Exception
 
@@ -507,7 +515,9 @@ Partial Public Class ctlTrading
         Try
             ' Errors in any DrawItem handler are swallowed, so painting continues even if a tab
             ' fails to draw.
-            DrawTab(e.Graphics, New Pen(Color.Pink), New Pen(Color.DeepPink), CType(sender, TabControl))
+            Using pLight As New Pen(Color.Pink), pDark As New Pen(Color.DeepPink)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
             DrawImage(e.Graphics, CType(sender, TabControl))
         Catch ex As Exception
 
@@ -516,7 +526,9 @@ Partial Public Class ctlTrading
 
     Private Sub tabIPOComplete_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabIPOComplete.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.Pink), New Pen(Color.DeepPink), CType(sender, TabControl))
+            Using pLight As New Pen(Color.Pink), pDark As New Pen(Color.DeepPink)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
         Catch ex As Exception
 
         End Try
@@ -524,7 +536,9 @@ Partial Public Class ctlTrading
 
     Private Sub tabMain_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabMain.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.LightGray), New Pen(Color.Gray), CType(sender, TabControl))
+            Using pLight As New Pen(Color.LightGray), pDark As New Pen(Color.Gray)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
         Catch ex As Exception
 
         End Try
@@ -532,7 +546,9 @@ Partial Public Class ctlTrading
 
     Private Sub tabCashTrading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabCashTrading.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.Goldenrod), New Pen(Color.DarkGoldenrod), CType(sender, TabControl))
+            Using pLight As New Pen(Color.Goldenrod), pDark As New Pen(Color.DarkGoldenrod)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
             DrawImage(e.Graphics, CType(sender, TabControl))
         Catch ex As Exception
 
@@ -541,7 +557,9 @@ Partial Public Class ctlTrading
 
     Private Sub tabCashComplete_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabCashComplete.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.Goldenrod), New Pen(Color.DarkGoldenrod), CType(sender, TabControl))
+            Using pLight As New Pen(Color.Goldenrod), pDark As New Pen(Color.DarkGoldenrod)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
         Catch ex As Exception
 
         End Try
@@ -549,7 +567,9 @@ Partial Public Class ctlTrading
 
     Private Sub tabPlcTrading_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabPlcTrading.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.LightGreen), New Pen(Color.Green), CType(sender, TabControl))
+            Using pLight As New Pen(Color.LightGreen), pDark As New Pen(Color.Green)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
             DrawImage(e.Graphics, CType(sender, TabControl))
         Catch ex As Exception
 
@@ -558,7 +578,9 @@ Partial Public Class ctlTrading
 
     Private Sub tabPlcComplete_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabPlcComplete.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.LightGreen), New Pen(Color.Green), CType(sender, TabControl))
+            Using pLight As New Pen(Color.LightGreen), pDark As New Pen(Color.Green)
+                DrawTab(e.Graphics, pLight, pDark, CType(sender, TabControl))
+            End Using
         Catch ex As Exception
 
         End Try
