@@ -271,7 +271,9 @@ Public Class frmFull
     ''' </summary>
     Private Sub tabMain_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabMain.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(Color.LightGray), New Pen(Color.Gray), sender)
+            Using pLight As New Pen(Color.LightGray), pDark As New Pen(Color.Gray)
+                DrawTab(e.Graphics, pLight, pDark, sender)
+            End Using
             DrawImage(e.Graphics, CType(sender, TabControl))
         Catch ex As Exception
         End Try
@@ -281,7 +283,9 @@ Public Class frmFull
 #Region "CtlTeletextTab"
     Private Sub tabTeletext_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tabTeletext.DrawItem
         Try
-            DrawTab(e.Graphics, New Pen(COLOR_NORMAL), New Pen(COLOR_NORMAL_DARK), sender)
+            Using pLight As New Pen(COLOR_NORMAL), pDark As New Pen(COLOR_NORMAL_DARK)
+                DrawTab(e.Graphics, pLight, pDark, sender)
+            End Using
         Catch ex As Exception
         End Try
     End Sub
