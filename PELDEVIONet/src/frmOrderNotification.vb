@@ -126,12 +126,12 @@ Public Class frmOrderNotification
         ' Zero means unset, so the first pop-up is centred. For example, a working width of 1920
         ' and a form width of 312 give 804.
         If layX = 0 Then
-            layX = CInt((Screen.FromControl(Me).WorkingArea.Width - Me.Width) / 2)
-            StartlayX = CInt((Screen.FromControl(Me).WorkingArea.Width - Me.Width) / 2)
+            layX = CInt(scr.WorkingArea.Left + (scr.WorkingArea.Width - Me.Width) / 2)
+            StartlayX = CInt(scr.WorkingArea.Left + (scr.WorkingArea.Width - Me.Width) / 2)
         End If
         If layY = 0 Then
-            layY = CInt((scr.WorkingArea.Height - Me.Height) / 2)
-            StartlayY = CInt((scr.WorkingArea.Height - Me.Height) / 2)
+            layY = CInt(scr.WorkingArea.Top + (scr.WorkingArea.Height - Me.Height) / 2)
+            StartlayY = CInt(scr.WorkingArea.Top + (scr.WorkingArea.Height - Me.Height) / 2)
         End If
         ' If the last placed pop-up has moved more than one step away, the wrap point resets to
         ' where it now is. This lets a cascade restart from a moved pop-up.
@@ -150,8 +150,8 @@ Public Class frmOrderNotification
 
         ' Wrap to the start position when the next step would push the pop-up past the right or
         ' bottom of the working area.
-        If (layX + Me.Width) > Screen.FromControl(Me).WorkingArea.Width OrElse _
-           (layY + Me.Height) > scr.WorkingArea.Height Then
+        If (layX + Me.Width) > scr.WorkingArea.Right OrElse _
+           (layY + Me.Height) > scr.WorkingArea.Bottom Then
             layX = StartlayX
             layY = StartlayY
         End If
@@ -163,6 +163,7 @@ Public Class frmOrderNotification
     ''' Saves the moved pop-up's position, so the next one cascades from there.
     ''' </summary>
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
+        MyBase.OnLocationChanged(e)
         layX = Me.Left
         layY = Me.Top
 
