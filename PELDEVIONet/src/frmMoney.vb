@@ -391,9 +391,9 @@ Partial Public Class frmMoney
         End Try
         Try
             If cbInAll.Checked = False Then
-                ' Without "all", the amount must be non-empty, numeric and non-zero, because
+                ' Without "all", the amount must be non-empty, numeric and above zero, because
                 ' zero is reserved for the all-cash case.
-                If txtInAmount.Text <> "" AndAlso IsNumeric(txtInAmount.Text) AndAlso CDbl(txtInAmount.Text) <> 0 Then
+                If txtInAmount.Text <> "" AndAlso IsNumeric(txtInAmount.Text) AndAlso CDbl(txtInAmount.Text) > 0 Then
                 Else
                     Msgbox(Me, linvalidWithdarwAmount(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                     labInAmount.ForeColor = Color.Red
