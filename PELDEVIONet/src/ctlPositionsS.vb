@@ -348,9 +348,9 @@ Public Class ctlPositionsS
                     Dim quantity As Long = 0
                     ' Quantity is looked up only for numeric codes; otherwise 0 is sent.
                     If IsNumeric(code) Then
-                        quantity = SATSws.GetNetQuantity(cbbACcode.Text, CInt(code))
+                        quantity = SATSws.GetNetQuantity(accode, CInt(code))
                     End If
-                    RaiseEvent OrderInfoUpdated(cbbACcode.Text, "A", code, quantity)
+                    RaiseEvent OrderInfoUpdated(accode, "A", code, quantity)
                 End If
             End If
         Catch ex As Exception
