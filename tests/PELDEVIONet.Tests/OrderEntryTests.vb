@@ -126,10 +126,17 @@ Public Class OrderEntryTests
                        slip.btnConfirm.PerformClick()
                    End Sub)
         Assert.Equal(lDSINotChecked(0), Program.Messages.Last())
-        Program.Post(Sub() slip.cbDSI.Checked = True)
-        Program.WaitFor(Function() Dialog(Of frmAgreement)() IsNot Nothing, "the DSI notice")
-        Program.UI(Sub() Dialog(Of frmAgreement)().btnAccept.PerformClick())
-        Program.WaitFor(Function() Dialog(Of frmAgreement)() Is Nothing AndAlso slip.cbDSI.Checked, "the DSI tick")
+        ' The account reload that the ticket started can still answer after the slip shows (and
+        ' clear the tick), as it would for a user ticking at once: then the box is ticked again.
+        For attempt As Integer = 1 To 3
+            Program.Post(Sub() slip.cbDSI.Checked = True)
+            Program.WaitFor(Function() Dialog(Of frmAgreement)() IsNot Nothing, "the DSI notice")
+            Program.UI(Sub() Dialog(Of frmAgreement)().btnAccept.PerformClick())
+            Program.WaitFor(Function() Dialog(Of frmAgreement)() Is Nothing, "the DSI notice closed")
+            Threading.Thread.Sleep(1000)
+            If Program.UI(Function() slip.cbDSI.Checked) Then Exit For
+        Next
+        Assert.True(Program.UI(Function() slip.cbDSI.Checked), "the DSI tick")
         Program.UI(Sub() slip.btnConfirm.PerformClick())
         Assert.Equal({"", False}, Program.UI(Function() New Object() {o.txtO1Stock.Text, slip.btnConfirm.Visible}))
         Program.WaitFor(Function() fSimpleOrderBook.CtlTrading1.c1fgLStkComplete.Rows.Count = 2, "the done sale")
