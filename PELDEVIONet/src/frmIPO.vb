@@ -803,8 +803,8 @@ Continue_:
     ''' <summary>
     ''' Runs on a pool thread started by Show. It reads the offering list from the trading service,
     ''' rebuilds cIPO under clsIPO.muxUpdateIPO and hands the screen refresh to the UI thread. The
-    ''' Finally releases the mutex when it was taken and always posts PostUpdateIPOCallback, so the lists are rebuilt
-    ''' even after a failure.
+    ''' Finally releases the mutex when it was taken and always posts PostUpdateIPOCallback, so the
+    ''' lists are rebuilt even after a failure.
     ''' </summary>
     Public Sub UpdateIPO()
         Dim s As String = ""
