@@ -1020,8 +1020,7 @@ Public Class ctlOrder
 
     End Sub
 
-    Public Sub setOperatingAccountCallbackEnd(
-ByVal iresult As System.IAsyncResult)
+    Public Sub setOperatingAccountCallbackEnd(ByVal iresult As System.IAsyncResult)
         Try
             CType(iresult.AsyncState, _setOperatingAccountCallback).EndInvoke(iresult)
         Catch ex As Exception
