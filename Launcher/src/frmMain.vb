@@ -218,10 +218,6 @@ Public Class frmMain
                         bw.Flush()
                         bytes = br.Read(outbuf, 0, bytesize)
                     Loop
-
-                    bw.Flush() : bw.Close() : bw = Nothing
-                    br.Close() : br = Nothing
-                    hws.Close() : hws = Nothing
                 Finally
                     If Not IsNothing(bw) Then bw.Close() : bw = Nothing
                     If Not IsNothing(br) Then br.Close() : br = Nothing
