@@ -13,6 +13,7 @@ Partial Public Class frmMoney
 
     '2011-07-08 add courtesy time
     Dim btnSubmitClicked As Boolean = False
+    Dim btnStoreClicked As Boolean = False
     ' cash balance set as 0 before all cash button is clicked
     ' if all cash button is unchecked, restore cash balance back
     Dim txtInAmountTextBak As String = ""
@@ -303,12 +304,18 @@ Partial Public Class frmMoney
                     btnSubmitClicked = False
                     btnInSubmit.PerformClick()
                 End If
+                If btnStoreClicked Then
+                    btnStoreClicked = False
+                    btnInStore.PerformClick()
+                End If
 
             Else
                 ' The "account not available" message is shown only when this form asked for
                 ' the account. Other lookups that leave moneyAcct empty stay silent.
                 If accountUpdating Then
                     accountUpdating = False
+                    btnSubmitClicked = False
+                    btnStoreClicked = False
                     Msgbox(Me, laccountNotAvailable(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 End If
             End If
@@ -657,6 +664,8 @@ Partial Public Class frmMoney
                 cbbInACCode.Select()
             End If
         Catch ex As Exception
+            writeError("frmMoney:btnInSubmit_Click - " + ex.Message, False)
+            Msgbox(Me, linputWithdrawFail(langCode), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
     ''' <summary>
@@ -668,7 +677,7 @@ Partial Public Class frmMoney
 
             ' 2011-07-08 add courtesy time
             If accountUpdating Then
-                btnSubmitClicked = True
+                btnStoreClicked = True
                 Return
             End If
 

@@ -89,6 +89,20 @@ Public Class MoneyTests
         Assert.Empty(Program.Rows(fMoney.c1fgStoredMoney))
         Program.WaitFor(Function() book.c1fgCashTrading.Rows.Count = 3, "the stored request")
         Assert.StartsWith("C1002|WONG SIU MING|5,000.00|O|False|" & lprocessing(0) & "|" & lstock(0) & "|" & lchequeClient(0) & "|C1002(HKD)||", Program.Rows(book.c1fgCashTrading)(0))
+
+        ' Store pressed while the account is still being looked up stores the request, and sends nothing.
+        Program.UI(Sub() fMoney.tabMain.SelectedTab = fMoney.tpMoneyWithdarw)
+        Program.UI(Sub() fMoney.cbbInACCode.Focus())
+        Dim shown As Integer = Program.Messages.Count
+        Program.UI(Sub()
+                       fMoney.cbbInACCode.Text = "C1002"
+                       fMoney.txtInAmount.Focus()
+                       fMoney.txtInAmount.Text = "2000"
+                       fMoney.btnInStore.PerformClick()
+                   End Sub)
+        Program.WaitFor(Function() Program.Messages.Count > shown, "the message")
+        Assert.Equal({linputWithdrawStored(0)}, Program.Messages.Skip(shown))
+        Assert.Equal(1, Program.UI(Function() fMoney.c1fgStoredMoney.Rows.Count - 1))
     End Sub
 
     ' A double-click on a request in the Cash tab opens it in frmMoneyCancel; Amend sends the new
@@ -136,6 +150,16 @@ Public Class MoneyTests
     Public Sub RequestsOverTheSettledCashAreRefused()
         If Program.InRunner() Then Return
         StartAs()
+        ' Submit pressed while an account that is not available is looked up goes with it: the 50,000
+        ' typed then is not sent when C1002 is loaded below.
+        Program.UI(Sub() fMoney.cbbInACCode.Focus())
+        Program.UI(Sub()
+                       fMoney.cbbInACCode.Text = "C9999"
+                       fMoney.txtInAmount.Focus()
+                       fMoney.txtInAmount.Text = "50000"
+                       fMoney.btnInSubmit.PerformClick()
+                   End Sub)
+        Program.WaitFor(Function() Program.Messages.Contains(laccountNotAvailable(0)), "the message")
         For Each amount As String In {"90000", "50000", "40000", "all", "1"}
             Request("C1002", amount)
             If amount = "all" Then Program.UI(Sub() fMoney.cbInAll.Checked = True)
