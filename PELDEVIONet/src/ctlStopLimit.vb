@@ -123,7 +123,8 @@ Public Class ctlStopLimit
                                         "N")
                                 End If
                             Catch ex As Exception
-                                writeError("btnConfirm_Click - " & ex.Message, False)
+                                writeError("ctlStopLimit:processAlert - " & ex.Message, False)
+                                Msgbox(Nothing, lstoplimit(langCode) & " " & lmiscError(langCode), MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             End Try
 
                             'Play sound
@@ -1215,13 +1216,13 @@ Public Class ctlStopLimit
             Return False
         End If
 
-        ' An empty cached field 15 counts as 0, which triggers the fallback lookup below.
+        ' An empty cached field 15 or 5 counts as 0, which triggers the fallback lookup below.
         If CStr(cDCr.getRecord(Nothing, SEHKFeed, stock, 15)) = "" Then
             iBoard = 0
         Else
             iBoard = CInt(cDCr.getRecord(Nothing, SEHKFeed, stock, 15))
         End If
-        marketPrice = CDbl(cDCr.getRecord(Nothing, SEHKFeed, stock, 5))
+        If CStr(cDCr.getRecord(Nothing, SEHKFeed, stock, 5)) <> "" Then marketPrice = CDbl(cDCr.getRecord(Nothing, SEHKFeed, stock, 5))
 
         ' If the cached last price or lot is 0, GetLastPrice supplies "price~:~lot". For example,
         ' "12.34~:~500" gives marketPrice 12.34 and iBoard 500. The lot is then written to cache

@@ -175,6 +175,24 @@ Public Class StoredOrderTests
         Program.WaitFor(Function() t.c1fgMain.Rows.Count = 1 AndAlso cSLimit.Count = 0, "the rule to go")
         Program.WaitFor(Function() fFull.CtlTrading1.c1fgLStkComplete.Rows.Count = 2, "the order")
         Assert.StartsWith("5|" & lbid(0) & "|*99.00|800|800|0|C1001|", Program.Rows(fFull.CtlTrading1.c1fgLStkComplete)(0))
+
+        ' A rule on the bid whose order can't be checked, 5 having no last price, goes with a message.
+        Program.UI(Sub()
+                       t.cbbAccount.Text = "C1001"
+                       t.txtStock.Text = "5"
+                       t.cbbType.SelectedIndex = 0
+                       t.cbbComparator.SelectedIndex = 0
+                       t.txtPrice.Text = "99"
+                       t.txtInStock.Text = "5"
+                       t.txtInPrice.Text = "99.00"
+                       t.txtInQuantity.Text = "400"
+                       t.btnAdd.PerformClick()
+                   End Sub)
+        Program.Feed("SEHKFeed", "5", 5, "-")
+        Program.WaitFor(Function() CStr(cDCr.getRecord(Nothing, SEHKFeed, "5", 5)) = "", "no last price")
+        Program.Feed("SEHKFeed", "5", 32, "99")
+        Program.WaitFor(Function() cSLimit.Count = 0, "the rule to go")
+        Program.WaitFor(Function() Program.Messages.Contains(lstoplimit(0) & " " & lmiscError(0)), "the message")
     End Sub
 
     ' The price alerts shown (frmOrderAlert pop-ups): stock, target and the price that set it off.
