@@ -217,9 +217,10 @@ Module modFiles
             cAlias = New clsAlias
             Try
                 ' ACCOUNT.CFG is truncated below if it fails to parse, so its last contents are
-                ' copied to ACCOUNT2.CFG first. A failed copy, such as on a first run with no
-                ' file, is ignored.
-                File.Copy(Application.StartupPath & "\CONFIG\ACCOUNT.CFG", Application.StartupPath & "\CONFIG\ACCOUNT2.CFG", True)
+                ' copied to ACCOUNT2.CFG first. An empty file, as a failed parse leaves it, is not
+                ' copied, so the backup keeps the contents. A failed copy, such as on a first run
+                ' with no file, is ignored.
+                If New FileInfo(Application.StartupPath & "\CONFIG\ACCOUNT.CFG").Length > 0 Then File.Copy(Application.StartupPath & "\CONFIG\ACCOUNT.CFG", Application.StartupPath & "\CONFIG\ACCOUNT2.CFG", True)
             Catch ex As Exception
             End Try
 
@@ -490,6 +491,7 @@ Module modFiles
         sw.WriteLine("popReject=" & popReject)
         sw.WriteLine("popMessage=" & popMessage)
         sw.WriteLine("includeDone=" & includeDone)
+        sw.WriteLine("includeOutstanding=" & includeOutstanding)
         sw.WriteLine("enableKM=" & enableKM)
         sw.WriteLine("enableDefaultOrderQty=" & enableDefaultOrderLot)
         sw.WriteLine("defaultOrderQty=" & defaultOrderLot)
@@ -676,7 +678,7 @@ Module modFiles
     End Sub
 
     Public Sub writeErrorCallback(ByVal iResult As IAsyncResult)
-        SATSws.EndLogOut(iResult)
+        SATSws.EndWriteErrorLog(iResult)
     End Sub
     ''' <summary>
     ''' Writes a timestamped line to the weekday error log. With logToDB the same timestamped text

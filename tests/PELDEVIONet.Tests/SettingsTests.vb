@@ -30,8 +30,11 @@ Public Class SettingsTests
         configFiles("SETTING.CFG", "LAYOUT.CFG")
         Program.Config("SETTING.CFG", "SpreadLimit=9", "checkTradeLimit=maybe")
         Program.Config("LAYOUT.CFG", "fSimple~:~300~:~10~:~168~:~75~:~True", "fSimpleNews~:~400~:~300~:~500~:~350")
+        ' ACCOUNT.CFG is empty, as a failed check leaves it: its backup keeps the accounts.
+        Program.Config("ACCOUNT2.CFG", "BOB~:~C1001~:~555 0101~:~Bob Chan")
         Program.Start()
         Program.WaitFor(Function() fLogin.Visible, "the login window")
+        Assert.Equal({"BOB~:~C1001~:~555 0101~:~Bob Chan"}, configFile("ACCOUNT2.CFG"))
 
         Assert.Contains("Setting file is colapsed. Default setting will be used.", Program.Messages)
         Assert.Contains("Layout file is colasped. Layout is reset.", Program.Messages)
@@ -51,7 +54,7 @@ Public Class SettingsTests
     Public Sub SettingsComeFromTheFilesAndConfirmedOnesAreSavedAtExit()
         If Program.InRunner() Then Return
         configFiles("SETTING.CFG", "ACCOUNT.CFG")
-        Program.Config("SETTING.CFG", "quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=False", "TradeLimit=250000", "SpreadLimit=7", "popDone=False", "langCode=0")
+        Program.Config("SETTING.CFG", "quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=False", "TradeLimit=250000", "SpreadLimit=7", "popDone=False", "langCode=0", "includeOutstanding=False")
         Program.Config("ACCOUNT.CFG", "BOB~:~C1001~:~555 0101~:~Bob Chan", "ANN~:~C1002~:~555 0102~:~Ann Lee")
         Program.Start()
         Program.Login("ae01", "pass01")
@@ -85,7 +88,7 @@ Public Class SettingsTests
         Program.UI(Sub() fFull.Close())
         Program.WaitForEnd()
         Dim setting() As String = configFile("SETTING.CFG")
-        For Each line As String In {"quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=True", "TradeLimit=1000000", "SpreadLimit=7", "popDone=False", "playSound=False", "langCode=1"}
+        For Each line As String In {"quickQty=1~:~2~:~3~:~4~:~5~:~+1~:~+10~:~-1~:~-10~:~$50K", "checkTradeLimit=True", "TradeLimit=1000000", "SpreadLimit=7", "popDone=False", "playSound=False", "langCode=1", "includeOutstanding=False"}
             Assert.Contains(line, setting)
         Next
         Assert.Equal({"BOB~:~C1001~:~555 0101~:~Bob Chan", "CAT~:~C1004~:~~:~"}, configFile("ACCOUNT.CFG").OrderBy(Function(l) l))
