@@ -1122,11 +1122,11 @@ Public Class ctlTeletext
         Dim ie As SHDocVw.InternetExplorer = CType(CreateObject("InternetExplorer.Application"), SHDocVw.InternetExplorer)
 
         If langCode = 0 Then
-            ie.Navigate2("https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/EN/index.asp?userid=" & userID & "&password=" & password)
+            ie.Navigate2("https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/EN/index.asp?userid=" & userID & "&password=" & encryptPassword)
         ElseIf langCode = 1 Then
-            ie.Navigate2("https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=" & userID & "&password=" & password)
+            ie.Navigate2("https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=" & userID & "&password=" & encryptPassword)
         Else
-            ie.Navigate2("https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/GB/index.asp?userid=" & userID & "&password=" & password)
+            ie.Navigate2("https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/GB/index.asp?userid=" & userID & "&password=" & encryptPassword)
         End If
 
         ie.Resizable = False

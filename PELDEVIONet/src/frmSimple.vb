@@ -637,11 +637,11 @@ Public Class frmSimple
         Dim IE As SHDocVw.InternetExplorer
         IE = CreateObject("InternetExplorer.Application")
         If langCode = 0 Then
-            IE.Navigate2("https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/EN/index.asp?userid=" & userID & "&password=" & password)
+            IE.Navigate2("https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/EN/index.asp?userid=" & userID & "&password=" & encryptPassword)
         ElseIf langCode = 1 Then
-            IE.Navigate2("https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=" & userID & "&password=" & password)
+            IE.Navigate2("https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=" & userID & "&password=" & encryptPassword)
         Else
-            IE.Navigate2("https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/GB/index.asp?userid=" & userID & "&password=" & password)
+            IE.Navigate2("https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/GB/index.asp?userid=" & userID & "&password=" & encryptPassword)
         End If
         IE.Resizable = False
         IE.AddressBar = False

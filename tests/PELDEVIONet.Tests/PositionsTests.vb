@@ -264,7 +264,7 @@ Public Class PositionsTests
     End Function
 
     ' The quote panel's foreign-stock and unit-trust buttons open their portals with the user's
-    ' ID and token or password, in the chosen language.
+    ' ID and token, in the chosen language.
     <Fact>
     Public Sub PortalButtonsOpenThePagesWithTheUser()
         If Program.InRunner() Then Return
@@ -274,7 +274,7 @@ Public Class PositionsTests
                        fFull.CtlTeletext1.btnUnitTrust.PerformClick()
                    End Sub)
         Assert.Equal({"https://www.trading.example/NewPortal/Fostock/SA/fs_ZH/index.asp?userid=ae01&password=" & encryptPassword & " 1150x800",
-                      "https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=ae01&password=pass01 900x700"}, Pages())
+                      "https://www.trading.example/NewPortal/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=ae01&password=" & encryptPassword & " 900x700"}, Pages())
         Assert.Equal(SATSws.GetEncryptStr("ae01"), encryptPassword)
     End Sub
 
@@ -301,7 +301,7 @@ Public Class PositionsTests
                        fSimple.btnINotes.PerformClick()
                    End Sub)
         Assert.Equal({"https://www.broker.example/Trade/Fostock/SA/fs_ZH/index.asp?userid=ae01&password=" & token & " 1150x800",
-                      "https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=ae01&password=pass01 900x700",
+                      "https://www.broker.example/Trade/UnitTrust_PELDEVIO_NET/ZH/index.asp?userid=ae01&password=" & token & " 900x700",
                       "http://www.cyberquote.com.hk/redirect.asp 640x480"}, Pages())
         Assert.Equal({MARGIN_URL, NOTES_URL}, Program.UI(Function() {fSimpleMargin.AxWebBrowser1.Controls(0).Text, fSimpleINotes.AxWebBrowser1.Controls(0).Text}))
         Assert.True(Program.UI(Function() fSimpleMargin.Visible AndAlso fSimpleINotes.Visible))
