@@ -147,7 +147,7 @@ Partial Public Class ctlTrading
 
             SaveFileDialog1.Filter = "Text files (*.txt)|*.txt"
             SaveFileDialog1.AddExtension = True
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             If SaveFileDialog1.FileName <> "" Then
                 fileName = SaveFileDialog1.FileName
                 ' The complete grid goes to the chosen name with "1" appended. For example,
