@@ -22,7 +22,7 @@ Public Class frmMain
     Public userType As String = ""
     Public blockedUser() As String
 
-    Public Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As Long) As Long
+    Public Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As IntPtr) As Integer
 
     Public Sub New()
         MyBase.New()
@@ -322,7 +322,7 @@ Public Class frmMain
             start.WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal
             launchProcess.Start()
             Thread.Sleep(200)
-            SetForegroundWindow(launchProcess.MainWindowHandle.ToInt32)
+            SetForegroundWindow(launchProcess.MainWindowHandle)
             Me.Invoke(New MethodInvoker(AddressOf Me.Close))
         End Try
     End Sub
