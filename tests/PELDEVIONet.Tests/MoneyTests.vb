@@ -31,6 +31,17 @@ Public Class MoneyTests
         Program.UI(Sub() fMoney.txtInAmount.Text = amount)
     End Sub
 
+    ' Fills the form as Request does, but presses the button while the account is still looked up.
+    Private Shared Sub PressDuringLookup(ByVal account As String, ByVal amount As String, ByVal button As Button)
+        Program.UI(Sub() fMoney.cbbInACCode.Focus())
+        Program.UI(Sub()
+                       fMoney.cbbInACCode.Text = account
+                       fMoney.txtInAmount.Focus()
+                       fMoney.txtInAmount.Text = amount
+                       button.PerformClick()
+                   End Sub)
+    End Sub
+
     ' Clicks the button and waits for the message it ends with (after the account has loaded).
     Private Shared Function Click(ByVal button As Button) As String
         Dim shown As Integer = Program.Messages.Count
@@ -92,14 +103,8 @@ Public Class MoneyTests
 
         ' Store pressed while the account is still being looked up stores the request, and sends nothing.
         Program.UI(Sub() fMoney.tabMain.SelectedTab = fMoney.tpMoneyWithdarw)
-        Program.UI(Sub() fMoney.cbbInACCode.Focus())
         Dim shown As Integer = Program.Messages.Count
-        Program.UI(Sub()
-                       fMoney.cbbInACCode.Text = "C1002"
-                       fMoney.txtInAmount.Focus()
-                       fMoney.txtInAmount.Text = "2000"
-                       fMoney.btnInStore.PerformClick()
-                   End Sub)
+        PressDuringLookup("C1002", "2000", fMoney.btnInStore)
         Program.WaitFor(Function() Program.Messages.Count > shown, "the message")
         Assert.Equal({linputWithdrawStored(0)}, Program.Messages.Skip(shown))
         Assert.Equal(1, Program.UI(Function() fMoney.c1fgStoredMoney.Rows.Count - 1))
@@ -152,13 +157,7 @@ Public Class MoneyTests
         StartAs()
         ' Submit pressed while an account that is not available is looked up goes with it: the 50,000
         ' typed then is not sent when C1002 is loaded below.
-        Program.UI(Sub() fMoney.cbbInACCode.Focus())
-        Program.UI(Sub()
-                       fMoney.cbbInACCode.Text = "C9999"
-                       fMoney.txtInAmount.Focus()
-                       fMoney.txtInAmount.Text = "50000"
-                       fMoney.btnInSubmit.PerformClick()
-                   End Sub)
+        PressDuringLookup("C9999", "50000", fMoney.btnInSubmit)
         Program.WaitFor(Function() Program.Messages.Contains(laccountNotAvailable(0)), "the message")
         For Each amount As String In {"90000", "50000", "40000", "all", "1"}
             Request("C1002", amount)

@@ -137,6 +137,22 @@ Public Class StoredOrderTests
         Assert.Equal({"C1001~:~5~:~98.4~:~8000~:~A~:~E~:~T", "C1001~:~388~:~402.4~:~100~:~A~:~E~:~F"}, File.ReadAllLines(Path.Combine(Program.Folder, "CONFIG", "STORED.CFG")).OrderBy(Function(l) l.Substring(10)).ToArray())
     End Sub
 
+    ' Adds a stop-limit rule for C1001 as a user does: when the price of the type given (0 bid, 2
+    ' nominal) of 5 reaches 99 or more, buy 400 of 5 at 99.00.
+    Private Shared Sub AddBuyOf5At99(ByVal t As ctlStopLimit, ByVal type As Integer)
+        Program.UI(Sub()
+                       t.cbbAccount.Text = "C1001"
+                       t.txtStock.Text = "5"
+                       t.cbbType.SelectedIndex = type
+                       t.cbbComparator.SelectedIndex = 0
+                       t.txtPrice.Text = "99"
+                       t.txtInStock.Text = "5"
+                       t.txtInPrice.Text = "99.00"
+                       t.txtInQuantity.Text = "400"
+                       t.btnAdd.PerformClick()
+                   End Sub)
+    End Sub
+
     ' The rule kept in SLIMIT.CFG is removed; a new one (buy 400 of 5 at 99.00 when the last
     ' price reaches 99) is added and its quantity edited in the grid to 800; when the feed's last
     ' price reaches 99 the rule goes and the order is sent.
@@ -156,17 +172,7 @@ Public Class StoredOrderTests
                        t.c1fgMain.RowSel = 1
                        t.btnRemove.PerformClick()
                    End Sub)
-        Program.UI(Sub()
-                       t.cbbAccount.Text = "C1001"
-                       t.txtStock.Text = "5"
-                       t.cbbType.SelectedIndex = 2
-                       t.cbbComparator.SelectedIndex = 0
-                       t.txtPrice.Text = "99"
-                       t.txtInStock.Text = "5"
-                       t.txtInPrice.Text = "99.00"
-                       t.txtInQuantity.Text = "400"
-                       t.btnAdd.PerformClick()
-                   End Sub)
+        AddBuyOf5At99(t, 2)
         Assert.Equal({"1|C1001||5|L|>=|99||5|99|400|B|E"}, Program.Rows(t.c1fgMain))
         Edit(t.c1fgMain, 1, 10, "800")
         Assert.Equal(800, CType(cSLimit(1), clsAStopLimit).inQuantity)
@@ -177,17 +183,7 @@ Public Class StoredOrderTests
         Assert.StartsWith("5|" & lbid(0) & "|*99.00|800|800|0|C1001|", Program.Rows(fFull.CtlTrading1.c1fgLStkComplete)(0))
 
         ' A rule on the bid whose order can't be checked, 5 having no last price, goes with a message.
-        Program.UI(Sub()
-                       t.cbbAccount.Text = "C1001"
-                       t.txtStock.Text = "5"
-                       t.cbbType.SelectedIndex = 0
-                       t.cbbComparator.SelectedIndex = 0
-                       t.txtPrice.Text = "99"
-                       t.txtInStock.Text = "5"
-                       t.txtInPrice.Text = "99.00"
-                       t.txtInQuantity.Text = "400"
-                       t.btnAdd.PerformClick()
-                   End Sub)
+        AddBuyOf5At99(t, 0)
         Program.Feed("SEHKFeed", "5", 5, "-")
         Program.WaitFor(Function() CStr(cDCr.getRecord(Nothing, SEHKFeed, "5", 5)) = "", "no last price")
         Program.Feed("SEHKFeed", "5", 32, "99")
