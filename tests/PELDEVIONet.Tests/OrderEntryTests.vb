@@ -13,15 +13,17 @@ Public Class OrderEntryTests
     ' brings the last price), then the price and quantity typed.
     Private Shared Sub Ticket(ByVal account As String, ByVal stock As String, ByVal price As String, ByVal qty As String)
         Dim t As ctlOrder = fFull.CtlOrder1
-        ' The panel's own look-up of the empty account at start can still answer (and clear the box)
-        ' just after login, as it would for a user typing at once: then the account is typed again.
-        For attempt As Integer = 1 To 3
-            Program.UI(Sub() t.cbbAccount.Focus())
-            Program.UI(Sub() t.cbbAccount.Text = account)
-            Program.UI(Sub() t.txtStock.Focus())
-            Program.WaitFor(Function() t.labMessage.Text = "" AndAlso (t.cbbAccount.Text = "" OrElse (operatingAcct IsNot Nothing AndAlso operatingAcct.ACCode = account)), "the account")
-            If Program.UI(Function() t.cbbAccount.Text) <> "" Then Exit For
-        Next
+        ' The panel's own look-ups of the empty account at start can still answer (clear the box and
+        ' take the focus back) just after login, as they would for a user typing at once: then, once
+        ' no look-up is shown, the account is typed again until it is the one loaded.
+        Program.WaitFor(Function()
+                            If t.labMessage.Text <> "" Then Return False
+                            If t.cbbAccount.Text = account AndAlso operatingAcct IsNot Nothing AndAlso operatingAcct.ACCode = account Then Return True
+                            t.cbbAccount.Focus()
+                            t.cbbAccount.Text = account
+                            t.txtStock.Focus()
+                            Return False
+                        End Function, "the account")
         Program.UI(Sub() t.txtStock.Focus())
         Program.UI(Sub() t.txtStock.Text = stock)
         Program.UI(Sub() t.txtPrice.Focus())
